@@ -1,0 +1,3 @@
+Public Class RegExport
+
+End Class

@@ -1,0 +1,91 @@
+Imports System.Windows.Forms
+Imports System
+Imports Microsoft.Reporting.WinForms
+
+Namespace easyTradeTool
+Public Class StockInfo
+    'Variables declaration
+    Dim mOpen As String = String.Empty
+    Dim mHigh As String = String.Empty
+    Dim mLow As String = String.Empty
+    Dim mClose As String = String.Empty
+    Dim mVolume As String = String.Empty
+    Dim mLastClose As String = String.Empty
+    Dim mApplication As de12d1
+    Public Sub initialize(ByVal apl As de12d1)
+        mApplication = apl
+    End Sub
+
+    Public Property Open() As Object
+        Get
+            Return mOpen
+        End Get
+        Set(ByVal value As Object)
+            mOpen = CStr(value)
+        End Set
+    End Property
+
+    Public Property High() As Object
+        Get
+            Return mHigh
+        End Get
+        Set(ByVal value As Object)
+            mHigh = CStr(value)
+        End Set
+    End Property
+
+    Public Property Low() As Object
+        Get
+            Return mLow
+        End Get
+        Set(ByVal value As Object)
+            mLow = CStr(value)
+        End Set
+    End Property
+
+    Public Property Close() As Object
+        Get
+            Return mClose
+        End Get
+        Set(ByVal value As Object)
+            mClose = CStr(value)
+        End Set
+    End Property
+
+    Public Property Volume() As Object
+        Get
+            Return mVolume
+        End Get
+        Set(ByVal value As Object)
+            mVolume = CStr(value)
+        End Set
+    End Property
+    Public Property pLastClose() As Object
+        Get
+            Return mLastClose
+        End Get
+        Set(ByVal value As Object)
+            mLastClose = CStr(value)
+        End Set
+    End Property
+
+    Public Sub LoadLastQuote()
+        If mApplication.hs28h11.du11d239.tables.count > 0 Then
+            Dim lastRow = mApplication.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1
+            If lastRow > 0 Then
+                Open = mApplication.hs28h11.qp62q248(lastRow)
+                High = mApplication.hs28h11.yf90y249(lastRow)
+                Low = mApplication.hs28h11.kc39k250(lastRow)
+                Close = mApplication.hs28h11.ei16e251(lastRow)
+                Volume = mApplication.hs28h11.tl72t252(lastRow)
+
+                pLastClose = mApplication.hs28h11.ei16e251(lastRow)
+
+            End If
+        End If
+
+    End Sub
+
+
+End Class
+End Namespace

@@ -1,0 +1,69 @@
+Namespace easyTradeTool
+''' <summary>
+''' Component properties stay Nothing until w84w12 runs.
+''' </summary>
+Public Class de12d1
+    'Funçoes Boas
+    Private _component1 As ee14e13
+    Private _component2 As id32i142
+    Private _component3 As bx6b218
+    Private _component4 As uw74u229
+
+    ''' <summary>
+    ''' Trailing backslash lets file names be appended directly.
+    ''' </summary>
+    Public mw45m6 As String = Application.StartupPath & "\"
+
+    Public Property cc8c8() As ee14e13
+        Get
+            Return _component1
+        End Get
+        Set(ByVal value As ee14e13)
+            _component1 = value
+        End Set
+    End Property
+
+    Public Property kv39k9() As id32i142
+        Get
+            Return _component2
+        End Get
+        Set(ByVal value As id32i142)
+            _component2 = value
+        End Set
+    End Property
+
+    Public Property bm5b10() As bx6b218
+        Get
+            Return _component3
+        End Get
+        Set(ByVal value As bx6b218)
+            _component3 = value
+        End Set
+    End Property
+
+    Public Property hs28h11() As uw74u229
+        Get
+            Return _component4
+        End Get
+        Set(ByVal value As uw74u229)
+            _component4 = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Each component is stored before its initialize(Me) runs, so during setup it can reach itself
+    ''' and earlier components, but not later ones.
+    ''' </summary>
+    Public Sub w84w12()
+        'Construtor inicializador
+        cc8c8 = New ee14e13
+        cc8c8.initialize(Me)
+        kv39k9 = New id32i142
+        kv39k9.initialize(Me)
+        bm5b10 = New bx6b218
+        bm5b10.initialize(Me)
+        hs28h11 = New uw74u229
+        hs28h11.initialize(Me)
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,62 @@
+Namespace easyTradeTool
+Public Class du11d388
+
+    Private Sub du11d388_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim fullsearch As Boolean
+        Dim info As New List(Of String)
+        info = sca.loadcodelist(Form1.settings.paths.cns, fullsearch)
+
+        For count = 0 To info.Count - 1
+            TextBox1.AppendText(info(count) & vbCrLf)
+        Next
+
+        UserCmdEditarSoGrava1.MostraBotaoAdd = False
+        UserCmdEditarSoGrava1.MostraBotaoReceive = False
+        UserCmdEditarSoGrava1.MostraBotaoSend = False
+        ' Keep this after the append loop. Each AppendText raises TextChanged, which marks the
+        ' text as changed, so this clears that flag once loading is done.
+        UserCmdEditarSoGrava1.GravarEnabled = False
+        UserCmdEditarSoGrava1.MostraBotaoPrint = False
+        UserCmdEditarSoGrava1.MostraBotaoPreview = False
+        UserCmdEditarSoGrava1.MostraBotaoRefresh = False
+    End Sub
+
+    Private Sub UserCmdEditarSoGrava1_Close() Handles UserCmdEditarSoGrava1.Close
+        Dim answer As DialogResult
+        ' GravarEnabled is also the unsaved-changes flag. Cancel leaves the form open with the
+        ' edits kept.
+        If UserCmdEditarSoGrava1.GravarEnabled Then
+            answer = MsgBox("Did you want to save?", MsgBoxStyle.YesNoCancel)
+            If answer = DialogResult.Yes Then
+                sca.savetextfile(Me.TextBox1.Text, Form1.settings.paths.scf)
+
+                UserCmdEditarSoGrava1.GravarEnabled = False
+                Close()
+
+            ElseIf answer = DialogResult.No Then
+                Close()
+
+            End If
+        Else
+            Close()
+        End If
+    End Sub
+
+    Private Sub UserCmdEditarSoGrava1_Save() Handles UserCmdEditarSoGrava1.Save
+        ' The loaded text ends with a line break, so Lines has an empty last entry: two codes come
+        ' back as three lines.
+        Dim lines() As String = Me.TextBox1.Lines()
+        Dim listaCodigos As New List(Of String)
+
+        For count = 0 To lines.Length - 1
+            listaCodigos.Add(lines(count))
+        Next
+        sca.savetextfile(Form1.settings.paths.cns, listaCodigos)
+        UserCmdEditarSoGrava1.GravarEnabled = False
+    End Sub
+
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
+        UserCmdEditarSoGrava1.GravarEnabled = True
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,95 @@
+Imports System.IO
+Namespace easyTradeTool
+Public Module tv73t298
+
+    Public Function js35j299(strTitulo As String) As String
+
+        For i As Integer = 0 To My.Forms.v8.yw92y19.kv39k9.m46m181.Count - 1
+
+            Dim strLinha As String = My.Forms.v8.yw92y19.kv39k9.m46m181(i)
+
+            ' The first line whose field before ";" equals the title wins. If none matches,
+            ' Nothing is returned.
+            If strLinha.Split(";")(0) = strTitulo Then
+                Return My.Forms.v8.yw92y19.kv39k9.m46m181(i).Split(";")(1)
+            End If
+
+        Next
+
+        Return Nothing
+
+    End Function
+
+    Public Function gu22g300(strPathFicheiro As String, lstLinhasFicheiro As List(Of String)) As Boolean
+
+        Dim blnOK As Object = False
+
+        If File.Exists(strPathFicheiro) Then File.Delete(strPathFicheiro)
+
+        ' Same 1252 encoding that ps58p301 reads with.
+        Dim sw As StreamWriter = New StreamWriter(strPathFicheiro, False, System.Text.Encoding.GetEncoding(1252))
+        For Each linha As String In lstLinhasFicheiro
+            sw.WriteLine(linha)
+        Next
+        sw.Close()
+
+        blnOK = True
+
+        Return blnOK
+
+    End Function
+
+    Public Function ps58p301(strPathFicheiro As String, ByRef blnLeu As Boolean) As List(Of String)
+
+        ' Stays False if reading throws before the end.
+        blnLeu = False
+
+        Dim lstLines As New List(Of String)
+
+        Dim strLinhaLida As String
+        Dim lido As New StreamReader(strPathFicheiro, System.Text.Encoding.GetEncoding(1252))
+
+        strLinhaLida = String.Empty
+
+        Do
+
+            strLinhaLida = String.Empty
+
+            strLinhaLida = lido.ReadLine()
+
+            If Not strLinhaLida Is Nothing Then
+                lstLines.Add(strLinhaLida)
+            End If
+
+        Loop Until strLinhaLida Is Nothing
+        lido.Close()
+
+        blnLeu = True
+
+        Return lstLines
+
+    End Function
+
+    Public Function si69s303(strValor As String) As Decimal
+
+        Dim strValorPonto As String = strValor.Replace(",", ".")
+        Dim lst As String() = strValorPonto.Split(".")
+        Dim NumDecimal As String = CDec(strValorPonto).ToString.Split(".")(0).ToString
+        Dim total As Decimal
+
+        ' The integer part changes length only when CDec took the dot as a group separator. For
+        ' example, "1.5" under a comma culture becomes 15, so it is reparsed as "1,5" = 1.5.
+        If NumDecimal.Length <> lst(0).Length Then
+            total = CDec(strValor.Replace(".", ","))
+        Else
+            total = CDec(strValorPonto)
+        End If
+
+        ' Uses default banker's rounding, so 2.345 gives 2.34.
+        total = Math.Round(total, 2)
+
+        Return total
+
+    End Function
+End Module
+End Namespace
