@@ -196,7 +196,7 @@ Public Class AuthenticationConfig
     ''' are ignored, and a missing key leaves the earlier value in place.
     ''' </summary>
     Public Sub Load()
-        Dim content = BLL_Ficheiros.LerFicheiro("Config.rps")
+        Dim content = screenFicheiros.readTextFile("Config.rps")
         For i As Integer = 0 To content.Count - 1
             ' Each line is key;value. A value is cut at its first ";", and a known key with no ";"
             ' throws on local_lines(1).
@@ -211,7 +211,7 @@ Public Class AuthenticationConfig
                 Case "lm42l463"
                     ' Both password entries are decrypted here, and Save encrypts the same two
                     ' entries, so they round-trip.
-                    Password = BLL_Seguranca.Desencriptar(local_lines(1))
+                    Password = RegHelper.Decrypt(local_lines(1))
                 Case "hk25h464"
                     Option1 = local_lines(1)
                 Case "ue74u465"
@@ -225,7 +225,7 @@ Public Class AuthenticationConfig
                 Case "xf88x469"
                     Option6 = local_lines(1)
                 Case "it29i470"
-                    Password2 = BLL_Seguranca.Desencriptar(local_lines(1))
+                    Password2 = RegHelper.Decrypt(local_lines(1))
                 Case "xm87x471"
                     ' Save writes this as True or False, which CBool reads back.
                     Flag = CBool(local_lines(1))
@@ -259,14 +259,14 @@ Public Class AuthenticationConfig
         content.Add("xl85x461;" & Database)
         content.Add("fb20f462;" & User)
         ' CStr(Nothing) gives an empty string, so an unset password is encrypted as empty text.
-        content.Add("lm42l463;" & BLL_Seguranca.Encriptar(CStr(Password)))
+        content.Add("lm42l463;" & RegHelper.Encrypt(CStr(Password)))
         content.Add("hk25h464;" & Option1)
         content.Add("ue74u465;" & Option2)
         content.Add("bi3b466;" & Option3)
         content.Add("uz74u467;" & Option4)
         content.Add("m97468;" & Option5)
         content.Add("xf88x469;" & Option6)
-        content.Add("it29i470;" & BLL_Seguranca.Encriptar(CStr(Password2)))
+        content.Add("it29i470;" & RegHelper.Encrypt(CStr(Password2)))
         content.Add("xm87x471;" & Flag)
         content.Add("cd8c472;" & Option7)
         content.Add("hc28h473;" & Url)
@@ -274,7 +274,7 @@ Public Class AuthenticationConfig
         content.Add("cg9c475;" & Option8)
         content.Add("sr70s476;" & Option9)
         content.Add("gr21g477;" & Option10)
-        BLL_Ficheiros.GravarFicheiro(content, "Config.rps")
+        screenFicheiros.writeTextFile(content, "Config.rps")
     End Sub
 
 End Class

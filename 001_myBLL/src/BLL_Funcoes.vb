@@ -110,7 +110,7 @@ Public Module BLL_Funcoes
         Dim linhas As New List(Of String)
         Dim resultado As New List(Of String)
         Dim espacos As Integer = 0
-        linhas = BLL_Ficheiros.LerFicheiro(filePath)
+        linhas = screenFicheiros.readTextFile(filePath)
         For i As Integer = 0 To linhas.Count - 1
             linha = linhas(i)
             ' Only a line of exactly one space is skipped; a line of several spaces becomes empty
@@ -123,7 +123,7 @@ Public Module BLL_Funcoes
                 End If
             End If
         Next
-        BLL_Ficheiros.GravarFicheiro(resultado, filePath)
+        screenFicheiros.writeTextFile(resultado, filePath)
     End Sub
 
     ''' <summary>

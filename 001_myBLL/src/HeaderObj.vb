@@ -5,7 +5,7 @@ Public MustInherit Class HeaderObj
 
 #Region "VARIAVEIS PRIVADAS"
 
-    Protected _basedados As New myBaseDados
+    Protected _basedados As New ConnectionManager
     ''' <summary>
     ''' Conjunto de registos existentes na tabela
     ''' </summary>
@@ -23,11 +23,11 @@ Public MustInherit Class HeaderObj
     ''' <summary>
     ''' Objecto que aponta para a base de dados onde se criaram as classes
     ''' </summary>
-    Public Property basedados() As myBaseDados Implements IHeaderBase.basedados
+    Public Property basedados() As ConnectionManager Implements IHeaderBase.basedados
         Get
             Return _basedados
         End Get
-        Set(ByVal value As myBaseDados)
+        Set(ByVal value As ConnectionManager)
             _basedados = value
         End Set
     End Property
@@ -191,7 +191,7 @@ Public MustInherit Class HeaderObj
                     param = New SqlParameter("@Parameter" & i.ToString, DBNull.Value)
                 ElseIf collParameters(i).GetType.FullName = "System.Drawing.Bitmap" Then
                     Dim myBytes() As Byte = Nothing
-                    screenImagemFicheiros.convertImagemArray(collParameters(i), myBytes)
+                    BLL_Funcoes.ImagemParaBytes(collParameters(i), myBytes)
                     param = New SqlParameter("@Parameter" & i.ToString, SqlDbType.Image)
                     param.Value = myBytes
 
@@ -244,7 +244,7 @@ Public MustInherit Class HeaderObj
                     param = New SqlParameter("@Parameter" & i.ToString, DBNull.Value)
                 ElseIf collParameters(i).GetType.FullName = "System.Drawing.Bitmap" Then
                     Dim myBytes() As Byte = Nothing
-                    screenImagemFicheiros.convertImagemArray(collParameters(i), myBytes)
+                    BLL_Funcoes.ImagemParaBytes(collParameters(i), myBytes)
                     param = New SqlParameter("@Parameter" & i.ToString, SqlDbType.Image)
                     param.Value = myBytes
 

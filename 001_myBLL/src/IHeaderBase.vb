@@ -8,7 +8,7 @@ Public Interface IHeaderBase
     ''' <summary>
     ''' Objecto que aponta para a base de dados onde se criaram as classes
     ''' </summary>
-    Property basedados() As myBaseDados
+    Property basedados() As ConnectionManager
 
     ''' <summary>
     ''' Conjunto de registos existentes na tabela (Ex: para um write grid)

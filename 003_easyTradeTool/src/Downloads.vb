@@ -18,19 +18,19 @@ Public Class Downloads
             System.IO.Directory.CreateDirectory("Dados")
         End If
 
-        If v8.yw92y19.kv39k9.jf34j209 = True Then
+        If v8.yw92y19.kv39k9.ReadFromCSV = True Then
 
             Dim l As New List(Of String)
 
             ' Creates an empty file when missing, so the read below always has a file to open.
-            If Not System.IO.File.Exists(v8.yw92y19.kv39k9.kk38k179) Then
+            If Not System.IO.File.Exists(v8.yw92y19.kv39k9.CodeListFile) Then
                 Dim dd As System.IO.StreamWriter
-                dd = New System.IO.StreamWriter(v8.yw92y19.kv39k9.kk38k179)
+                dd = New System.IO.StreamWriter(v8.yw92y19.kv39k9.CodeListFile)
                 dd.Close()
             End If
 
             Dim b1 As Boolean
-            l = tv73t298.ps58p301(v8.yw92y19.kv39k9.kk38k179, b1)
+            l = tv73t298.ps58p301(v8.yw92y19.kv39k9.CodeListFile, b1)
 
             For i As Integer = 0 To l.Count - 1
                 ' Only the text before the first semicolon is shown; Save later looks up the full
@@ -38,14 +38,14 @@ Public Class Downloads
                 CheckedListBox1.Items.Add(l(i).Split(";")(0))
             Next
 
-        ElseIf v8.yw92y19.kv39k9.fk19f210 = True Then
+        ElseIf v8.yw92y19.kv39k9.ReadFromTXT = True Then
 
             v8.yw92y19.hs28h11.bj3b217()
             ' Takes every second field, starting with the first; empty fields, such as one after a
             ' trailing semicolon, are skipped.
-            For i As Integer = 0 To v8.yw92y19.kv39k9.ze95z200.Split(";").Length - 1 Step 2
+            For i As Integer = 0 To v8.yw92y19.kv39k9.SampleCodes.Split(";").Length - 1 Step 2
                 Dim a As String
-                a = v8.yw92y19.kv39k9.ze95z200.Split(";")(i)
+                a = v8.yw92y19.kv39k9.SampleCodes.Split(";")(i)
                 If Not a = "" Then
                     CheckedListBox1.Items.Add(a)
                 End If
@@ -60,8 +60,8 @@ Public Class Downloads
         ProgressBar1.Maximum = 100
         ProgressBar1.Value = 0
 
-        If Not v8.yw92y19.kv39k9.rt64r199 = "" Then
-            Dim data As DateTime = myBLL.cu6c429.we85w435(v8.yw92y19.kv39k9.rt64r199)
+        If Not v8.yw92y19.kv39k9.DownloadDate = "" Then
+            Dim data As DateTime = myBLL.BLL_Funcoes.ConverteData(v8.yw92y19.kv39k9.DownloadDate)
             ' Setting Value outside MinDate..MaxDate throws, so an out-of-range stored date falls
             ' back to six months before today.
             If data < Me.dtpDataAte.MaxDate And data > Me.dtpDataDe.MinDate Then
@@ -91,10 +91,10 @@ Public Class Downloads
         ' Disabled while downloading so Save cannot start again; re-enabled below.
         Me.UserCmdEditarSoGrava1.Enabled = False
 
-        If v8.yw92y19.kv39k9.jf34j209 = True Then
+        If v8.yw92y19.kv39k9.ReadFromCSV = True Then
             Dim l As New List(Of String)
             Dim x As Integer = 0
-            l = tv73t298.ps58p301(v8.yw92y19.kv39k9.kk38k179, False)
+            l = tv73t298.ps58p301(v8.yw92y19.kv39k9.CodeListFile, False)
             For i As Integer = 0 To l.Count - 1
                 ' Matching walks the file lines once and relies on checked items keeping the file
                 ' order, which Load gave the list.
@@ -108,7 +108,7 @@ Public Class Downloads
             Next
 
             v8.yw92y19.hs28h11.getDataCSV(a, Me.dtpDataDe.Value, Me.dtpDataAte.Value)
-        ElseIf v8.yw92y19.kv39k9.fk19f210 = True Then
+        ElseIf v8.yw92y19.kv39k9.ReadFromTXT = True Then
             For i As Integer = 0 To CheckedListBox1.CheckedItems.Count - 1
                 a(i) = CheckedListBox1.CheckedItems.Item(i)
             Next

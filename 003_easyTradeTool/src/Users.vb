@@ -35,6 +35,14 @@ Public Class Users
     Private mEmail As String
     Private mReadFromCSV As String
     Private mReadFromTXT As String
+    Private mVolumeADPeriod As String
+    Private mRsiPeriod As String
+    Private mFastMaPeriod As String
+    Private mSlowMaPeriod As String
+    Private mMacdPeriod As String
+    Private mStochKPeriod As String
+    Private mStochDPeriod As String
+    Private mCurrentLevel As String
 
 
     Private mApplication As de12d1
@@ -345,6 +353,70 @@ Public Class Users
             mReadFromTXT = CStr(value)
         End Set
     End Property
+    Public Property VolumeADPeriod() As String
+        Get
+            Return mVolumeADPeriod
+        End Get
+        Set(ByVal value As String)
+            mVolumeADPeriod = value
+        End Set
+    End Property
+    Public Property RsiPeriod() As String
+        Get
+            Return mRsiPeriod
+        End Get
+        Set(ByVal value As String)
+            mRsiPeriod = value
+        End Set
+    End Property
+    Public Property FastMaPeriod() As String
+        Get
+            Return mFastMaPeriod
+        End Get
+        Set(ByVal value As String)
+            mFastMaPeriod = value
+        End Set
+    End Property
+    Public Property SlowMaPeriod() As String
+        Get
+            Return mSlowMaPeriod
+        End Get
+        Set(ByVal value As String)
+            mSlowMaPeriod = value
+        End Set
+    End Property
+    Public Property MacdPeriod() As String
+        Get
+            Return mMacdPeriod
+        End Get
+        Set(ByVal value As String)
+            mMacdPeriod = value
+        End Set
+    End Property
+    Public Property StochKPeriod() As String
+        Get
+            Return mStochKPeriod
+        End Get
+        Set(ByVal value As String)
+            mStochKPeriod = value
+        End Set
+    End Property
+    Public Property StochDPeriod() As String
+        Get
+            Return mStochDPeriod
+        End Get
+        Set(ByVal value As String)
+            mStochDPeriod = value
+        End Set
+    End Property
+    Public Property CurrentLevel() As String
+        Get
+            Return mCurrentLevel
+        End Get
+        Set(ByVal value As String)
+            mCurrentLevel = value
+        End Set
+    End Property
     Public Sub GetUserParameters()
         ReadConfigFile()
         If ConfigFile <> "" Then
@@ -360,7 +432,7 @@ Public Class Users
                         LastUseDate = parts(1)
                     Case "LicenceType"
                     Case "DataLimite"
-                        LimitDate = myBLL.cu6c429.we85w435(parts(1))
+                        LimitDate = myBLL.BLL_Funcoes.ConverteData(parts(1))
                     Case "Idioma"
                         Language = parts(1)
                     Case "SampleCodes"
@@ -401,7 +473,7 @@ Public Class Users
             Next
 
             If Language = "" Then
-                Language = myBLL.om52o520.pj56p527
+                Language = myBLL.RegHelper.GetSystemLanguage
             End If
 
         End If
@@ -414,7 +486,7 @@ Public Class Users
         If File.Exists(ConfigFile) Then
             Dim myStreamReader = New StreamReader(ConfigFile)
             Do While myStreamReader.EndOfStream = False
-                line = myBLL.om52o520.fl21f541(myStreamReader.ReadLine)
+                line = myBLL.RegHelper.Decrypt(myStreamReader.ReadLine)
                 If line <> "" Then lines.Add(line)
             Loop
             ConfigLines = lines
@@ -430,7 +502,7 @@ Public Class Users
         Dim myStreamWriter = New StreamWriter(mConfigFile)
         myStreamWriter.Flush()
         While h < configText.Lines.Length
-            myStreamWriter.WriteLine(myBLL.om52o520.yu90y537(configText.Lines(h)))
+            myStreamWriter.WriteLine(myBLL.RegHelper.Encrypt(configText.Lines(h)))
             h += 1
         End While
         myStreamWriter.Close()
@@ -469,19 +541,19 @@ Public Class Users
         If IsDBNull(mApplication.kv39k9.InstallDate) Then
             sInstall = ""
         Else
-            sInstall = IIf(mApplication.kv39k9.InstallDate = "" Or mApplication.kv39k9.InstallDate = "2", "", myBLL.cu6c429.we85w435(mApplication.kv39k9.InstallDate))
+            sInstall = IIf(mApplication.kv39k9.InstallDate = "" Or mApplication.kv39k9.InstallDate = "2", "", myBLL.BLL_Funcoes.ConverteData(mApplication.kv39k9.InstallDate))
         End If
         If IsDBNull(mApplication.kv39k9.LastUseDate) Then
             sLastUse = ""
         Else
-            sLastUse = IIf(mApplication.kv39k9.LastUseDate = "", "", myBLL.cu6c429.we85w435(mApplication.kv39k9.LastUseDate))
+            sLastUse = IIf(mApplication.kv39k9.LastUseDate = "", "", myBLL.BLL_Funcoes.ConverteData(mApplication.kv39k9.LastUseDate))
         End If
 
 
         If IsDBNull(mApplication.kv39k9.LimitDate) Then
             sLimit = ""
         Else
-            sLimit = IIf(mApplication.kv39k9.LimitDate = "", "", myBLL.cu6c429.we85w435(mApplication.kv39k9.LimitDate))
+            sLimit = IIf(mApplication.kv39k9.LimitDate = "", "", myBLL.BLL_Funcoes.ConverteData(mApplication.kv39k9.LimitDate))
         End If
         If IsDate(sInstall) And IsDate(sLastUse) And IsDate(sLimit) Then
             dInstall = CDate(sInstall)
@@ -491,7 +563,7 @@ Public Class Users
                 BlockLicence()
                 Return False
             Else
-                If mApplication.kv39k9.SerialNumber.Split(CChar("T"))(0) <> myBLL.om52o520.yc92y533(CStr(myBLL.om52o520.rz64r528)) Then
+                If mApplication.kv39k9.SerialNumber.Split(CChar("T"))(0) <> myBLL.RegHelper.ParseRegData(CStr(myBLL.RegHelper.GetRegData)) Then
                     BlockLicence()
                     Return False
                 End If

@@ -4,9 +4,9 @@ Namespace easyTradeTool
 ''' </summary>
 Public Class de12d1
     'Funçoes Boas
-    Private _component1 As ee14e13
-    Private _component2 As id32i142
-    Private _component3 As bx6b218
+    Private _component1 As indicator
+    Private _component2 As Users
+    Private _component3 As StockInfo
     Private _component4 As uw74u229
 
     ''' <summary>
@@ -14,29 +14,29 @@ Public Class de12d1
     ''' </summary>
     Public mw45m6 As String = Application.StartupPath & "\"
 
-    Public Property cc8c8() As ee14e13
+    Public Property cc8c8() As indicator
         Get
             Return _component1
         End Get
-        Set(ByVal value As ee14e13)
+        Set(ByVal value As indicator)
             _component1 = value
         End Set
     End Property
 
-    Public Property kv39k9() As id32i142
+    Public Property kv39k9() As Users
         Get
             Return _component2
         End Get
-        Set(ByVal value As id32i142)
+        Set(ByVal value As Users)
             _component2 = value
         End Set
     End Property
 
-    Public Property bm5b10() As bx6b218
+    Public Property bm5b10() As StockInfo
         Get
             Return _component3
         End Get
-        Set(ByVal value As bx6b218)
+        Set(ByVal value As StockInfo)
             _component3 = value
         End Set
     End Property
@@ -56,11 +56,11 @@ Public Class de12d1
     ''' </summary>
     Public Sub w84w12()
         'Construtor inicializador
-        cc8c8 = New ee14e13
+        cc8c8 = New indicator
         cc8c8.initialize(Me)
-        kv39k9 = New id32i142
+        kv39k9 = New Users
         kv39k9.initialize(Me)
-        bm5b10 = New bx6b218
+        bm5b10 = New StockInfo
         bm5b10.initialize(Me)
         hs28h11 = New uw74u229
         hs28h11.initialize(Me)

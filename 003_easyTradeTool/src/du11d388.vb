@@ -4,7 +4,7 @@ Public Class du11d388
     Private Sub du11d388_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim fullsearch As Boolean
         Dim info As New List(Of String)
-        info = sca.loadcodelist(Form1.settings.paths.cns, fullsearch)
+        info = tv73t298.ps58p301(v8.yw92y19.kv39k9.CodeListFile, fullsearch)
 
         For count = 0 To info.Count - 1
             TextBox1.AppendText(info(count) & vbCrLf)
@@ -28,7 +28,7 @@ Public Class du11d388
         If UserCmdEditarSoGrava1.GravarEnabled Then
             answer = MsgBox("Did you want to save?", MsgBoxStyle.YesNoCancel)
             If answer = DialogResult.Yes Then
-                sca.savetextfile(Me.TextBox1.Text, Form1.settings.paths.scf)
+                UserCmdEditarSoGrava1_Save()
 
                 UserCmdEditarSoGrava1.GravarEnabled = False
                 Close()
@@ -51,7 +51,7 @@ Public Class du11d388
         For count = 0 To lines.Length - 1
             listaCodigos.Add(lines(count))
         Next
-        sca.savetextfile(Form1.settings.paths.cns, listaCodigos)
+        tv73t298.gu22g300(v8.yw92y19.kv39k9.CodeListFile, listaCodigos)
         UserCmdEditarSoGrava1.GravarEnabled = False
     End Sub
 

@@ -1,13 +1,13 @@
 Namespace easyTradeTool
 Public Class frmConfiguration
 
-    Private WithEvents Config As New clsConfig
-    Private appData As New clsAppData
+    Private WithEvents Config As New Users
+    Private appData As New de12d1
 
     Private Sub frmConfiguration_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        appData = frmMain.AppData
-        txtSerial.Text = appData.Settings.SerialNumber
+        appData = v8.yw92y19
+        txtSerial.Text = appData.kv39k9.SerialNumber
 
         UserCmdEditarSoGrava1.MostraBotaoAdd = False
         UserCmdEditarSoGrava1.MostraBotaoReceive = False
@@ -18,7 +18,7 @@ Public Class frmConfiguration
 
         ' The expiry date is for display only.
         DateTimePickerLimite.Enabled = False
-        Dim dia_cifrado As String = myBLL.clsCrypto.Decrypt(appData.Settings.InitialDownloadDate)
+        Dim dia_cifrado As String = myBLL.BLL_Funcoes.ConverteData(appData.kv39k9.DownloadDate)
         If IsDate(dia_cifrado) Then
             ' Dates not after MinDate are skipped because setting Value below MinDate throws; the
             ' designer default then stays.
@@ -26,17 +26,17 @@ Public Class frmConfiguration
         Else : DateTimePicker.Value = FormatDateTime(Today, DateFormat.ShortDate)
         End If
 
-        txtURL.Text = appData.Settings.QuotesURL
-        Dim dia_cifrado_limite As String = myBLL.clsCrypto.Decrypt(appData.Settings.LicenceExpiryDate)
+        txtURL.Text = appData.kv39k9.UrlDownloadQuotes
+        Dim dia_cifrado_limite As String = myBLL.BLL_Funcoes.ConverteData(appData.kv39k9.LimitDate)
         DateTimePickerLimite.Value = dia_cifrado_limite
 
         ' With no stored ReadTXT, TXT is selected by default.
-        If String.IsNullOrEmpty(appData.Settings.ReadTXT) Then
+        If String.IsNullOrEmpty(appData.kv39k9.ReadFromTXT) Then
             RadioButton_TXT.Checked = True
             RadioButton_CSV.Checked = False
         Else
-            RadioButton_TXT.Checked = appData.Settings.ReadTXT
-            RadioButton_CSV.Checked = appData.Settings.ReadCSV
+            RadioButton_TXT.Checked = appData.kv39k9.ReadFromTXT
+            RadioButton_CSV.Checked = appData.kv39k9.ReadFromCSV
         End If
 
         ' Setting the controls above raises the change handlers, which turn Save on; resetting it
@@ -51,14 +51,14 @@ Public Class frmConfiguration
 
     Private Sub UserCmdEditarSoGrava1_Save() Handles UserCmdEditarSoGrava1.Save
 
-        appData.Settings.ReadTXT = RadioButton_TXT.Checked
-        appData.Settings.ReadCSV = RadioButton_CSV.Checked
+        appData.kv39k9.ReadFromTXT = RadioButton_TXT.Checked
+        appData.kv39k9.ReadFromCSV = RadioButton_CSV.Checked
 
         ' The start date is stored as day-month-year text.
-        appData.Settings.InitialDownloadDate = Format(DateTimePicker.Value, "dd-MM-yyyy")
-        appData.Settings.QuotesURL = txtURL.Text
+        appData.kv39k9.DownloadDate = Format(DateTimePicker.Value, "dd-MM-yyyy")
+        appData.kv39k9.UrlDownloadQuotes = txtURL.Text
 
-        appData.Settings.SaveSettings()
+        appData.kv39k9.SaveConfig()
 
         UserCmdEditarSoGrava1.GravarEnabled = False
 

@@ -11,7 +11,7 @@ Public Class im30i399
     End Sub
 
     Private Sub im30i399_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If myBLL.om52o520.pj56p527 = "Portuguese (Portugal)" Then
+        If myBLL.RegHelper.GetSystemLanguage = "Portuguese (Portugal)" Then
             Me.Text = "Registo"
             LabelTitulo.Text = "Por favor contacte o autor para obter o Serial Number."
             TextBoxDescricao.Text = "Envie por e-mail o Register Code para support@mail.example e ser-lhe- enviado o Serial Number. Este procedimento serve apenas para controle do nmero de utilizadores e tambm informa-lo de novas actualizaes. Obrigado!"
@@ -26,7 +26,7 @@ Public Class im30i399
         versao = (My.Application.Info.Version.Major & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision)
         LabelVersion.Text = "easyTradeTool " & versao
         ' Kept in a field because Confirm derives the expected hardware id from it.
-        registerCode = myBLL.om52o520.rz64r528()
+        registerCode = myBLL.RegHelper.GetRegData()
         txtRegisterCode.Text = registerCode
         txtRegisterCode.SelectAll()
     End Sub
@@ -35,15 +35,15 @@ Public Class im30i399
 
 
         Try
-            Dim hardwareId As String = myBLL.om52o520.yc92y533(registerCode)
+            Dim hardwareId As String = myBLL.RegHelper.ParseRegData(registerCode)
             Dim c As String = txtSerialNumber.Text
             Dim strArr As String() = c.Split("T"c)
             Dim serialHardwareId As String = strArr(0)
             ' The serial splits at its first "T": the part before it is the hardware id, and the
             ' text after that "T" is decoded into the expiry date. A serial with no "T" makes
             ' Substring throw, which lands in the Catch.
-            Dim serialValidationDateString As String = myBLL.om52o520.fl21f541(txtSerialNumber.Text.Substring(serialHardwareId.Length + 1))
-            Dim serialValidationDate As Date = myBLL.cu6c429.we85w435(serialValidationDateString)
+            Dim serialValidationDateString As String = myBLL.RegHelper.Decrypt(txtSerialNumber.Text.Substring(serialHardwareId.Length + 1))
+            Dim serialValidationDate As Date = myBLL.BLL_Funcoes.ConverteData(serialValidationDateString)
 
             ' A serial that expires today is still accepted.
             If serialHardwareId = hardwareId And serialValidationDate >= Today Then
@@ -52,13 +52,13 @@ Public Class im30i399
                 ' Nothing is stored unless this Shared flag is True once the confirmation dialog
                 ' closes.
                 If oe53o404 = True Then
-                    appInstance.kv39k9.u77u211()
-                    appInstance.kv39k9.cv8c185 = CStr(serialValidationDate)
-                    appInstance.kv39k9.fl20f183 = txtSerialNumber.Text
-                    appInstance.kv39k9.jf36j184 = Format(Today, "dd-MM-yyyy").ToString
-                    appInstance.kv39k9.sl68s187 = Format(Today, "dd-MM-yyyy").ToString
+                    appInstance.kv39k9.GetUserParameters()
+                    appInstance.kv39k9.LimitDate = CStr(serialValidationDate)
+                    appInstance.kv39k9.SerialNumber = txtSerialNumber.Text
+                    appInstance.kv39k9.InstallDate = Format(Today, "dd-MM-yyyy").ToString
+                    appInstance.kv39k9.LastUseDate = Format(Today, "dd-MM-yyyy").ToString
 
-                    appInstance.kv39k9.to72t214()
+                    appInstance.kv39k9.SaveConfig()
                     Me.Close()
                 End If
             Else

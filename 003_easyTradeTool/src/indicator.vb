@@ -7,7 +7,7 @@ Public Class indicator
     Public Event DataCleared()
 
 #Region "System Components"
-    Private app As MainApp
+    Private app As de12d1
 #End Region
 
 #Region "Member Variables"
@@ -93,7 +93,7 @@ Public Class indicator
 #End Region
 
 #Region "Initialize"
-    Public Sub initialize(ByVal Apl As MainApp)
+    Public Sub initialize(ByVal Apl As de12d1)
         app = Apl
     End Sub
 #End Region
@@ -452,18 +452,18 @@ Public Class indicator
         SignalLog.Clear()
 
         ' The indicator table is rebuilt from scratch, so row i always matches quote index i.
-        app.Quotes.dsQuotes.tables(AppConstants.Tables.Indicators).CLear()
+        app.hs28h11.du11d239.tables(tq72t297.oh54o267.ym91y269).CLear()
 
         Try
-            Dim lastIndex As Object = app.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count - 1
+            Dim lastIndex As Object = app.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1
             ' At least two quote rows are required. With fewer, values are reset and the events
             ' still fire with an empty indicator table.
             If lastIndex > 0 Then
                 For i As Integer = 0 To lastIndex
-                    open = Utils.ToDecimalValue(app.Quotes.GetOpen(i).ToString)
-                    high = Utils.ToDecimalValue(app.Quotes.GetHigh(i).ToString)
-                    low = Utils.ToDecimalValue(app.Quotes.GetLow(i).ToString)
-                    close = Utils.ToDecimalValue(app.Quotes.GetClose(i).ToString)
+                    open = Utils.ToDecimalValue(app.hs28h11.qp62q248(i).ToString)
+                    high = Utils.ToDecimalValue(app.hs28h11.yf90y249(i).ToString)
+                    low = Utils.ToDecimalValue(app.hs28h11.kc39k250(i).ToString)
+                    close = Utils.ToDecimalValue(app.hs28h11.ei16e251(i).ToString)
 
                     ' Each Prev value is captured before the current bar overwrites its source, so
                     ' ComputeSignals compares this bar with the previous one. On the first bar
@@ -476,27 +476,27 @@ Public Class indicator
                     PrevStochK = Utils.ToDecimalValue(StochK.ToString)
                     PrevStochD = Utils.ToDecimalValue(StochD.ToString)
 
-                    LastClose = Utils.ToDecimalValue(app.Quotes.GetClose(i).ToString)
-                    Volume = Utils.ToDecimalValue(app.Quotes.GetVolume(i).ToString)
+                    LastClose = Utils.ToDecimalValue(app.hs28h11.ei16e251(i).ToString)
+                    Volume = Utils.ToDecimalValue(app.hs28h11.tl72t252(i).ToString)
 
-                    Me.VolumeAD = Utils.ToDecimalValue(CalculateVolumeAD(open, high, low, close, app.Settings.VolumeADPeriod, Volume).ToString)
-                    Me.Rsi = Utils.ToDecimalValue(CalculateRsi(close, app.Settings.RsiPeriod).ToString)
-                    FastMa = FastSma(LastClose, app.Settings.FastMaPeriod)
-                    SlowMa = SlowSma(LastClose, app.Settings.SlowMaPeriod)
+                    Me.VolumeAD = Utils.ToDecimalValue(CalculateVolumeAD(open, high, low, close, app.kv39k9.VolumeADPeriod, Volume).ToString)
+                    Me.Rsi = Utils.ToDecimalValue(CalculateRsi(close, app.kv39k9.RsiPeriod).ToString)
+                    FastMa = FastSma(LastClose, app.kv39k9.FastMaPeriod)
+                    SlowMa = SlowSma(LastClose, app.kv39k9.SlowMaPeriod)
 
                     ' SlowSma returns 0 until SlowMaPeriod closes are queued, and the first full
                     ' window is at index SlowMaPeriod - 1. Starting here keeps warm-up zeros out
                     ' of the MACD window.
-                    If i >= app.Settings.SlowMaPeriod - 1 Then
-                        Me.Macd = Utils.ToDecimalValue(CalculateMacd(FastMa, SlowMa, app.Settings.MacdPeriod).ToString)
+                    If i >= app.kv39k9.SlowMaPeriod - 1 Then
+                        Me.Macd = Utils.ToDecimalValue(CalculateMacd(FastMa, SlowMa, app.kv39k9.MacdPeriod).ToString)
                     Else
                         Macd = 0
                     End If
 
-                    StochK = Utils.ToDecimalValue(CStr(CalculateStochastic(close, high, low, app.Settings.StochKPeriod)))
-                    StochD = Utils.ToDecimalValue(CStr(StochSma(StochK, app.Settings.StochDPeriod)))
+                    StochK = Utils.ToDecimalValue(CStr(CalculateStochastic(close, high, low, app.kv39k9.StochKPeriod)))
+                    StochD = Utils.ToDecimalValue(CStr(StochSma(StochK, app.kv39k9.StochDPeriod)))
 
-                    row = app.Quotes.dsQuotes.tables(AppConstants.Tables.Indicators).NewRow
+                    row = app.hs28h11.du11d239.tables(tq72t297.oh54o267.ym91y269).NewRow
                     row(0) = i
                     ' Values are stored as text with a comma decimal separator, whatever the
                     ' current culture.
@@ -505,7 +505,7 @@ Public Class indicator
                     row(3) = Rsi.ToString.Replace(".", ",")
                     row(7) = StochK.ToString.Replace(".", ",")
                     row(8) = StochD.ToString.Replace(".", ",")
-                    app.Quotes.dsQuotes.Tables(AppConstants.Tables.Indicators).Rows.Add(row)
+                    app.hs28h11.du11d239.Tables(tq72t297.oh54o267.ym91y269).Rows.Add(row)
 
                     ' A zero Rsi or Macd marks a warm-up bar, and no signal is scored for it. A
                     ' real reading of exactly 0 is treated the same way.
@@ -513,7 +513,7 @@ Public Class indicator
                         GreenSignal = 0
                         RedSignal = 0
                     Else
-                        ComputeSignals(i, app.Quotes.GetDate(i), CStr(open), CStr(high), CStr(low), CStr(close), signalPeriod)
+                        ComputeSignals(i, app.hs28h11.eh14e247(i), CStr(open), CStr(high), CStr(low), CStr(close), signalPeriod)
                     End If
 
                     If GreenSignal > 0 Or RedSignal > 0 Then
@@ -523,7 +523,7 @@ Public Class indicator
 
                     ' IIf evaluates both branches. Non-numeric SignalLimit or MinLevel settings
                     ' fall back to 0 here.
-                    If GreenSignal < IIf(IsNumeric(app.Settings.SignalLimit), app.Settings.SignalLimit, 0) And app.Settings.CurrentLevel >= IIf(IsNumeric(app.Settings.MinLevel), app.Settings.MinLevel, 0) Then
+                    If GreenSignal < IIf(IsNumeric(app.kv39k9.UpperYellowLimit), app.kv39k9.UpperYellowLimit, 0) And app.kv39k9.CurrentLevel >= IIf(IsNumeric(app.kv39k9.LowerYellowLimit), app.kv39k9.LowerYellowLimit, 0) Then
                         row(6) = GreenSignal.ToString.Replace(".", ",")
                     Else
                         row(6) = 0
@@ -535,7 +535,7 @@ Public Class indicator
                 row(4) = GreenSignal.ToString.Replace(".", ",")
                 row(5) = RedSignal.ToString.Replace(".", ",")
 
-                If GreenSignal < app.Settings.SignalLimit And app.Settings.CurrentLevel >= app.Settings.MinLevel Then
+                If GreenSignal < app.kv39k9.UpperYellowLimit And app.kv39k9.CurrentLevel >= app.kv39k9.LowerYellowLimit Then
                     row(6) = GreenSignal.ToString.Replace(".", ",")
                 Else
                     row(6) = 0
@@ -817,85 +817,85 @@ Public Class indicator
         ' Band bounds overlap at 70: an RSI of exactly 70 lands in the 60-70 band, because the
         ' earlier branch wins.
         If Rsi <= 30 Then
-            green = green + app.Settings.RsiWeight
+            green = green + app.kv39k9.WeightRSI
         ElseIf Rsi > 30 And Rsi <= 40 Then
-            green = green + app.Settings.RsiWeight * 0.8
-            red = red + app.Settings.RsiWeight * 0.2
+            green = green + app.kv39k9.WeightRSI * 0.8
+            red = red + app.kv39k9.WeightRSI * 0.2
         ElseIf Rsi > 40 And Rsi <= 60 Then
-            green = green + app.Settings.RsiWeight * 0.7
-            red = red + app.Settings.RsiWeight * 0.3
+            green = green + app.kv39k9.WeightRSI * 0.7
+            red = red + app.kv39k9.WeightRSI * 0.3
         ElseIf Rsi > 60 And Rsi <= 70 Then
-            green = green + app.Settings.RsiWeight * 0.3
-            red = red + app.Settings.RsiWeight * 0.7
+            green = green + app.kv39k9.WeightRSI * 0.3
+            red = red + app.kv39k9.WeightRSI * 0.7
         ElseIf Rsi >= 70 Then
-            red = red + app.Settings.RsiWeight
+            red = red + app.kv39k9.WeightRSI
         End If
 
         If PrevRsi <= Rsi Then
-            green = green + app.Settings.RsiTrendWeight
+            green = green + app.kv39k9.WeightLastRSI
         Else
-            red = red + app.Settings.RsiTrendWeight
+            red = red + app.kv39k9.WeightLastRSI
         End If
 
         If Macd >= 0 Then
-            green = green + app.Settings.MacdWeight
+            green = green + app.kv39k9.WeightMACD
         Else
-            red = red + app.Settings.MacdWeight
+            red = red + app.kv39k9.WeightMACD
         End If
 
         If PrevMacd <= Macd Then
-            green = green + app.Settings.MacdTrendWeight
+            green = green + app.kv39k9.WeightLastMACD
         Else
-            red = red + app.Settings.MacdTrendWeight
+            red = red + app.kv39k9.WeightLastMACD
         End If
 
         If VolumeAD >= 0 Then
-            green = green + app.Settings.VolumeADWeight
+            green = green + app.kv39k9.WeightVolumeAD
         Else
-            red = red + app.Settings.VolumeADWeight
+            red = red + app.kv39k9.WeightVolumeAD
         End If
 
         If PrevVolumeAD <= VolumeAD Then
-            green = green + app.Settings.VolumeADTrendWeight
+            green = green + app.kv39k9.WeightLastVolumeAD
         Else
-            red = red + app.Settings.VolumeADTrendWeight
+            red = red + app.kv39k9.WeightLastVolumeAD
         End If
 
         If StochD >= 80 Then
-            green = green + app.Settings.StochWeight
+            green = green + app.kv39k9.WeightFastSTO
         ElseIf StochD <= 20 Then
-            red = red + app.Settings.StochWeight
+            red = red + app.kv39k9.WeightFastSTO
         ElseIf StochD > PrevStochD Then
-            green = green + app.Settings.StochWeight
+            green = green + app.kv39k9.WeightFastSTO
         ElseIf StochD < PrevStochD Then
-            red = red + app.Settings.StochWeight
+            red = red + app.kv39k9.WeightFastSTO
         Else
-            red = red + app.Settings.StochWeight / 2
-            green = green + app.Settings.StochWeight / 2
+            red = red + app.kv39k9.WeightFastSTO / 2
+            green = green + app.kv39k9.WeightFastSTO / 2
         End If
 
         ' A fall to 80 or below from 80 or above scores red, and a rise to 20 or above from 20 or
         ' below scores green. Otherwise the direction splits the weight three quarters to one
         ' quarter.
         If StochD <= 80 And PrevStochD >= 80 Then
-            red = red + app.Settings.StochCrossWeight
+            red = red + app.kv39k9.WeightLastFastSTO
         ElseIf StochD >= 20 And PrevStochD <= 20 Then
-            green = green + app.Settings.StochCrossWeight
+            green = green + app.kv39k9.WeightLastFastSTO
         ElseIf StochD <= PrevStochD Then
-            red = red + app.Settings.StochCrossWeight / 4 * 3
-            green = green + app.Settings.StochCrossWeight / 4
+            red = red + app.kv39k9.WeightLastFastSTO / 4 * 3
+            green = green + app.kv39k9.WeightLastFastSTO / 4
         ElseIf StochD >= PrevStochD Then
-            green = green + app.Settings.StochCrossWeight / 4 * 3
-            red = red + app.Settings.StochCrossWeight / 4
+            green = green + app.kv39k9.WeightLastFastSTO / 4 * 3
+            red = red + app.kv39k9.WeightLastFastSTO / 4
         Else
-            green = green + app.Settings.StochCrossWeight / 2
-            red = red + app.Settings.StochCrossWeight / 2
+            green = green + app.kv39k9.WeightLastFastSTO / 2
+            red = red + app.kv39k9.WeightLastFastSTO / 2
         End If
 
         If PrevClose <= LastClose Then
-            green = green + app.Settings.PriceTrendWeight
+            green = green + app.kv39k9.WeightLastPrice
         Else
-            red = red + app.Settings.PriceTrendWeight
+            red = red + app.kv39k9.WeightLastPrice
         End If
 
         ' signalPeriod arrives as text and converts implicitly to Integer. Non-numeric text

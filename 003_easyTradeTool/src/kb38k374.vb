@@ -4,11 +4,11 @@ Public Class kb38k374
 #Region "Form One time Behavior"
     Private Sub kb38k374_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '    load Basic Data
-        Me.TextBox_Open.Text = v8.yw92y19.bm5b10.vm81v225
-        Me.TextBox_High.Text = v8.yw92y19.bm5b10.ug77u226
-        Me.TextBox_Low.Text = v8.yw92y19.bm5b10.yc93y227
-        Me.TextBox_Close.Text = v8.yw92y19.bm5b10.cj8c228
-        Me.TextBox_Volume.Text = v8.yw92y19.bm5b10.id29i94
+        Me.TextBox_Open.Text = v8.yw92y19.bm5b10.Open
+        Me.TextBox_High.Text = v8.yw92y19.bm5b10.High
+        Me.TextBox_Low.Text = v8.yw92y19.bm5b10.Low
+        Me.TextBox_Close.Text = v8.yw92y19.bm5b10.Close
+        Me.TextBox_Volume.Text = v8.yw92y19.bm5b10.Volume
 
         '   disable buttons
         Me.UserCmdEditarSoGrava1.MostraBotaoAdd = False
@@ -44,11 +44,11 @@ Public Class kb38k374
     ''' Also called from the close prompt before the form closes.
     ''' </summary>
     Private Sub Save() Handles UserCmdEditarSoGrava1.Save
-        v8.yw92y19.bm5b10.vm81v225 = Me.TextBox_Open.Text
-        v8.yw92y19.bm5b10.ug77u226 = Me.TextBox_High.Text
-        v8.yw92y19.bm5b10.yc93y227 = Me.TextBox_Low.Text
-        v8.yw92y19.bm5b10.cj8c228 = Me.TextBox_Close.Text
-        v8.yw92y19.bm5b10.id29i94 = Me.TextBox_Volume.Text
+        v8.yw92y19.bm5b10.Open = Me.TextBox_Open.Text
+        v8.yw92y19.bm5b10.High = Me.TextBox_High.Text
+        v8.yw92y19.bm5b10.Low = Me.TextBox_Low.Text
+        v8.yw92y19.bm5b10.Close = Me.TextBox_Close.Text
+        v8.yw92y19.bm5b10.Volume = Me.TextBox_Volume.Text
 
         '   disable buttons
         Me.UserCmdEditarSoGrava1.GravarEnabled = False

@@ -26,11 +26,11 @@ Public Class ni48n316
             appData = v8.yw92y19
             ' Handlers are attached before wx85w331, because selecting the first data file there
             ' loads and calculates data and raises these events.
-            AddHandler appData.cc8c8.v9714, AddressOf ShowLastValues
-            AddHandler appData.cc8c8.ur75u15, AddressOf ShowSignalLight
-            AddHandler appData.cc8c8.ar1a16, AddressOf ShowProjections
-            AddHandler appData.cc8c8.ob54o17, AddressOf ShowRetracements
-            AddHandler appData.cc8c8.dn14d18, AddressOf ShowRange
+            AddHandler appData.cc8c8.CalculationDone, AddressOf ShowLastValues
+            AddHandler appData.cc8c8.SignalsCalculated, AddressOf ShowSignalLight
+            AddHandler appData.cc8c8.ExtensionsCalculated, AddressOf ShowProjections
+            AddHandler appData.cc8c8.RetracementsCalculated, AddressOf ShowRetracements
+            AddHandler appData.cc8c8.DataCleared, AddressOf ShowRange
             gc23g318 = False
             cboFibo.SelectedIndex = 0
             chkMMS1.Enabled = False
@@ -40,20 +40,20 @@ Public Class ni48n316
             ' outside that range would make the assignment throw and end the load in the catch.
             TrackBarSinal.Value = cu8c119.Text
             wx85w331()
-            If appData.kv39k9.jf34j209 = True Then
+            If appData.kv39k9.ReadFromCSV = True Then
                 RadioButton_GetCurrentQuotes.Enabled = False
-            ElseIf appData.kv39k9.fk19f210 = True Then
+            ElseIf appData.kv39k9.ReadFromTXT = True Then
                 RadioButton_GetCurrentQuotes.Enabled = True
             End If
             If appData.hs28h11.du11d239.tables.count > 0 Then
                 ' Data is treated as missing when the table has no rows or when neither gi22g188
                 ' nor em17e189 is set.
-                If Not appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Or (appData.kv39k9.gi22g188 Is Nothing And appData.kv39k9.em17e189 Is Nothing) Then
-                    If appData.kv39k9.jf34j209 = "True" Then
+                If Not appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Or (appData.kv39k9.WeightRSI Is Nothing And appData.kv39k9.WeightMACD Is Nothing) Then
+                    If appData.kv39k9.ReadFromCSV = "True" Then
                         If Not System.IO.File.Exists("Dados\" & cboDataFile.SelectedText & ".csv") Then
                             MsgBox("Data file missing (.CSV)", MsgBoxStyle.Information)
                         End If
-                    ElseIf appData.kv39k9.fk19f210 = "True" Then
+                    ElseIf appData.kv39k9.ReadFromTXT = "True" Then
                         If Not System.IO.File.Exists("Dados\" & cboDataFile.SelectedText & ".txt") Then
                             MsgBox("Data file missing (.TXT) - You must get Data from the server", MsgBoxStyle.Information)
                         End If
@@ -76,12 +76,12 @@ Public Class ni48n316
         GroupBox6.Visible = False
         GroupBox7.Visible = False
         PictureBox1.Image = My.Resources.SemaforoApagado
-        appData.cc8c8.jv34j125()
+        appData.cc8c8.ResetValues()
     End Sub
 
     Private Sub cboDataFile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDataFile.SelectedIndexChanged
         ew16e344(True, True, True)
-        If appData.kv39k9.jf34j209 = "True" Then
+        If appData.kv39k9.ReadFromCSV = "True" Then
             appData.hs28h11.lg44l238 = "Dados\" & cboDataFile.SelectedItem & ".CSV"
             appData.hs28h11.fillDataSetFromCSV()
         Else
@@ -94,14 +94,14 @@ Public Class ni48n316
                 MsgBox("Current quotes not updated")
             End If
         End If
-        appData.bm5b10.se70s219()
+        appData.bm5b10.LoadLastQuote()
         If RadioButton_CustomDayForecast.Checked Then
-            appData.hs28h11.gf23g260(appData.bm5b10.vm81v225, appData.bm5b10.ug77u226, appData.bm5b10.yc93y227, appData.bm5b10.cj8c228, appData.bm5b10.id29i94)
+            appData.hs28h11.gf23g260(appData.bm5b10.Open, appData.bm5b10.High, appData.bm5b10.Low, appData.bm5b10.Close, appData.bm5b10.Volume)
         End If
 
-        If IsNumeric(appData.kv39k9.gi22g188) And IsNumeric(appData.kv39k9.em17e189) And IsNumeric(appData.kv39k9.jv36j191) And IsNumeric(appData.kv39k9.nb51n196) Then
+        If IsNumeric(appData.kv39k9.WeightRSI) And IsNumeric(appData.kv39k9.WeightMACD) And IsNumeric(appData.kv39k9.WeightFastSTO) And IsNumeric(appData.kv39k9.WeightLastPrice) Then
             wb83w343()
-            appData.cc8c8.vd81v113(txtTrackBarStart.Text, txtTrackBarStop.Text)
+            appData.cc8c8.CalculateRetracements(txtTrackBarStart.Text, txtTrackBarStop.Text)
             SaveIndicatorParameters()
             ShowChart()
 
@@ -129,7 +129,7 @@ Public Class ni48n316
                 MsgBox("Insuficient rows. Some indicators may not be calculated.", MsgBoxStyle.Information, "Calculation of Indicators")
             End If
             ' An empty signal box is passed as "0".
-            appData.cc8c8.fe19f118(IIf(cu8c119.Text = "", "0", cu8c119.Text))
+            appData.cc8c8.Calculate(IIf(cu8c119.Text = "", "0", cu8c119.Text))
             kf40k361()
             oa51o358()
         Else
@@ -256,7 +256,7 @@ Public Class ni48n316
     Public Sub wx85w331(Optional ByVal fileName As String = "")
         Try
             Dim lstFiles As New List(Of String)
-            If appData.kv39k9.jf34j209 = True Then
+            If appData.kv39k9.ReadFromCSV = True Then
                 lstFiles = vv78v565("csv")
 
                 For i As Integer = 0 To lstFiles.Count - 1
@@ -325,12 +325,12 @@ Public Class ni48n316
     '-----------------------------------------------------------------------------------------------------------------------
 
     Private Sub ShowLastValues()
-        txtPrice.Text = appData.cc8c8.mc46m82.ToString().Replace(".", ",")
+        txtPrice.Text = appData.cc8c8.LastClose.ToString().Replace(".", ",")
         Dim _percentagemValor As Decimal = 0
-        If appData.cc8c8.mc46m82 > 0 Then
+        If appData.cc8c8.LastClose > 0 Then
             ' Percent change against gf23g83, rounded to 2 places: 10.5 against 10 gives 5. When
             ' mc46m82 is 0 or less, 0% is shown.
-            _percentagemValor = Math.Round(((si69s303(CStr(appData.cc8c8.mc46m82)) - si69s303(appData.cc8c8.gf23g83)) / si69s303(appData.cc8c8.gf23g83)) * 100, 2)
+            _percentagemValor = Math.Round(((si69s303(CStr(appData.cc8c8.LastClose)) - si69s303(appData.cc8c8.PrevClose)) / si69s303(appData.cc8c8.PrevClose)) * 100, 2)
         End If
         txtPercPrice.Text = _percentagemValor.ToString() & "%"
         If _percentagemValor > 0 Then
@@ -344,47 +344,47 @@ Public Class ni48n316
             txtPrice.ForeColor = Color.Black
         End If
 
-        If appData.cc8c8.mc46m82 > appData.cc8c8.gf23g83 Then
+        If appData.cc8c8.LastClose > appData.cc8c8.PrevClose Then
             ca10c333(PictureBox_SetaPrice, "Green")
-        ElseIf appData.cc8c8.mc46m82 < appData.cc8c8.gf23g83 Then
+        ElseIf appData.cc8c8.LastClose < appData.cc8c8.PrevClose Then
             ca10c333(PictureBox_SetaPrice, "Red")
         Else
             ca10c333(PictureBox_SetaPrice, "Black")
         End If
 
-        txtValueRSI.Text = appData.cc8c8.kc40k84.ToString().Replace(".", ",")
+        txtValueRSI.Text = appData.cc8c8.Rsi.ToString().Replace(".", ",")
         ' 70 and above is red and 30 and below is green; the colour is read back from the
         ' formatted text.
         txtValueRSI.ForeColor = sr68s332(si69s303(txtValueRSI.Text), 70, 30, 1)
-        If appData.cc8c8.kc40k84 > appData.cc8c8.xk88x85 Then
+        If appData.cc8c8.Rsi > appData.cc8c8.PrevRsi Then
             ca10c333(PictureBox_SetaRSI, "Green")
-        ElseIf appData.cc8c8.kc40k84 < appData.cc8c8.xk88x85 Then
+        ElseIf appData.cc8c8.Rsi < appData.cc8c8.PrevRsi Then
             ca10c333(PictureBox_SetaRSI, "Red")
         Else
             ca10c333(PictureBox_SetaRSI, "Black")
         End If
 
-        txtValueMACD.Text = appData.cc8c8.hu25h88.ToString().Replace(".", ",")
+        txtValueMACD.Text = appData.cc8c8.Macd.ToString().Replace(".", ",")
         txtValueMACD.ForeColor = sr68s332(si69s303(txtValueMACD.Text), 0, 0, 2)
-        If appData.cc8c8.hu25h88 > appData.cc8c8.oi52o89 Then
+        If appData.cc8c8.Macd > appData.cc8c8.PrevMacd Then
             ca10c333(PictureBox_SetaMACD, "Green")
-        ElseIf appData.cc8c8.hu25h88 < appData.cc8c8.oi52o89 Then
+        ElseIf appData.cc8c8.Macd < appData.cc8c8.PrevMacd Then
             ca10c333(PictureBox_SetaMACD, "Red")
         Else
             ca10c333(PictureBox_SetaMACD, "Black")
         End If
 
         ' A zero id29i94 shows 0 instead of dividing by it.
-        If appData.cc8c8.id29i94 = 0 Then
+        If appData.cc8c8.Volume = 0 Then
             txtValueVolumeAD.Text = 0
         Else
             ' Shows the ratio ek16e86 / id29i94 rounded to 2 places: 150 over 100 gives 1,5.
-            txtValueVolumeAD.Text = Math.Round(si69s303(appData.cc8c8.ek16e86) / si69s303(appData.cc8c8.id29i94), 2).ToString().Replace(".", ",")
+            txtValueVolumeAD.Text = Math.Round(si69s303(appData.cc8c8.VolumeAD) / si69s303(appData.cc8c8.Volume), 2).ToString().Replace(".", ",")
         End If
         txtValueVolumeAD.ForeColor = sr68s332(si69s303(txtValueVolumeAD.Text), 0, 0, 2)
-        If appData.cc8c8.ek16e86 > appData.cc8c8.tr73t87 Then
+        If appData.cc8c8.VolumeAD > appData.cc8c8.PrevVolumeAD Then
             ca10c333(PictureBox_SetaVolAD, "Green")
-        ElseIf appData.cc8c8.ek16e86 < appData.cc8c8.tr73t87 Then
+        ElseIf appData.cc8c8.VolumeAD < appData.cc8c8.PrevVolumeAD Then
             ca10c333(PictureBox_SetaVolAD, "Red")
         Else
             ca10c333(PictureBox_SetaVolAD, "Black")
@@ -392,11 +392,11 @@ Public Class ni48n316
 
         ' Shows the average of the two values: 60 and 70 give 65. The arrow below compares this
         ' average with the average of pm58p93 and xg86x92.
-        txtValueFastSTO.Text = Math.Round((si69s303(appData.cc8c8.qx60q91) + si69s303(appData.cc8c8.k9790)) / 2, 2).ToString().Replace(".", ",")
+        txtValueFastSTO.Text = Math.Round((si69s303(appData.cc8c8.StochD) + si69s303(appData.cc8c8.StochK)) / 2, 2).ToString().Replace(".", ",")
         txtValueFastSTO.ForeColor = sr68s332(si69s303(txtValueFastSTO.Text), 20, 80, 3)
-        If ((si69s303(appData.cc8c8.qx60q91) + si69s303(appData.cc8c8.k9790)) / 2) > ((si69s303(appData.cc8c8.pm58p93) + si69s303(appData.cc8c8.xg86x92)) / 2) Then
+        If ((si69s303(appData.cc8c8.StochD) + si69s303(appData.cc8c8.StochK)) / 2) > ((si69s303(appData.cc8c8.PrevStochD) + si69s303(appData.cc8c8.PrevStochK)) / 2) Then
             ca10c333(PictureBox_SetaSTO, "Green")
-        ElseIf ((si69s303(appData.cc8c8.qx60q91) + si69s303(appData.cc8c8.k9790)) / 2) < ((si69s303(appData.cc8c8.pm58p93) + si69s303(appData.cc8c8.xg86x92)) / 2) Then
+        ElseIf ((si69s303(appData.cc8c8.StochD) + si69s303(appData.cc8c8.StochK)) / 2) < ((si69s303(appData.cc8c8.PrevStochD) + si69s303(appData.cc8c8.PrevStochK)) / 2) Then
             ca10c333(PictureBox_SetaSTO, "Red")
         Else
             ca10c333(PictureBox_SetaSTO, "Black")
@@ -406,31 +406,31 @@ Public Class ni48n316
     Private Sub ShowSignalLight()
         ' Above pv58p198 is green. From ti70t197 to pv58p198, both ends included, is yellow. Below
         ' ti70t197 is red.
-        If appData.cc8c8.fb20f96 > appData.kv39k9.pv58p198 Then
+        If appData.cc8c8.GreenSignal > appData.kv39k9.UpperYellowLimit Then
             PictureBox1.Image = My.Resources.SemaforoVerde
-        ElseIf appData.cc8c8.fb20f96 <= appData.kv39k9.pv58p198 And appData.cc8c8.fb20f96 >= appData.kv39k9.ti70t197 Then
+        ElseIf appData.cc8c8.GreenSignal <= appData.kv39k9.UpperYellowLimit And appData.cc8c8.GreenSignal >= appData.kv39k9.LowerYellowLimit Then
             PictureBox1.Image = My.Resources.SemaforoAmarelo
-        ElseIf appData.cc8c8.fb20f96 < appData.kv39k9.ti70t197 Then
+        ElseIf appData.cc8c8.GreenSignal < appData.kv39k9.LowerYellowLimit Then
             PictureBox1.Image = My.Resources.SemaforoVermelho
         End If
     End Sub
 
     Private Sub ShowProjections()
-        txtProj382.Text = si69s303(appData.cc8c8.lj41l98.ToString()).ToString().Replace(".", ",")
-        txtProj50.Text = si69s303(appData.cc8c8.gl22g99.ToString()).ToString().Replace(".", ",")
-        txtProj618.Text = si69s303(appData.cc8c8.pw57p100.ToString()).ToString().Replace(".", ",")
+        txtProj382.Text = si69s303(appData.cc8c8.Extension1618.ToString()).ToString().Replace(".", ",")
+        txtProj50.Text = si69s303(appData.cc8c8.Extension100.ToString()).ToString().Replace(".", ",")
+        txtProj618.Text = si69s303(appData.cc8c8.Extension618.ToString()).ToString().Replace(".", ",")
     End Sub
 
     Private Sub ShowRetracements()
         ' gc23g318 is set only by the Fibonacci retracement command. It is cleared on load and on
         ' chart refresh, so otherwise the boxes are emptied.
         If gc23g318 Then
-            txt382.Text = si69s303(appData.cc8c8.ei17e101.ToString()).ToString().Replace(".", ",")
-            txt50.Text = si69s303(appData.cc8c8.li42l102.ToString()).ToString().Replace(".", ",")
-            txt618.Text = si69s303(appData.cc8c8.mr44m103.ToString()).ToString().Replace(".", ",")
-            txtStop.Text = si69s303(appData.cc8c8.ji35j106.ToString()).ToString().Replace(".", ",")
-            txtStart.Text = si69s303(appData.cc8c8.pq58p105.ToString()).ToString().Replace(".", ",")
-            txtRange.Text = si69s303(appData.cc8c8.vq79v104.ToString()).ToString().Replace(".", ",")
+            txt382.Text = si69s303(appData.cc8c8.Retracement382.ToString()).ToString().Replace(".", ",")
+            txt50.Text = si69s303(appData.cc8c8.Retracement50.ToString()).ToString().Replace(".", ",")
+            txt618.Text = si69s303(appData.cc8c8.Retracement618.ToString()).ToString().Replace(".", ",")
+            txtStop.Text = si69s303(appData.cc8c8.FiboStop.ToString()).ToString().Replace(".", ",")
+            txtStart.Text = si69s303(appData.cc8c8.FiboStart.ToString()).ToString().Replace(".", ",")
+            txtRange.Text = si69s303(appData.cc8c8.FiboRange.ToString()).ToString().Replace(".", ",")
         Else
             txt382.Text = ""
             txt50.Text = ""
@@ -448,9 +448,9 @@ Public Class ni48n316
         Label18.Text = "Day Max: " & FormatDateTime(appData.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(CInt(appData.hs28h11.tg73t240))(1), DateFormat.ShortDate).ToString()
 
         txtTrackBarStop.Text = appData.hs28h11.yf90y249(appData.hs28h11.tg73t240).ToString()
-        txtStart.Text = si69s303(appData.cc8c8.uv75u107.ToString()).ToString().Replace(".", ",")
-        txtStop.Text = si69s303(appData.cc8c8.ff20f108.ToString()).ToString().Replace(".", ",")
-        txtRange.Text = si69s303(appData.cc8c8.vq79v104.ToString()).ToString().Replace(".", ",")
+        txtStart.Text = si69s303(appData.cc8c8.ExtraLevel1.ToString()).ToString().Replace(".", ",")
+        txtStop.Text = si69s303(appData.cc8c8.ExtraLevel2.ToString()).ToString().Replace(".", ",")
+        txtRange.Text = si69s303(appData.cc8c8.FiboRange.ToString()).ToString().Replace(".", ",")
     End Sub
 
     Public Sub wb83w343()
@@ -496,17 +496,17 @@ Public Class ni48n316
         End If
     End Sub
     ''' <summary>
-    ''' Copies the indicator text boxes into kv39k9. op53o208 takes the current fb20f96.
+    ''' Copies the indicator text boxes into kv39k9. CurrentLevel takes the current fb20f96.
     ''' </summary>
     Private Sub SaveIndicatorParameters()
-        appData.kv39k9.xj87x201 = txtVolume.Text
-        appData.kv39k9.zn96z202 = txtRSI.Text
-        appData.kv39k9.hc25h203 = txtMMS1.Text
-        appData.kv39k9.lr42l204 = txtMMS2.Text
-        appData.kv39k9.wl84w205 = txtMACD.Text
-        appData.kv39k9.au2a206 = txtSTO1.Text
-        appData.kv39k9.zc96z207 = txtSTO2.Text
-        appData.kv39k9.op53o208 = appData.cc8c8.fb20f96
+        appData.kv39k9.VolumeADPeriod = txtVolume.Text
+        appData.kv39k9.RsiPeriod = txtRSI.Text
+        appData.kv39k9.FastMaPeriod = txtMMS1.Text
+        appData.kv39k9.SlowMaPeriod = txtMMS2.Text
+        appData.kv39k9.MacdPeriod = txtMACD.Text
+        appData.kv39k9.StochKPeriod = txtSTO1.Text
+        appData.kv39k9.StochDPeriod = txtSTO2.Text
+        appData.kv39k9.CurrentLevel = appData.cc8c8.GreenSignal
     End Sub
     Public Sub kf40k361()
         Try
@@ -590,8 +590,8 @@ Public Class ni48n316
             _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("paramVolumeAD", RadioButton_VolumeAD.Checked))
             _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("paramSinal", RadioButton_Signal.Checked))
             _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("paramSTO", RadioButton_Stochastic.Checked))
-            _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("paramAmareloInf", appData.kv39k9.ti70t197.ToString()))
-            _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("paramAmareloSup", appData.kv39k9.pv58p198.ToString()))
+            _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("paramAmareloInf", appData.kv39k9.LowerYellowLimit.ToString()))
+            _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("paramAmareloSup", appData.kv39k9.UpperYellowLimit.ToString()))
             ' Parameters are set before the refresh so the render uses them.
             wv84w359.LocalReport.SetParameters(_params)
             wv84w359.RefreshReport()
@@ -607,7 +607,7 @@ Public Class ni48n316
     Private Sub UsrCmdEditarChart1_ChartRefresh() Handles UsrCmdEditarChart1.ChartRefresh
         ew16e344(True, True, True)
         SaveIndicatorParameters()
-        If appData.kv39k9.jf34j209 = "True" Then
+        If appData.kv39k9.ReadFromCSV = "True" Then
             appData.hs28h11.lg44l238 = "Dados\" & cboDataFile.SelectedItem & ".CSV"
             If Not appData.hs28h11.fillDataSetFromCSV() Then
             End If
@@ -626,7 +626,7 @@ Public Class ni48n316
                 Me.Cursor = Cursors.Default
             End If
             If RadioButton_CustomDayForecast.Checked Then
-                appData.hs28h11.gf23g260(appData.bm5b10.vm81v225, appData.bm5b10.ug77u226, appData.bm5b10.yc93y227, appData.bm5b10.cj8c228, appData.bm5b10.id29i94)
+                appData.hs28h11.gf23g260(appData.bm5b10.Open, appData.bm5b10.High, appData.bm5b10.Low, appData.bm5b10.Close, appData.bm5b10.Volume)
             End If
         End If
         wb83w343()
@@ -643,7 +643,7 @@ Public Class ni48n316
                 ew16e344(True, True, True)
 
                 wb83w343()
-                appData.cc8c8.vd81v113(si69s303(txtTrackBarStart.Text).ToString(), si69s303(txtTrackBarStop.Text).ToString())
+                appData.cc8c8.CalculateRetracements(si69s303(txtTrackBarStart.Text).ToString(), si69s303(txtTrackBarStop.Text).ToString())
                 ShowChart()
             End If
         Else
@@ -656,7 +656,7 @@ Public Class ni48n316
             ew16e344(True, True, True)
             gc23g318 = True
             wb83w343()
-            appData.cc8c8.vd81v113(txtTrackBarStart.Text, txtTrackBarStop.Text)
+            appData.cc8c8.CalculateRetracements(txtTrackBarStart.Text, txtTrackBarStop.Text)
             ShowChart()
         End If
     End Sub
@@ -666,7 +666,7 @@ Public Class ni48n316
             ' Retracements are kept and only projections and track bars are cleared. The combo
             ' index 0, 1 or 2 selects 38,2%, 50% or 61,8%.
             ew16e344(False, True, True)
-            appData.cc8c8.uk77u114(cboFibo.SelectedIndex)
+            appData.cc8c8.CalculateExtensions(cboFibo.SelectedIndex)
             wb83w343()
         End If
     End Sub

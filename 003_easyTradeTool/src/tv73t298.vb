@@ -4,14 +4,14 @@ Public Module tv73t298
 
     Public Function js35j299(strTitulo As String) As String
 
-        For i As Integer = 0 To My.Forms.v8.yw92y19.kv39k9.m46m181.Count - 1
+        For i As Integer = 0 To My.Forms.v8.yw92y19.kv39k9.CodeList.Count - 1
 
-            Dim strLinha As String = My.Forms.v8.yw92y19.kv39k9.m46m181(i)
+            Dim strLinha As String = My.Forms.v8.yw92y19.kv39k9.CodeList(i)
 
             ' The first line whose field before ";" equals the title wins. If none matches,
             ' Nothing is returned.
             If strLinha.Split(";")(0) = strTitulo Then
-                Return My.Forms.v8.yw92y19.kv39k9.m46m181(i).Split(";")(1)
+                Return My.Forms.v8.yw92y19.kv39k9.CodeList(i).Split(";")(1)
             End If
 
         Next

@@ -357,9 +357,9 @@ Public Class uw74u229 'Dados
     Public Function uu76u258(ByVal Codigo As String) As Boolean
         Dim ws As New easyTradeTool.net.sytes.pribenix.Service(), s As String
         Try
-            s = ws.getCurrenteQuotes(mApp.kv39k9.fl20f183, myBLL.om52o520.fl21f541(myBLL.om52o520.yu90y537(My.User.Name)), Codigo)
+            s = ws.getCurrenteQuotes(mApp.kv39k9.SerialNumber, myBLL.RegHelper.Decrypt(myBLL.RegHelper.Encrypt(My.User.Name)), Codigo)
             If s <> "" Then
-                If CDate(myBLL.cu6c429.we85w435(s.Split(";")(1))).ToString.Substring(0, 10) = Today Then
+                If CDate(myBLL.BLL_Funcoes.ConverteData(s.Split(";")(1))).ToString.Substring(0, 10) = Today Then
                     Return mApp.hs28h11.qi61q259TXT(s)
                 End If
             End If
@@ -380,7 +380,7 @@ Public Class uw74u229 'Dados
         If du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Then
             split = quote.Split(";")
             Try
-                If CDate(myBLL.cu6c429.we85w435(split(1))) > CDate(mApp.hs28h11.eh14e247(du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count - 1)) Then
+                If CDate(myBLL.BLL_Funcoes.ConverteData(split(1))) > CDate(mApp.hs28h11.eh14e247(du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count - 1)) Then
                     row = du11d239.Tables(tq72t297.oh54o267.tc71t268).NewRow()
                     row.item(0) = xz87x246()
                     ' The row is stamped with today's date, not the quote's date. Volume is
@@ -435,7 +435,7 @@ Public Class uw74u229 'Dados
         Try
             ' values(0) is a comma-separated weight list and values(1) is a ";"-separated symbol
             ' list. Both empty shows a message, but processing continues.
-            values = ws.getData_v122(mApp.kv39k9.fl20f183, myBLL.om52o520.fl21f541(myBLL.om52o520.yu90y537(My.User.Name)))
+            values = ws.getData_v122(mApp.kv39k9.SerialNumber, myBLL.RegHelper.Decrypt(myBLL.RegHelper.Encrypt(My.User.Name)))
             yu90y244 = values(0)
             bb6b245 = values(1)
             If values(0) = "" And values(1) = "" Then
@@ -449,8 +449,8 @@ Public Class uw74u229 'Dados
             If Not yu90y244 = "" Then
                 actualizaPesos(yu90y244)
             End If
-            mApp.kv39k9.ze95z200 = CStr(bb6b245)
-            mApp.kv39k9.to72t214()
+            mApp.kv39k9.SampleCodes = CStr(bb6b245)
+            mApp.kv39k9.SaveConfig()
             Return True
         Catch ex As Exception
             MsgBox("Service Temporarily Unavailable. Please try later.")
@@ -464,38 +464,38 @@ Public Class uw74u229 'Dados
     ''' </summary>
     Private Sub actualizaPesos(ByVal pesos As String)
         Dim weights() As String = pesos.Split(",")
-        If mApp.kv39k9.gi22g188 <> weights(0) Then
-            mApp.kv39k9.gi22g188 = weights(0)
+        If mApp.kv39k9.WeightRSI <> weights(0) Then
+            mApp.kv39k9.WeightRSI = weights(0)
         End If
-        If mApp.kv39k9.em17e189 <> weights(1) Then
-            mApp.kv39k9.em17e189 = weights(1)
+        If mApp.kv39k9.WeightMACD <> weights(1) Then
+            mApp.kv39k9.WeightMACD = weights(1)
         End If
-        If mApp.kv39k9.hn28h190 <> weights(2) Then
-            mApp.kv39k9.hn28h190 = weights(2)
+        If mApp.kv39k9.WeightVolumeAD <> weights(2) Then
+            mApp.kv39k9.WeightVolumeAD = weights(2)
         End If
-        If mApp.kv39k9.jv36j191 <> weights(3) Then
-            mApp.kv39k9.jv36j191 = weights(3)
+        If mApp.kv39k9.WeightFastSTO <> weights(3) Then
+            mApp.kv39k9.WeightFastSTO = weights(3)
         End If
-        If mApp.kv39k9.tg71t192 <> weights(4) Then
-            mApp.kv39k9.tg71t192 = weights(4)
+        If mApp.kv39k9.WeightLastRSI <> weights(4) Then
+            mApp.kv39k9.WeightLastRSI = weights(4)
         End If
-        If mApp.kv39k9.hi27h193 <> weights(5) Then
-            mApp.kv39k9.hi27h193 = weights(5)
+        If mApp.kv39k9.WeightLastMACD <> weights(5) Then
+            mApp.kv39k9.WeightLastMACD = weights(5)
         End If
-        If mApp.kv39k9.dx11d194 <> weights(6) Then
-            mApp.kv39k9.dx11d194 = weights(6)
+        If mApp.kv39k9.WeightLastVolumeAD <> weights(6) Then
+            mApp.kv39k9.WeightLastVolumeAD = weights(6)
         End If
-        If mApp.kv39k9.iu32i195 <> weights(7) Then
-            mApp.kv39k9.iu32i195 = weights(7)
+        If mApp.kv39k9.WeightLastFastSTO <> weights(7) Then
+            mApp.kv39k9.WeightLastFastSTO = weights(7)
         End If
-        If mApp.kv39k9.nb51n196 <> weights(8) Then
-            mApp.kv39k9.nb51n196 = weights(8)
+        If mApp.kv39k9.WeightLastPrice <> weights(8) Then
+            mApp.kv39k9.WeightLastPrice = weights(8)
         End If
-        If mApp.kv39k9.ti70t197 <> weights(9) Then
-            mApp.kv39k9.ti70t197 = weights(9)
+        If mApp.kv39k9.LowerYellowLimit <> weights(9) Then
+            mApp.kv39k9.LowerYellowLimit = weights(9)
         End If
-        If mApp.kv39k9.pv58p198 <> weights(10) Then
-            mApp.kv39k9.pv58p198 = weights(10)
+        If mApp.kv39k9.UpperYellowLimit <> weights(10) Then
+            mApp.kv39k9.UpperYellowLimit = weights(10)
         End If
     End Sub
 
@@ -534,7 +534,7 @@ Public Class uw74u229 'Dados
 
                     symbol = lista(b)
                     Dim ws As New easyTradeTool.net.sytes.pribenix.Service()
-                    Dim s() As String = ws.getQuotes(mApp.kv39k9.fl20f183, myBLL.om52o520.fl21f541(myBLL.om52o520.yu90y537(My.User.Name)), symbol, CStr(DataDe), CStr(DataAte))
+                    Dim s() As String = ws.getQuotes(mApp.kv39k9.SerialNumber, myBLL.RegHelper.Decrypt(myBLL.RegHelper.Encrypt(My.User.Name)), symbol, CStr(DataDe), CStr(DataAte))
                     Dim s1 As New List(Of String)
                     If Not s Is Nothing Then
                         For i As Integer = s.Length - 1 To 0 Step -1
@@ -556,8 +556,8 @@ Public Class uw74u229 'Dados
             RaiseEvent qj61q261(0, 100)
 
             ' The start date is saved as the download date and persisted by to72t214.
-            mApp.kv39k9.rt64r199 = Format(DataDe, "dd-MM-yyyy HH:mm:ss").ToString()
-            mApp.kv39k9.to72t214()
+            mApp.kv39k9.DownloadDate = Format(DataDe, "dd-MM-yyyy HH:mm:ss").ToString()
+            mApp.kv39k9.SaveConfig()
         Catch ex As Exception
             MsgBox("Download Failed for " & symbol & ". Probably the title is not available for download.", MsgBoxStyle.Critical)
         End Try
@@ -588,7 +588,7 @@ Public Class uw74u229 'Dados
 
             'trigger progress change
             RaiseEvent qj61q261(percent, 0)
-            Dim strURL As String = My.Forms.v8.yw92y19.kv39k9.vh79v583
+            Dim strURL As String = My.Forms.v8.yw92y19.kv39k9.UrlDownloadQuotes
             Dim burl As String = String.Empty
             For b = 0 To (lista.Length - 1)
                 If Not lista(b) Is Nothing Then
@@ -612,8 +612,8 @@ Public Class uw74u229 'Dados
             'trigger progress changed
             RaiseEvent qj61q261(0, 100)
 
-            mApp.kv39k9.rt64r199 = Format(DataDe, "dd-MM-yyyy HH:mm:ss").ToString()
-            mApp.kv39k9.to72t214()
+            mApp.kv39k9.DownloadDate = Format(DataDe, "dd-MM-yyyy HH:mm:ss").ToString()
+            mApp.kv39k9.SaveConfig()
         Catch ex As Exception
             MsgBox("Download Failed for " & sym & ". Probably the title is not available for download.", MsgBoxStyle.Critical)
         End Try
@@ -690,7 +690,7 @@ Public Class uw74u229 'Dados
                     newRow = ds.Tables(0).NewRow()
                     newRow(0) = i
 
-                    If IsDBNull(results(0)) Then myDate = "" Else myDate = IIf(results(0) = "", "", myBLL.cu6c429.we85w435(results(0)))
+                    If IsDBNull(results(0)) Then myDate = "" Else myDate = IIf(results(0) = "", "", myBLL.BLL_Funcoes.ConverteData(results(0)))
                     If IsDate(myDate) Then newRow(1) = CDate(myDate)
 
                     newRow(2) = results(1)
