@@ -74,6 +74,7 @@ Public Class im30i399
 
     Private Sub ButtonCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.Click
         My.Forms.v8.Close()
+        Me.Close()
     End Sub
 
     Private Sub ButtonCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCopy.Click

@@ -7,6 +7,8 @@ Public Class v8
     Public lbtVector As Byte() = New Byte() {&H1, &H2, &H3, &H4, &H5, &H6, &H7, &H8}
     Public jy35j392 As String = "YOUR_PASSPHRASE"
     Public yw92y19 As New de12d1
+    Private loading As Boolean
+    Private closeWhenLoaded As Boolean
 
     Private Sub BtDonate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtDonate.Click
         Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_donations&business=YOUR_PAYPAL_BUSINESS_ID&lc=PT&item_name=AppDonation&currency_code=EUR&bn=PP%2dDonationsBF%3abtn_donate_LG%2egif%3aNonHosted")
@@ -23,6 +25,7 @@ Public Class v8
     ''' licence and ends the program. Only a passed check reaches the working window.
     ''' </summary>
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        loading = True
         Me.Hide()
         Dim screen1 As New SplashScreen1
         Dim versao As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
@@ -55,6 +58,19 @@ Public Class v8
             screen1.Close()
             Me.Close()
         End Try
+        loading = False
+        If closeWhenLoaded Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+    End Sub
+
+    ''' <summary>
+    ''' A window closed during its own load cannot finish showing under Mono, so a close asked for
+    ''' then ends the program once the load has returned.
+    ''' </summary>
+    Private Sub v8_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If loading Then
+            e.Cancel = True
+            closeWhenLoaded = True
+        End If
     End Sub
 
     Private Sub ToolStripButton_Chart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Chart.Click
