@@ -55,7 +55,7 @@ Public Module Setup
     End Function
 
     ''' <summary>
-    ''' A quote file of the given days ending today, newest line first as downloads write it:
+    ''' A quote file of the given days ending yesterday, newest line first as downloads write it:
     ''' date;open;high;low;close;volume with "." decimals. Closes follow a wave with a slow rise.
     ''' </summary>
     Public Function WriteQuotes(ByVal name As String, ByVal days As Integer) As List(Of Decimal)
@@ -65,7 +65,7 @@ Public Module Setup
             Dim close As Decimal = Math.Round(CDec(20 + 3 * Math.Sin(i / 5.0) + i * 0.05), 2)
             closes.Add(close)
             lines.Insert(0, String.Format(Globalization.CultureInfo.InvariantCulture, "{0:dd-MM-yyyy};{1};{2};{3};{1};{4}",
-                Today.AddDays(i - days + 1), close, close + 0.5D, close - 0.5D, 1000 + i * 10))
+                Today.AddDays(i - days), close, close + 0.5D, close - 0.5D, 1000 + i * 10))
         Next
         File.WriteAllLines(Path.Combine("Dados", name & ".txt"), lines)
         Return closes

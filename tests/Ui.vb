@@ -47,6 +47,7 @@ Public Module Ui
                          Catch ex As Exception
                              failure = ex
                          End Try
+                         Setup.CloseWindows()
                          onForm.Clear()
                          done.Set()
                      End Sub)

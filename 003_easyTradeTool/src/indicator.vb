@@ -576,6 +576,7 @@ Public Class indicator
         SlowMa = 0
         GreenSignal = 0
         RedSignal = 0
+        RaiseEvent DataCleared()
     End Sub
 #End Region
 

@@ -50,11 +50,11 @@ Public Class ni48n316
                 ' nor em17e189 is set.
                 If Not appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Or (appData.kv39k9.WeightRSI Is Nothing And appData.kv39k9.WeightMACD Is Nothing) Then
                     If appData.kv39k9.ReadFromCSV = "True" Then
-                        If Not System.IO.File.Exists("Dados\" & cboDataFile.SelectedText & ".csv") Then
+                        If Not System.IO.File.Exists(appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".csv") Then
                             MsgBox("Data file missing (.CSV)", MsgBoxStyle.Information)
                         End If
                     ElseIf appData.kv39k9.ReadFromTXT = "True" Then
-                        If Not System.IO.File.Exists("Dados\" & cboDataFile.SelectedText & ".txt") Then
+                        If Not System.IO.File.Exists(appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".txt") Then
                             MsgBox("Data file missing (.TXT) - You must get Data from the server", MsgBoxStyle.Information)
                         End If
                     End If
@@ -82,10 +82,10 @@ Public Class ni48n316
     Private Sub cboDataFile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDataFile.SelectedIndexChanged
         ew16e344(True, True, True)
         If appData.kv39k9.ReadFromCSV = "True" Then
-            appData.hs28h11.lg44l238 = "Dados\" & cboDataFile.SelectedItem & ".CSV"
+            appData.hs28h11.lg44l238 = appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".csv"
             appData.hs28h11.fillDataSetFromCSV()
         Else
-            appData.hs28h11.lg44l238 = "Dados\" & cboDataFile.SelectedItem & ".txt"
+            appData.hs28h11.lg44l238 = appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".txt"
             appData.hs28h11.fillDataSetFromTXT()
         End If
 
@@ -608,11 +608,11 @@ Public Class ni48n316
         ew16e344(True, True, True)
         SaveIndicatorParameters()
         If appData.kv39k9.ReadFromCSV = "True" Then
-            appData.hs28h11.lg44l238 = "Dados\" & cboDataFile.SelectedItem & ".CSV"
+            appData.hs28h11.lg44l238 = appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".csv"
             If Not appData.hs28h11.fillDataSetFromCSV() Then
             End If
         Else
-            appData.hs28h11.lg44l238 = "Dados\" & cboDataFile.SelectedItem & ".txt"
+            appData.hs28h11.lg44l238 = appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".txt"
             If Not appData.hs28h11.fillDataSetFromTXT() Then
             End If
         End If

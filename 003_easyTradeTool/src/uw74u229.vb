@@ -546,7 +546,7 @@ Public Class uw74u229 'Dados
 
                     ' When the service returns Nothing, an empty list is still written, so the
                     ' file exists but holds no lines.
-                    If Not tv73t298.gu22g300("dados\" & symbol & ".txt", s1) Then MsgBox("Falha na gravao do ficheiro " & symbol + ".txt")
+                    If Not tv73t298.gu22g300("Dados\" & symbol & ".txt", s1) Then MsgBox("Falha na gravao do ficheiro " & symbol + ".txt")
                 Else
                     Exit For
                 End If
@@ -600,11 +600,11 @@ Public Class uw74u229 'Dados
                     burl = strURL + symbol + "&a=" + monthStart + "&b=" + dayStart + "&c=" + yearStart + "&d=" + monthEnd + "&e=" + dayEnd + "&f=" + yearEnd + "&g=d&ignore=.csv"
 
                     Try
-                        My.Computer.Network.DownloadFile(burl, "dados\" & sym & ".csv", "", "", False, 1000, True)
+                        My.Computer.Network.DownloadFile(burl, "Dados\" & sym & ".csv", "", "", False, 1000, True)
                     Catch ex As Exception
                         ' Retries once with a longer timeout. A second failure goes to the outer
                         ' handler, which abandons the remaining symbols.
-                        My.Computer.Network.DownloadFile(burl, "dados\" & sym & ".csv", "", "", False, 4000, True)
+                        My.Computer.Network.DownloadFile(burl, "Dados\" & sym & ".csv", "", "", False, 4000, True)
                     End Try
                 End If
             Next
