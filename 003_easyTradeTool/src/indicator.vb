@@ -555,7 +555,7 @@ Public Class indicator
 
     ''' <summary>
     ''' Only the current and previous readings are cleared. The rolling windows and the Fibonacci
-    ''' values are left as they are.
+    ''' values are left as they are. DataCleared then lets the chart window show the range again.
     ''' </summary>
     Public Sub ResetValues()
         LastClose = 0

@@ -46,8 +46,8 @@ Public Class ni48n316
                 RadioButton_GetCurrentQuotes.Enabled = True
             End If
             If appData.hs28h11.du11d239.tables.count > 0 Then
-                ' Data is treated as missing when the table has no rows or when neither gi22g188
-                ' nor em17e189 is set.
+                ' Data is treated as missing when the table has no rows or when neither WeightRSI
+                ' nor WeightMACD is set.
                 If Not appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Or (appData.kv39k9.WeightRSI Is Nothing And appData.kv39k9.WeightMACD Is Nothing) Then
                     If appData.kv39k9.ReadFromCSV = "True" Then
                         If Not System.IO.File.Exists(appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".csv") Then
@@ -328,8 +328,8 @@ Public Class ni48n316
         txtPrice.Text = appData.cc8c8.LastClose.ToString().Replace(".", ",")
         Dim _percentagemValor As Decimal = 0
         If appData.cc8c8.LastClose > 0 Then
-            ' Percent change against gf23g83, rounded to 2 places: 10.5 against 10 gives 5. When
-            ' mc46m82 is 0 or less, 0% is shown.
+            ' Percent change against PrevClose, rounded to 2 places: 10.5 against 10 gives 5. When
+            ' LastClose is 0 or less, 0% is shown.
             _percentagemValor = Math.Round(((si69s303(CStr(appData.cc8c8.LastClose)) - si69s303(appData.cc8c8.PrevClose)) / si69s303(appData.cc8c8.PrevClose)) * 100, 2)
         End If
         txtPercPrice.Text = _percentagemValor.ToString() & "%"
@@ -374,11 +374,11 @@ Public Class ni48n316
             ca10c333(PictureBox_SetaMACD, "Black")
         End If
 
-        ' A zero id29i94 shows 0 instead of dividing by it.
+        ' A zero Volume shows 0 instead of dividing by it.
         If appData.cc8c8.Volume = 0 Then
             txtValueVolumeAD.Text = 0
         Else
-            ' Shows the ratio ek16e86 / id29i94 rounded to 2 places: 150 over 100 gives 1,5.
+            ' Shows the ratio VolumeAD / Volume rounded to 2 places: 150 over 100 gives 1,5.
             txtValueVolumeAD.Text = Math.Round(si69s303(appData.cc8c8.VolumeAD) / si69s303(appData.cc8c8.Volume), 2).ToString().Replace(".", ",")
         End If
         txtValueVolumeAD.ForeColor = sr68s332(si69s303(txtValueVolumeAD.Text), 0, 0, 2)
@@ -391,7 +391,7 @@ Public Class ni48n316
         End If
 
         ' Shows the average of the two values: 60 and 70 give 65. The arrow below compares this
-        ' average with the average of pm58p93 and xg86x92.
+        ' average with the average of PrevStochD and PrevStochK.
         txtValueFastSTO.Text = Math.Round((si69s303(appData.cc8c8.StochD) + si69s303(appData.cc8c8.StochK)) / 2, 2).ToString().Replace(".", ",")
         txtValueFastSTO.ForeColor = sr68s332(si69s303(txtValueFastSTO.Text), 20, 80, 3)
         If ((si69s303(appData.cc8c8.StochD) + si69s303(appData.cc8c8.StochK)) / 2) > ((si69s303(appData.cc8c8.PrevStochD) + si69s303(appData.cc8c8.PrevStochK)) / 2) Then
@@ -404,8 +404,8 @@ Public Class ni48n316
     End Sub
 
     Private Sub ShowSignalLight()
-        ' Above pv58p198 is green. From ti70t197 to pv58p198, both ends included, is yellow. Below
-        ' ti70t197 is red.
+        ' Above UpperYellowLimit is green. From LowerYellowLimit to UpperYellowLimit, both ends included, is yellow. Below
+        ' LowerYellowLimit is red.
         If appData.cc8c8.GreenSignal > appData.kv39k9.UpperYellowLimit Then
             PictureBox1.Image = My.Resources.SemaforoVerde
         ElseIf appData.cc8c8.GreenSignal <= appData.kv39k9.UpperYellowLimit And appData.cc8c8.GreenSignal >= appData.kv39k9.LowerYellowLimit Then
@@ -496,7 +496,7 @@ Public Class ni48n316
         End If
     End Sub
     ''' <summary>
-    ''' Copies the indicator text boxes into kv39k9. CurrentLevel takes the current fb20f96.
+    ''' Copies the indicator text boxes into kv39k9. CurrentLevel takes the current GreenSignal.
     ''' </summary>
     Private Sub SaveIndicatorParameters()
         appData.kv39k9.VolumeADPeriod = txtVolume.Text

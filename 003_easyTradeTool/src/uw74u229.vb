@@ -501,7 +501,7 @@ Public Class uw74u229 'Dados
 
     ''' <summary>
     ''' Stops at the first Nothing entry in lista. Each symbol's lines are reversed before being
-    ''' saved to dados\&lt;symbol&gt;.txt, relative to the working directory.
+    ''' saved to Dados\&lt;symbol&gt;.txt, relative to the working directory.
     ''' </summary>
     Public Sub getDataTXT(ByVal lista() As String, ByVal DataDe As Date, ByVal DataAte As Date)
         Dim symbol As String = String.Empty
@@ -555,7 +555,7 @@ Public Class uw74u229 'Dados
             'trigger progress changed
             RaiseEvent qj61q261(0, 100)
 
-            ' The start date is saved as the download date and persisted by to72t214.
+            ' The start date is saved as the download date and persisted by SaveConfig.
             mApp.kv39k9.DownloadDate = Format(DataDe, "dd-MM-yyyy HH:mm:ss").ToString()
             mApp.kv39k9.SaveConfig()
         Catch ex As Exception
