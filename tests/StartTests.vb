@@ -27,31 +27,28 @@ Public Class StartTests
         Assert.Equal("0", Setup.ReadConfig().InstallDate)
     End Sub
 
-    <Fact>
-    Public Sub BlockedLicence_DoesNotReachTheWorkingWindow()
+    ''' <summary>Starts the program on the given settings and tells whether its main window ended.</summary>
+    Private Shared Function StartEnds(ByVal config As IEnumerable(Of String)) As Boolean
         Dim main As v8 = Nothing
         Ui.Run(Sub()
                    Setup.NewFolder()
-                   Setup.WriteConfig(Setup.Registered.Select(Function(l) If(l.StartsWith("DataInstalacao|"), "DataInstalacao|2", l)))
+                   Setup.WriteConfig(config)
                    main = Setup.MainWindow
                    main.Show()
                    Ui.Pump()
                End Sub)
-        Assert.True(main.IsDisposed)
+        Return main.IsDisposed
+    End Function
+
+    <Fact>
+    Public Sub BlockedLicence_DoesNotReachTheWorkingWindow()
+        Assert.True(StartEnds(Setup.Registered.Select(Function(l) If(l.StartsWith("DataInstalacao|"), "DataInstalacao|2", l))))
         Assert.Equal("2", Setup.ReadConfig().InstallDate)
     End Sub
 
     <Fact>
     Public Sub SerialOfAnotherMachine_IsBlockedAtStart()
-        Dim main As v8 = Nothing
-        Ui.Run(Sub()
-                   Setup.NewFolder()
-                   Setup.WriteConfig(Setup.Registered)
-                   main = Setup.MainWindow
-                   main.Show()
-                   Ui.Pump()
-               End Sub)
-        Assert.True(main.IsDisposed)
+        Assert.True(StartEnds(Setup.Registered))
         Assert.Equal("2", Setup.ReadConfig().InstallDate)
     End Sub
 End Class
