@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Globalization
 Imports easyTradeTool
 
@@ -57,6 +58,22 @@ Public Class ChartTests
                    Ui.Pump()
                End Sub)
         Assert.Equal(New String() {"You must get Data from the server."}, Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub Open_WithNoData_ShowsOnlyTheProgramsOwnMessages()
+        Dim messages As New List(Of String())
+        For Each empty As Boolean In {False, True}
+            Ui.Run(Sub()
+                       Setup.Start()
+                       If empty Then File.WriteAllText(Path.Combine("Dados", "EMPTY.txt"), "")
+                       Global.My.MyProject.Forms.ni48n316.Show()
+                       Ui.Pump()
+                   End Sub)
+            messages.Add(Ui.Messages.ToArray())
+        Next
+        Assert.Equal(New String() {"You must get Data from the server"}, messages(0))
+        Assert.Equal(New String() {"Insuficient rows. Some indicators may not be calculated."}, messages(1))
     End Sub
 
     <Fact>

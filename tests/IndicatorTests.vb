@@ -73,11 +73,10 @@ Public Class IndicatorTests
         Dim events As New List(Of String)
         Dim app As de12d1 = Calculated(Closes, Sub(u)
                                                End Sub)
-        AddHandler app.cc8c8.DataCleared, Sub() events.Add("cleared")
         AddHandler app.cc8c8.CalculationDone, Sub() events.Add("done")
         app.hs28h11.tt74t257(3, 3)
         app.cc8c8.Calculate("2")
-        Assert.Equal(New String() {"cleared", "done"}, events)
+        Assert.Equal(New String() {"done"}, events)
         Assert.Equal(0D, CDec(app.cc8c8.Rsi))
         Assert.Equal(0D, CDec(app.cc8c8.LastClose))
     End Sub

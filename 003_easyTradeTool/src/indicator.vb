@@ -555,7 +555,7 @@ Public Class indicator
 
     ''' <summary>
     ''' Only the current and previous readings are cleared. The rolling windows and the Fibonacci
-    ''' values are left as they are. DataCleared then lets the chart window show the range again.
+    ''' values are left as they are.
     ''' </summary>
     Public Sub ResetValues()
         LastClose = 0
@@ -576,7 +576,6 @@ Public Class indicator
         SlowMa = 0
         GreenSignal = 0
         RedSignal = 0
-        RaiseEvent DataCleared()
     End Sub
 #End Region
 
