@@ -21,12 +21,14 @@ Public Module Setup
         End Get
     End Property
 
-    ''' <summary>A new empty working folder with the report files, made the current directory.</summary>
+    ''' <summary>A new working folder laid out as the program ships (report files, empty code list,
+    ''' empty Dados folder), made the current directory.</summary>
     Public Function NewFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ett-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "Dados"))
         File.Copy(Path.Combine(Output, "Chart1.xml"), Path.Combine(folder, "Chart1.xml"))
         File.Copy(Path.Combine(Output, "Chart2.xml"), Path.Combine(folder, "Chart2.xml"))
+        File.Copy(Path.Combine(Output, "myListCod.txt"), Path.Combine(folder, "myListCod.txt"))
         Environment.CurrentDirectory = folder
         Return folder
     End Function

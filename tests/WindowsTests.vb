@@ -36,27 +36,26 @@ Public Class WindowsTests
     End Sub
 
     <Fact>
-    Public Sub CodeList_EditSave_AndCloseWithChangesSavesTheSameList()
+    Public Sub CodeList_OpensTheShippedEmptyList_EditSave_AndCloseWithChangesSavesTheSameList()
         Dim afterSave As String() = Nothing
         Ui.Run(Sub()
                    Setup.Start()
-                   File.WriteAllLines("myListCod.txt", {"Alpha;AAA"})
                    Dim list As du11d388 = Global.My.MyProject.Forms.du11d388
                    list.Show()
                    Ui.Pump()
-                   Assert.Equal("Alpha;AAA" & vbCrLf, list.TextBox1.Text)
+                   Assert.Equal("", list.TextBox1.Text)
                    Assert.False(list.UserCmdEditarSoGrava1.GravarEnabled)
-                   list.TextBox1.Text = "Alpha;AAA" & vbCrLf & "Beta;BBB"
+                   list.TextBox1.Text = "Alpha;AAA" & vbCrLf & "Gamma;CCC"
                    Command(list.UserCmdEditarSoGrava1, "ToolStripButton_Save")
                    afterSave = File.ReadAllLines("myListCod.txt")
-                   list.TextBox1.AppendText(vbCrLf & "Gamma;CCC")
+                   list.TextBox1.AppendText(vbCrLf & "Beta;BBB")
                    Ui.Answer = DialogResult.Yes
                    Command(list.UserCmdEditarSoGrava1, "ToolStripButton_Close")
                    Assert.True(list.IsDisposed)
                End Sub)
-        Assert.Equal(New String() {"Alpha;AAA", "Beta;BBB"}, afterSave)
+        Assert.Equal(New String() {"Alpha;AAA", "Gamma;CCC"}, afterSave)
         Assert.Equal(New String() {"Did you want to save?"}, Ui.Messages)
-        Assert.Equal(New String() {"Alpha;AAA", "Beta;BBB", "Gamma;CCC"}, File.ReadAllLines("myListCod.txt"))
+        Assert.Equal(New String() {"Alpha;AAA", "Gamma;CCC", "Beta;BBB"}, File.ReadAllLines("myListCod.txt"))
     End Sub
 
     <Fact>
