@@ -26,9 +26,9 @@ Public Module Setup
     Public Function NewFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ett-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(folder, "Dados"))
-        File.Copy(Path.Combine(Output, "Chart1.xml"), Path.Combine(folder, "Chart1.xml"))
-        File.Copy(Path.Combine(Output, "Chart2.xml"), Path.Combine(folder, "Chart2.xml"))
-        File.Copy(Path.Combine(Output, "myListCod.txt"), Path.Combine(folder, "myListCod.txt"))
+        For Each name As String In {"Chart1.xml", "Chart2.xml", "myListCod.txt"}
+            File.Copy(Path.Combine(Output, name), Path.Combine(folder, name))
+        Next
         Environment.CurrentDirectory = folder
         Return folder
     End Function
