@@ -39,6 +39,10 @@ Public Class LibraryTests
     Public Sub ConnectionManager_WithNoDatabase_TestConnectionIsFalse()
         Call New AuthenticationConfig With {.Server = "127.0.0.1,1", .Database = "none", .User = "sa", .Password = "x"}.Save()
         Assert.False(New ConnectionManager().TestConnection())
+        Dim failed As Exception = Nothing
+        Ui.Run(Sub() failed = Record.Exception(Function() New ConnectionManager().OpenConnection()))
+        Assert.NotNull(failed)
+        Assert.Single(Ui.Messages)
     End Sub
 
     ''' <summary>A table class as a caller writes one over HeaderObj.</summary>

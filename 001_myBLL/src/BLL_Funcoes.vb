@@ -74,6 +74,7 @@ Public Module BLL_Funcoes
         Dim bmp As New Bitmap(1, 1)
         Dim g As Graphics = Graphics.FromImage(bmp)
         g.Clear(SystemColors.ButtonFace)
+        g.Dispose()
 
         Return bmp
 
@@ -96,6 +97,7 @@ Public Module BLL_Funcoes
         ' characters are kept as read.
         Dim texto As String = File.ReadAllText(filePath, Encoding.Default)
         File.WriteAllText(filePath, texto.Replace(val1, val2), Encoding.Default)
+        Return True
     End Function
 
     ''' <summary>
@@ -237,6 +239,9 @@ Public Module BLL_Funcoes
 
 #Region "Métodos para atribuição de valores"
 
+    ' One generator serves every call: new ones made close together share a clock seed.
+    Private ReadOnly aleatorio As New Random()
+
     ''' <summary>
     ''' Método para atribuição de valores aleatórios
     ''' </summary>
@@ -245,7 +250,7 @@ Public Module BLL_Funcoes
     ''' hora: 11:00
     ''' </remarks>
     Public Function ValorAleatorio(ByVal min As Integer, ByVal max As Integer) As Integer
-        Dim rnd As New Random()
+        Dim rnd As Random = aleatorio
         ' max is exclusive, so ValorAleatorio(1, 6) returns 1 to 5.
         Return rnd.Next(min, max)
     End Function
@@ -260,7 +265,7 @@ Public Module BLL_Funcoes
     Public Function TextoAleatorio(ByVal size As Integer, ByVal lowerCase As Boolean) As String
         Dim builder As New StringBuilder()
         Dim ch As Char
-        Dim rnd As New Random()
+        Dim rnd As Random = aleatorio
         ' A size of zero or less gives an empty string.
         For i As Integer = 0 To size - 1
             ' 65 is the code of "A"; 26 times a value below 1, plus 65, floors to 65 through 90,

@@ -57,16 +57,18 @@ Public Class ConnectionManager
         Try
 
             Connection.ConnectionString = connectionString
-            ' A failure is only shown in a message box and not rethrown, and the command is
-            ' returned either way.
+            ' A failure is shown in a message box and thrown on, so no command is returned for a
+            ' connection that did not open.
             Connection.Open()
 
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            Throw
 
         End Try
 
+        mCommand.Connection = Connection
         Return mCommand
 
     End Function

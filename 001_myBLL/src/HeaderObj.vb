@@ -149,20 +149,24 @@ Public MustInherit Class HeaderObj
         If Me._dsRegistos.Tables.Count > 0 Then
             If Me._dsRegistos.Tables(0).Rows.Count > 0 Then
                 registoAct = Me._dsRegistos.Tables(0).Rows(0)
+                Return True
             Else
                 registoAct = Nothing
             End If
         End If
+        Return False
     End Function
 
     Public Function Grava() As Boolean Implements IHeaderBase.Grava
         Try
             If Carrega(valoresChave) Is Nothing Then
-                Insert()
+                Return Insert()
             Else
-                Update(valoresChave)
+                Return Update(valoresChave)
             End If
         Catch ex As Exception
+            RaiseEvent TrataErro(ex)
+            Return False
         End Try
     End Function
 
@@ -170,12 +174,6 @@ Public MustInherit Class HeaderObj
         Try
 
             Dim cmmSQL As SqlDataAdapter = New SqlDataAdapter
-            Dim cnt As Integer
-            If _dsRegistos.Tables.Count > 0 Then
-                cnt = _dsRegistos.Tables(0).Rows.Count
-            Else
-                cnt = 0
-            End If
 
             Me._basedados.openConnection()
             Dim myCmm As New SqlCommand
@@ -205,7 +203,9 @@ Public MustInherit Class HeaderObj
 
             Me._basedados.closeConnection()
             Me.GetRegistos("")
-            registoAct = _dsRegistos.Tables(0).Rows(cnt)
+            ' The new row is the last of the reloaded set; the set loaded before may have been
+            ' filtered, so its count is not the new row's position.
+            registoAct = _dsRegistos.Tables(0).Rows(_dsRegistos.Tables(0).Rows.Count - 1)
             Return True
         Catch ex As Exception
 
@@ -489,22 +489,16 @@ Public MustInherit Class HeaderObj
         If Not reg Is Nothing Then
 
             reg = Carrega(reg(0))
-            Dim pos As Integer = Me._dsRegistos.Tables(0).Rows.IndexOf(_registoAct)
+            Dim pos As Integer = 0
 
             If reg(0) > 0 Then
-                Dim num As Integer
-
-                While Not _dsRegistos.Tables(0).Rows(pos)(0) = Numero
-                    num = _dsRegistos.Tables(0).Rows(pos).Item(0)
-                    If Numero < num Then
-                        pos = pos - 1
-                    End If
-
-                    If Numero > num Then
-                        pos = pos + 1
-                    End If
-                    registoAct = Me._dsRegistos.Tables(0).Rows(pos)
+                ' The loaded set may be filtered, unsorted or have no current record, so it is
+                ' searched from its first row; a number it lacks is not found.
+                While pos < _dsRegistos.Tables(0).Rows.Count AndAlso Not _dsRegistos.Tables(0).Rows(pos)(0) = Numero
+                    pos = pos + 1
                 End While
+                If pos = _dsRegistos.Tables(0).Rows.Count Then Return False
+                registoAct = Me._dsRegistos.Tables(0).Rows(pos)
             End If
 
             Return True
