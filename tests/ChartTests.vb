@@ -147,6 +147,9 @@ Public Class ChartTests
                    custom.TextBox_Close.Text = newClose.ToString(CultureInfo.InvariantCulture)
                    Assert.Equal(Format((newClose - closes(59)) * 100 / closes(59), "#,##0.00") & " %", custom.Label_dif.Text)
                    Assert.Equal(Color.Green, custom.Label_dif.ForeColor)
+                   custom.TextBox_Close.Text = ""
+                   Assert.Equal("", custom.Label_dif.Text)
+                   custom.TextBox_Close.Text = newClose.ToString(CultureInfo.InvariantCulture)
                    Ui.Answer = DialogResult.Yes
                    CType(custom.UserCmdEditarSoGrava1.Controls(0), ToolStrip).Items("ToolStripButton_Close").PerformClick()
                    Ui.Pump()

@@ -77,6 +77,20 @@ Public Class DownloadTests
                End Sub)
         Assert.Equal(New Object() {"Alpha", "Gamma"}, items)
         Assert.Empty(Ui.Messages)
+        Dim saveEnded As Boolean = False
+        Ui.Run(Sub()
+                   ' Every item unchecked by keyboard, which raises no Click, leaves Save on.
+                   Dim window As Downloads = Global.My.MyProject.Forms.Downloads
+                   window.Show()
+                   Ui.Pump()
+                   window.CheckBox1.Checked = True
+                   For i As Integer = 0 To window.CheckedListBox1.Items.Count - 1
+                       window.CheckedListBox1.SetItemChecked(i, False)
+                   Next
+                   CType(window.UserCmdEditarSoGrava1.Controls(0), ToolStrip).Items("ToolStripButton_Save").PerformClick()
+                   saveEnded = window.UserCmdEditarSoGrava1.Enabled
+               End Sub)
+        Assert.True(saveEnded)
         For Each name As String In items
             Dim lines As String() = File.ReadAllLines(Path.Combine("Dados", name & ".csv"))
             Assert.Equal("Date,Open,High,Low,Close,Volume,Adj Close", lines(0))

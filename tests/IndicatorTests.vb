@@ -50,6 +50,9 @@ Public Class IndicatorTests
         Dim indicators As DataTable = app.hs28h11.du11d239.Tables(1)
         Assert.Equal(Closes.Length, indicators.Rows.Count)
         Assert.Equal("88,00", CStr(indicators.Rows(7)("strSTOK")))
+        ' Only rising closes in the RSI window: no losses give 100.
+        Assert.Equal(100D, CDec(Calculated({10D, 11D, 12D, 13D, 14D}, Sub(u)
+                                                                         End Sub).cc8c8.Rsi))
     End Sub
 
     <Fact>
@@ -94,6 +97,9 @@ Public Class IndicatorTests
         Assert.Equal(110D, CDec(levels.Extension618))
         levels.CalculateRetracements("110,5", "100")
         Assert.Equal(New Decimal() {0, 0, -10.5D}, New Decimal() {CDec(levels.Retracement382), CDec(levels.FiboStart), CDec(levels.FiboRange)})
+        ' A stop below the start gives no extensions either.
+        levels.CalculateExtensions(0)
+        Assert.Equal(New Decimal() {0, 0, 0}, New Decimal() {CDec(levels.Extension618), CDec(levels.Extension100), CDec(levels.Extension1618)})
         Assert.Equal(1, raised)
     End Sub
 
@@ -103,6 +109,14 @@ Public Class IndicatorTests
         Assert.Equal(12.5D, Utils.ToDecimalValue("12.5"))
         Assert.Equal(-1234.56789D, Utils.ToDecimalValue("-1234.56789"))
         Assert.Throws(Of FormatException)(Function() Utils.ToDecimalValue(""))
+        ' The chart's own reader, under a culture with a comma decimal point.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
+        Try
+            Assert.Equal(0.5D, tv73t298.si69s303("0.5"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
@@ -133,14 +147,14 @@ Public Class IndicatorTests
                    Assert.Equal(New Object() {0, New Date(2025, 12, 31), "1,2"}, New Object() {rows(0)(0), rows(0)(1), rows(0)(5)})
                    Assert.Equal(New Object() {2, "1,8", 2, 1}, New Object() {rows(2)(0), rows(2)(5), quotes.tg73t240, quotes.rx65r241})
                    quotes.lg44l238 = "Dados/C.csv"
-                   quotes.fillDataSetFromCSV()
+                   Assert.True(quotes.fillDataSetFromCSV())
                    Assert.Equal(New Object() {New Date(2026, 1, 1), "1,2", "1,8"}, New Object() {quotes.du11d239.Tables(0).Rows(0)(1), quotes.ei16e251(0).Replace(".", ","), quotes.ei16e251(1).Replace(".", ",")})
                End Sub)
         Ui.Run(Sub()
                    File.WriteAllLines("Dados/T.txt", {"02-01-2026;1.5;2;1;1.8;200", ";1;2;0.5;1.5;150", "31-12-2025;1;2;0.5;1.2;100"})
                    quotes.lg44l238 = "Dados/T.txt"
-                   quotes.fillDataSetFromTXT()
-                   Assert.Equal(1, quotes.du11d239.Tables(0).Rows.Count)
+                   Assert.False(quotes.fillDataSetFromTXT())
+                   Assert.Equal(0, quotes.du11d239.Tables(0).Rows.Count)
                    File.WriteAllLines("Dados/T.txt", {"02-01-2026;1.5"})
                    read = quotes.fillDataSetFromTXT()
                    File.AppendAllLines("Dados/C.csv", {"x,y"})
@@ -148,6 +162,6 @@ Public Class IndicatorTests
                    quotes.fillDataSetFromCSV()
                End Sub)
         Assert.False(read)
-        Assert.Equal(New String() {"Error reading datafile", "Unable to fill dataset", "Unable to fill dataset"}, Ui.Messages)
+        Assert.Equal(New String() {"Error reading datafile", "Unable to fill dataset", "Unable to fill dataset", "Unable to fill dataset"}, Ui.Messages)
     End Sub
 End Class

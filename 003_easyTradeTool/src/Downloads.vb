@@ -97,13 +97,14 @@ Public Class Downloads
             l = tv73t298.ps58p301(v8.yw92y19.kv39k9.CodeListFile, False)
             For i As Integer = 0 To l.Count - 1
                 ' Matching walks the file lines once and relies on checked items keeping the file
-                ' order, which Load gave the list.
+                ' order, which Load gave the list. It ends once every checked item is matched, at
+                ' once when none is checked.
+                If x > CheckedListBox1.CheckedItems.Count - 1 Then
+                    Exit For
+                End If
                 If Me.CheckedListBox1.CheckedItems.Item(x) = l(i).Split(";")(0) Then
                     a(x) = l(i)
                     x = x + 1
-                End If
-                If x > CheckedListBox1.CheckedItems.Count - 1 Then
-                    Exit For
                 End If
             Next
 

@@ -179,7 +179,7 @@ namespace easyTradeTool
                 // Only the file name is kept, without its extension.
                 ApplicationDescription.Text = System.IO.Path.GetFileNameWithoutExtension(My.MyProject.Application.Info.AssemblyName);
             }
-            Version.Text = Version.Text + " " + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Major) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Build) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Revision);
+            Version.Text = Version.Text + " " + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Major) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Minor) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Build) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Revision);
             Copyright.Text = My.MyProject.Application.Info.Copyright;
         }
 
@@ -195,7 +195,7 @@ namespace easyTradeTool
             }
             // This appends in the same way as the Load handler does, so if both run on one form
             // the version numbers appear twice.
-            Version.Text = Version.Text + " " + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Major) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Build) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Revision);
+            Version.Text = Version.Text + " " + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Major) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Minor) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Build) + "." + VB.Conversions.ToString(My.MyProject.Application.Info.Version.Revision);
             Copyright.Text = My.MyProject.Application.Info.Copyright;
         }
     }

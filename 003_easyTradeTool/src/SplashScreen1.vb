@@ -98,7 +98,7 @@ Public NotInheritable Class SplashScreen1
         Else
             ApplicationDescription.Text = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
         End If
-        Version.Text = Version.Text & " " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
+        Version.Text = Version.Text & " " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
         Copyright.Text = My.Application.Info.Copyright
     End Sub
 End Class

@@ -43,13 +43,13 @@ Public Class du11d388
     End Sub
 
     Private Sub UserCmdEditarSoGrava1_Save() Handles UserCmdEditarSoGrava1.Save
-        ' The loaded text ends with a line break, so Lines has an empty last entry: two codes come
-        ' back as three lines.
+        ' The loaded text ends with a line break, so Lines has an empty last entry: empty lines are
+        ' not saved as codes.
         Dim lines() As String = Me.TextBox1.Lines()
         Dim listaCodigos As New List(Of String)
 
         For count = 0 To lines.Length - 1
-            listaCodigos.Add(lines(count))
+            If Not lines(count) = "" Then listaCodigos.Add(lines(count))
         Next
         tv73t298.gu22g300(v8.yw92y19.kv39k9.CodeListFile, listaCodigos)
         UserCmdEditarSoGrava1.GravarEnabled = False

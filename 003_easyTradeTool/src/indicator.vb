@@ -376,8 +376,9 @@ Public Class indicator
 
     ''' <summary>
     ''' Levels 0, 1 and 2 choose the 38.2, 50 or 61.8 retracement as the base. Any other
-    ''' non-negative level leaves the base at 0, and a negative level leaves every extension at 0. A
-    ''' base of 106.18 with a range of 10 gives 112.36, 116.18 and 122.36.
+    ''' non-negative level leaves the base at 0, and a negative level or a range that is not
+    ''' positive leaves every extension at 0. A base of 106.18 with a range of 10 gives 112.36,
+    ''' 116.18 and 122.36.
     ''' </summary>
     Public Sub CalculateExtensions(ByVal level As Object)
         Dim roundedRange As Decimal = 0
@@ -386,7 +387,7 @@ Public Class indicator
             Extension1618 = 0
             Extension100 = 0
             Extension618 = 0
-            If Not FiboRange = 0 Then
+            If FiboRange > 0 Then
                 Select Case level
                     Case 0
                         basePrice = Math.Round(Retracement382, 2)
@@ -402,7 +403,7 @@ Public Class indicator
                     roundedRange = Math.Round(FiboRange, 2)
                 End If
             End If
-            ' Raised even when FiboRange is 0 and all extensions were cleared.
+            ' Raised even when FiboRange is not positive and all extensions were cleared.
             RaiseEvent ExtensionsCalculated()
         Catch ex As Exception
             MsgBox("CalculateExtensions", MsgBoxStyle.Critical, "Error")
@@ -699,9 +700,9 @@ Public Class indicator
         Else
             rsiAvgGain = rsiGainSum / period
             rsiAvgLoss = rsiLossSum / period
-            ' With no losses in the window the result is 50, not 100.
+            ' With no losses in the window the result is 100, or 50 when the closes did not move.
             If rsiAvgLoss = 0 Then
-                result = 50
+                result = If(rsiAvgGain = 0, 50, 100)
             Else
                 result = 100 - (100 / (1 + rsiAvgGain / rsiAvgLoss))
             End If

@@ -58,7 +58,12 @@ Public Class kb38k374
 
 #Region "Change and calcs"
     Private Sub TextBox_Close_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_Close.TextChanged
-        ' A last close of 20 and a close of 21 give (21 - 20) * 100 / 20 = "5.00".
+        ' A last close of 20 and a close of 21 give (21 - 20) * 100 / 20 = "5.00". A cleared or
+        ' non-numeric close shows no change.
+        If Not IsNumeric(TextBox_Close.Text) Then
+            Me.Label_dif.Text = ""
+            Exit Sub
+        End If
         Me.Label_dif.Text = Format((((TextBox_Close.Text - v8.yw92y19.bm5b10.pLastClose) * 100) / v8.yw92y19.bm5b10.pLastClose), "#,##0.00").ToString
         If Me.Label_dif.Text > 0 Then
             Me.Label_dif.ForeColor = Color.Green

@@ -73,13 +73,12 @@ Public Module tv73t298
     Public Function si69s303(strValor As String) As Decimal
 
         Dim strValorPonto As String = strValor.Replace(",", ".")
-        Dim lst As String() = strValorPonto.Split(".")
-        Dim NumDecimal As String = CDec(strValorPonto).ToString.Split(".")(0).ToString
+        Dim strSeparador As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
         Dim total As Decimal
 
-        ' The integer part changes length only when CDec took the dot as a group separator. For
-        ' example, "1.5" under a comma culture becomes 15, so it is reparsed as "1,5" = 1.5.
-        If NumDecimal.Length <> lst(0).Length Then
+        ' CDec reads the current culture's decimal point, so under a comma culture the value is
+        ' read with a comma: "0.5" is read as "0,5" = 0.5.
+        If strSeparador = "," Then
             total = CDec(strValor.Replace(".", ","))
         Else
             total = CDec(strValorPonto)

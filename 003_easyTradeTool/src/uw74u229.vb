@@ -662,7 +662,10 @@ Public Class uw74u229 'Dados
 
             du11d239 = invertDataset(ds).Copy()
             FindHighLow()
+            Return True
         Catch ex As Exception
+            ' A line that fails to read leaves the file open unless it is closed here.
+            FileClose(ID)
             MsgBox("Unable to fill dataset", MsgBoxStyle.Information)
             Return False
         End Try
@@ -720,7 +723,8 @@ Public Class uw74u229 'Dados
 
     ''' <summary>
     ''' Reverses row order and renumbers from 0, e.g. with 3 rows the last source row gets ID 0.
-    ''' Dots become commas in every column. On error, the rows copied so far are returned.
+    ''' Dots become commas in every column. On error, the error is shown and thrown on to the
+    ''' caller, so no partial data set is returned.
     ''' </summary>
     Private Function invertDataset(ByVal ds As DataSet) As DataSet
         Dim r As DataRow
@@ -741,6 +745,7 @@ Public Class uw74u229 'Dados
             Next
         Catch ex As Exception
             MsgBox("Error reading datafile")
+            Throw
         End Try
         Return invertedDS
     End Function
