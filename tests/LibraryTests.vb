@@ -36,7 +36,7 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
-    Public Sub ConnectionManager_WithNoDatabase_TestConnectionIsFalse()
+    Public Sub ConnectionManager_WithNoDatabase_TestConnectionIsFalse_AndOpenConnectionFails()
         Call New AuthenticationConfig With {.Server = "127.0.0.1,1", .Database = "none", .User = "sa", .Password = "x"}.Save()
         Assert.False(New ConnectionManager().TestConnection())
         Dim failed As Exception = Nothing
