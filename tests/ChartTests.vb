@@ -9,16 +9,16 @@ Public Class ChartTests
         Return Decimal.Parse(text.Replace(",", "."), CultureInfo.InvariantCulture)
     End Function
 
-    Private Shared Sub Click(ByVal chart As ni48n316, ByVal name As String)
+    Private Shared Sub Click(ByVal chart As ChartView, ByVal name As String)
         CType(chart.UsrCmdEditarChart1.Controls(0), ToolStrip).Items(name).PerformClick()
         Ui.Pump()
     End Sub
 
     ''' <summary>The chart window opened on a 60-day file, as the toolbar opens it.</summary>
-    Private Shared Function OpenChart(ByRef closes As List(Of Decimal)) As ni48n316
+    Private Shared Function OpenChart(ByRef closes As List(Of Decimal)) As ChartView
         Setup.Start()
         closes = Setup.WriteQuotes("TEST", 60)
-        Dim chart As ni48n316 = Global.My.MyProject.Forms.ni48n316
+        Dim chart As ChartView = Global.My.MyProject.Forms.ChartView
         chart.Show()
         Ui.Pump()
         Return chart
@@ -28,7 +28,7 @@ Public Class ChartTests
     Public Sub Open_LoadsTheFile_ShowsLastValuesSignalAndBindsTheReport()
         Ui.Run(Sub()
                    Dim closes As List(Of Decimal) = Nothing
-                   Dim chart As ni48n316 = OpenChart(closes)
+                   Dim chart As ChartView = OpenChart(closes)
                    Dim app As de12d1 = Setup.MainWindow.yw92y19
                    Assert.Equal(New Object() {"TEST"}, chart.cboDataFile.Items.Cast(Of Object)().ToArray())
                    Assert.Equal(closes(59), Number(chart.txtPrice.Text))
@@ -54,7 +54,7 @@ Public Class ChartTests
         Ui.Run(Sub()
                    Setup.Start(Setup.Registered.Where(Function(l) Not l.StartsWith("Peso")))
                    Setup.WriteQuotes("TEST", 60)
-                   Global.My.MyProject.Forms.ni48n316.Show()
+                   Global.My.MyProject.Forms.ChartView.Show()
                    Ui.Pump()
                End Sub)
         Assert.Equal(New String() {"You must get Data from the server."}, Ui.Messages)
@@ -67,7 +67,7 @@ Public Class ChartTests
             Ui.Run(Sub()
                        Setup.Start()
                        If empty Then File.WriteAllText(Path.Combine("Dados", "EMPTY.txt"), "")
-                       Global.My.MyProject.Forms.ni48n316.Show()
+                       Global.My.MyProject.Forms.ChartView.Show()
                        Ui.Pump()
                    End Sub)
             messages.Add(Ui.Messages.ToArray())
@@ -79,7 +79,7 @@ Public Class ChartTests
     <Fact>
     Public Sub ChartType_Indicators_AndSignalPeriod()
         Ui.Run(Sub()
-                   Dim chart As ni48n316 = OpenChart(Nothing)
+                   Dim chart As ChartView = OpenChart(Nothing)
                    chart.RadioButton_Line.Checked = True
                    Assert.Equal("Chart1.xml", chart.wv84w359.LocalReport.ReportPath)
                    Assert.True(chart.chkMMS1.Enabled AndAlso chart.chkMMS1.Checked)
@@ -99,7 +99,7 @@ Public Class ChartTests
     Public Sub ChartCommands_CutRetracementsProjectionsRefresh()
         Ui.Run(Sub()
                    Dim closes As List(Of Decimal) = Nothing
-                   Dim chart As ni48n316 = OpenChart(closes)
+                   Dim chart As ChartView = OpenChart(closes)
                    Dim quotes As DataTable = Nothing
                    Dim app As de12d1 = Setup.MainWindow.yw92y19
 
@@ -137,8 +137,8 @@ Public Class ChartTests
     Public Sub CustomData_EditSave_ThenCustomDayForecastAddsTomorrow()
         Ui.Run(Sub()
                    Dim closes As List(Of Decimal) = Nothing
-                   Dim chart As ni48n316 = OpenChart(closes)
-                   Dim custom As kb38k374 = Global.My.MyProject.Forms.kb38k374
+                   Dim chart As ChartView = OpenChart(closes)
+                   Dim custom As CustomDataView = Global.My.MyProject.Forms.CustomDataView
                    custom.Show()
                    Ui.Pump()
                    Assert.Equal(closes(59), Number(custom.TextBox_Close.Text))
@@ -171,7 +171,7 @@ Public Class ChartTests
     Public Sub SignalHistory_ListsEveryQuoteWithItsIndicators()
         Ui.Run(Sub()
                    OpenChart(Nothing)
-                   Dim history As ax2a407 = Global.My.MyProject.Forms.ax2a407
+                   Dim history As SignalHistoryView = Global.My.MyProject.Forms.SignalHistoryView
                    history.Show()
                    Ui.Pump()
                    Dim grid As DataTable = CType(history.DataGridView1.DataSource, DataTable)

@@ -116,7 +116,7 @@ Public Class DownloadTests
                    Download(Today.AddDays(-60), Today.AddDays(-1))
                    Setup.CloseWindows()
                    Setup.WriteQuotes("ZZZ", 60)
-                   Dim chart As ni48n316 = Global.My.MyProject.Forms.ni48n316
+                   Dim chart As ChartView = Global.My.MyProject.Forms.ChartView
                    chart.Show()
                    Ui.Pump()
                    Dim app As de12d1 = Setup.MainWindow.yw92y19

@@ -40,7 +40,7 @@ Public Class WindowsTests
         Dim afterSave As String() = Nothing
         Ui.Run(Sub()
                    Setup.Start()
-                   Dim list As du11d388 = Global.My.MyProject.Forms.du11d388
+                   Dim list As CodeListView = Global.My.MyProject.Forms.CodeListView
                    list.Show()
                    Ui.Pump()
                    Assert.Equal("", list.TextBox1.Text)

@@ -74,13 +74,13 @@ Public Class v8
     End Sub
 
     Private Sub ToolStripButton_Chart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Chart.Click
-        My.Forms.ni48n316.MdiParent = Me
-        My.Forms.ni48n316.Show()
+        My.Forms.ChartView.MdiParent = Me
+        My.Forms.ChartView.Show()
     End Sub
 
     Private Sub ToolStripButton_Custom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Custom.Click
-        My.Forms.kb38k374.MdiParent = Me
-        My.Forms.kb38k374.Show()
+        My.Forms.CustomDataView.MdiParent = Me
+        My.Forms.CustomDataView.Show()
     End Sub
 
     Private Sub ToolStripButton_Browser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Browser.Click
@@ -90,8 +90,8 @@ Public Class v8
     End Sub
 
     Private Sub ToolStripButton_OpenListCod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_OpenListCod.Click
-        My.Forms.du11d388.MdiParent = Me
-        My.Forms.du11d388.Show()
+        My.Forms.CodeListView.MdiParent = Me
+        My.Forms.CodeListView.Show()
     End Sub
 
     Private Sub ToolStripButton_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Close.Click
@@ -104,8 +104,8 @@ Public Class v8
     End Sub
 
     Private Sub ToolStripButton_History_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_History.Click
-        My.Forms.ax2a407.MdiParent = Me
-        My.Forms.ax2a407.Show()
+        My.Forms.SignalHistoryView.MdiParent = Me
+        My.Forms.SignalHistoryView.Show()
     End Sub
 
     Private Sub ToolStripButton_Download_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Download.Click

@@ -1,8 +1,8 @@
 Namespace easyTradeTool
-Public Class kb38k374
+Public Class CustomDataView
 
 #Region "Form One time Behavior"
-    Private Sub kb38k374_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CustomDataView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '    load Basic Data
         Me.TextBox_Open.Text = v8.yw92y19.bm5b10.Open
         Me.TextBox_High.Text = v8.yw92y19.bm5b10.High

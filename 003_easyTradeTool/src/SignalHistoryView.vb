@@ -1,5 +1,5 @@
 Namespace easyTradeTool
-Public Class ax2a407
+Public Class SignalHistoryView
 
     Dim mainData As de12d1
 
@@ -7,7 +7,7 @@ Public Class ax2a407
     ''' Data is copied into a new table once, on load, so later changes to the source are not shown
     ''' until the form is opened again.
     ''' </summary>
-    Private Sub ax2a407_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub SignalHistoryView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         mainData = My.Forms.v8.yw92y19
         ' These override the designer values, which turn several buttons on; the Close event is
         ' the only one handled here.

@@ -1,6 +1,6 @@
 Namespace easyTradeTool
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class du11d388
+Partial Class CodeListView
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -23,7 +23,7 @@ Partial Class du11d388
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(du11d388))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CodeListView))
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.UserCmdEditarSoGrava1 = New myUsrControls.UserCmdEditarSoGrava()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -71,7 +71,7 @@ Partial Class du11d388
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "List of codes"
         '
-        'du11d388
+        'CodeListView
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -81,7 +81,7 @@ Partial Class du11d388
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimumSize = New System.Drawing.Size(478, 342)
-        Me.Name = "du11d388"
+        Me.Name = "CodeListView"
         Me.ShowIcon = False
         Me.Text = "Edit file"
         Me.GroupBox1.ResumeLayout(False)

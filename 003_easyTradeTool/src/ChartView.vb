@@ -6,7 +6,7 @@ Imports System.ComponentModel
 Imports System.Xml
 
 Namespace easyTradeTool
-Public Class ni48n316
+Public Class ChartView
     Dim appData As de12d1
     Public gc23g318 As Boolean
     Dim chartFileName As String = "Chart2.xml"

@@ -1,6 +1,6 @@
 Namespace easyTradeTool
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ax2a407
+Partial Class SignalHistoryView
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -164,7 +164,7 @@ Partial Class ax2a407
         Me.colSTO.ReadOnly = True
         Me.colSTO.Width = 60
         '
-        'ax2a407
+        'SignalHistoryView
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -173,7 +173,7 @@ Partial Class ax2a407
         Me.Controls.Add(Me.UserCmdEditarSoGrava1)
         Me.MaximizeBox = False
         Me.MinimumSize = New System.Drawing.Size(478, 342)
-        Me.Name = "ax2a407"
+        Me.Name = "SignalHistoryView"
         Me.ShowIcon = False
         Me.Text = "Signal History"
         Me.GroupBox1.ResumeLayout(False)

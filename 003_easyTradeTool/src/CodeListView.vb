@@ -1,7 +1,7 @@
 Namespace easyTradeTool
-Public Class du11d388
+Public Class CodeListView
 
-    Private Sub du11d388_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CodeListView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim fullsearch As Boolean
         Dim info As New List(Of String)
         info = tv73t298.ps58p301(v8.yw92y19.kv39k9.CodeListFile, fullsearch)

@@ -1,6 +1,6 @@
 Namespace easyTradeTool
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class kb38k374
+Partial Class CustomDataView
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -23,7 +23,7 @@ Partial Class kb38k374
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(kb38k374))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CustomDataView))
         Me.Label_Open = New System.Windows.Forms.Label
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.Label_dif = New System.Windows.Forms.Label
@@ -170,7 +170,7 @@ Partial Class kb38k374
         Me.UserCmdEditarSoGrava1.Size = New System.Drawing.Size(364, 44)
         Me.UserCmdEditarSoGrava1.TabIndex = 4
         '
-        'kb38k374
+        'CustomDataView
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -180,7 +180,7 @@ Partial Class kb38k374
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
-        Me.Name = "kb38k374"
+        Me.Name = "CustomDataView"
         Me.ShowIcon = False
         Me.Text = "Custom Data"
         Me.GroupBox1.ResumeLayout(False)

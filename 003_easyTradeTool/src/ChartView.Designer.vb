@@ -1,6 +1,6 @@
 Namespace easyTradeTool
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ni48n316
+Partial Class ChartView
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -24,7 +24,7 @@ Partial Class ni48n316
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ni48n316))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ChartView))
         Dim ReportDataSource1 As Microsoft.Reporting.WinForms.ReportDataSource = New Microsoft.Reporting.WinForms.ReportDataSource
         Me.txtStart = New System.Windows.Forms.TextBox
         Me.lblStart = New System.Windows.Forms.Label
@@ -1078,7 +1078,7 @@ Partial Class ni48n316
         Me.UsrCmdEditarChart1.Size = New System.Drawing.Size(191, 44)
         Me.UsrCmdEditarChart1.TabIndex = 48
         '
-        'ni48n316
+        'ChartView
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -1096,7 +1096,7 @@ Partial Class ni48n316
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimumSize = New System.Drawing.Size(868, 585)
-        Me.Name = "ni48n316"
+        Me.Name = "ChartView"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Chart Analysis"
         Me.GroupBox1.ResumeLayout(False)
