@@ -33,15 +33,15 @@ Public Class ChartTests
                    Assert.Equal(New Object() {"TEST"}, chart.cboDataFile.Items.Cast(Of Object)().ToArray())
                    Assert.Equal(closes(59), Number(chart.txtPrice.Text))
                    Assert.Equal(Math.Round((closes(59) - closes(58)) / closes(58) * 100, 2).ToString() & "%", chart.txtPercPrice.Text)
-                   Assert.Equal(CDec(app.cc8c8.Rsi), Number(chart.txtValueRSI.Text))
+                   Assert.Equal(CDec(app.Indicators.Rsi), Number(chart.txtValueRSI.Text))
                    Assert.Equal(chart.sr68s332(Number(chart.txtValueRSI.Text), 70, 30, 1), chart.txtValueRSI.ForeColor)
-                   Assert.Equal(60, app.hs28h11.du11d239.Tables(1).Rows.Count)
-                   Assert.InRange(CInt(app.cc8c8.GreenSignal), 1, 100)
+                   Assert.Equal(60, app.Quotes.dsQuotes.Tables(1).Rows.Count)
+                   Assert.InRange(CInt(app.Indicators.GreenSignal), 1, 100)
                    Assert.Equal(New String() {"Day Min: " & FormatDateTime(Today.AddDays(-60 + closes.IndexOf(closes.Min())), DateFormat.ShortDate),
                                               "Day Max: " & FormatDateTime(Today.AddDays(-60 + closes.IndexOf(closes.Max())), DateFormat.ShortDate)},
                                 New String() {chart.Label17.Text, chart.Label18.Text})
                    Assert.Equal("Chart2.xml", chart.wv84w359.LocalReport.ReportPath)
-                   Assert.Equal(New Object() {app.hs28h11.du11d239.Tables(0), app.hs28h11.du11d239.Tables(1)},
+                   Assert.Equal(New Object() {app.Quotes.dsQuotes.Tables(0), app.Quotes.dsQuotes.Tables(1)},
                                 chart.wv84w359.LocalReport.DataSources.Select(Function(d) d.Value).ToArray())
                    Assert.Contains(chart.wv84w359.LocalReport.Parameters, Function(p) p.Name = "paramAmareloSup" AndAlso p.Value = "60")
                    Assert.False(chart.ProgressBar1.Visible)
@@ -117,18 +117,18 @@ Public Class ChartTests
                    chart.TrackBar_Start.Value = 10
                    chart.TrackBar_Stop.Value = 40
                    Click(chart, "ToolStripButton_ChartCut")
-                   quotes = app.hs28h11.du11d239.Tables(0)
+                   quotes = app.Quotes.dsQuotes.Tables(0)
                    Assert.Equal(31, quotes.Rows.Count)
                    Assert.Equal(Enumerable.Range(0, 31).ToArray(), quotes.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
                    Assert.Equal(closes(10), Number(CStr(quotes.Rows(0)(5))))
-                   Assert.Equal(31, app.hs28h11.du11d239.Tables(1).Rows.Count)
+                   Assert.Equal(31, app.Quotes.dsQuotes.Tables(1).Rows.Count)
 
                    chart.TrackBar_Start.Value = chart.TrackBar_Stop.Value
                    Click(chart, "ToolStripButton_ChartCut")
                    Assert.Equal(New String() {"Track Bar Start value must be less then Track Bar Stop value"}, Ui.Messages)
 
                    Click(chart, "ToolStripButton_Refresh")
-                   Assert.Equal(60, app.hs28h11.du11d239.Tables(0).Rows.Count)
+                   Assert.Equal(60, app.Quotes.dsQuotes.Tables(0).Rows.Count)
                    Assert.Equal("", chart.txt382.Text)
                End Sub)
     End Sub
@@ -156,11 +156,11 @@ Public Class ChartTests
                    Assert.Equal(New String() {"Did you want to save?"}, Ui.Messages)
                    Assert.True(custom.IsDisposed)
                    Dim app As de12d1 = Setup.MainWindow.yw92y19
-                   Assert.Equal(newClose.ToString(CultureInfo.InvariantCulture), app.bm5b10.Close)
+                   Assert.Equal(newClose.ToString(CultureInfo.InvariantCulture), app.LastQuote.Close)
 
                    chart.RadioButton_CustomDayForecast.Checked = True
                    Click(chart, "ToolStripButton_Refresh")
-                   Dim quotes As DataTable = app.hs28h11.du11d239.Tables(0)
+                   Dim quotes As DataTable = app.Quotes.dsQuotes.Tables(0)
                    Assert.Equal(61, quotes.Rows.Count)
                    Assert.Equal(Today.AddDays(1), CDate(quotes.Rows(60)(1)))
                    Assert.Equal(newClose, Number(CStr(quotes.Rows(60)(5))))
@@ -175,7 +175,7 @@ Public Class ChartTests
                    history.Show()
                    Ui.Pump()
                    Dim grid As DataTable = CType(history.DataGridView1.DataSource, DataTable)
-                   Dim indicators As DataTable = Setup.MainWindow.yw92y19.hs28h11.du11d239.Tables(1)
+                   Dim indicators As DataTable = Setup.MainWindow.yw92y19.Quotes.dsQuotes.Tables(1)
                    Assert.Equal(60, grid.Rows.Count)
                    For Each i As Integer In {0, 30, 59}
                        Assert.Equal(New Object() {indicators.Rows(i)("strGreen"), indicators.Rows(i)("strRSI"), indicators.Rows(i)("strMACD"), indicators.Rows(i)("strSTOD")},

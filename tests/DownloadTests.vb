@@ -103,7 +103,7 @@ Public Class DownloadTests
     <Fact>
     Public Sub UnknownSymbol_FailsItsDownload()
         Ui.Run(Sub()
-                   Setup.Start().hs28h11.getDataTXT({"ZZZ"}, Today.AddDays(-5), Today)
+                   Setup.Start().Quotes.getDataTXT({"ZZZ"}, Today.AddDays(-5), Today)
                End Sub)
         Assert.Equal(New String() {"Download Failed for ZZZ. Probably the title is not available for download."}, Ui.Messages)
         Assert.Empty(File.ReadAllLines(Path.Combine("Dados", "ZZZ.txt")))
@@ -124,16 +124,16 @@ Public Class DownloadTests
                    chart.cboDataFile.SelectedItem = "BBB"
                    Dim close As String = File.ReadAllLines(Path.Combine("Dados", "BBB.txt"))(0).Split(";"c)(4)
                    Assert.Equal(close, chart.txtPrice.Text.Replace(",", "."))
-                   Assert.Equal(60, app.hs28h11.du11d239.Tables(1).Rows.Count)
+                   Assert.Equal(60, app.Quotes.dsQuotes.Tables(1).Rows.Count)
                    Assert.Empty(Ui.Messages)
 
                    chart.RadioButton_GetCurrentQuotes.Checked = True
                    CType(chart.UsrCmdEditarChart1.Controls(0), ToolStrip).Items("ToolStripButton_Refresh").PerformClick()
-                   Dim quotes As DataTable = app.hs28h11.du11d239.Tables(0)
+                   Dim quotes As DataTable = app.Quotes.dsQuotes.Tables(0)
                    Assert.Equal(61, quotes.Rows.Count)
                    Assert.Equal(Today, CDate(quotes.Rows(60)(1)))
                    chart.cboDataFile.SelectedItem = "ZZZ"
-                   Assert.Equal(60, app.hs28h11.du11d239.Tables(0).Rows.Count)
+                   Assert.Equal(60, app.Quotes.dsQuotes.Tables(0).Rows.Count)
                End Sub)
         Assert.Equal(New String() {"Current quotes not updated"}, Ui.Messages)
     End Sub

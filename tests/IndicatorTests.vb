@@ -15,14 +15,14 @@ Public Class IndicatorTests
                 Today.AddDays(i - closes.Length), closes(i) - 0.2D, closes(i) + 0.3D, closes(i) - 0.7D, closes(i), 1000 + 100 * i))
         Next
         File.WriteAllLines("Dados/SERIES.txt", lines)
-        app.hs28h11.lg44l238 = "Dados/SERIES.txt"
-        app.hs28h11.fillDataSetFromTXT()
+        app.Quotes.FileName = "Dados/SERIES.txt"
+        app.Quotes.fillDataSetFromTXT()
         With app.kv39k9
             .RsiPeriod = "3" : .FastMaPeriod = "2" : .SlowMaPeriod = "3" : .MacdPeriod = "2"
             .StochKPeriod = "3" : .StochDPeriod = "2" : .VolumeADPeriod = "2" : .CurrentLevel = "0"
         End With
         configure(app.kv39k9)
-        app.cc8c8.Calculate("2")
+        app.Indicators.Calculate("2")
         Return app
     End Function
 
@@ -32,7 +32,7 @@ Public Class IndicatorTests
     Public Sub Indicators_OnAKnownSeries()
         Dim app As de12d1 = Calculated(Closes, Sub(u)
                                                End Sub)
-        With app.cc8c8
+        With app.Indicators
             ' RSI 3: gains 1.5, 1.5 and loss 0.5 in the last three changes.
             Assert.Equal(100 - 100 / (1 + (3 / 3) / (0.5 / 3)), CDbl(.Rsi), 6)
             ' Volume A/D 2: multiplier (0.7 - 0.3) / 1 = 0.4 of volumes 1600 and 1700.
@@ -47,12 +47,12 @@ Public Class IndicatorTests
             Assert.Equal(14D, CDec(.LastClose))
             Assert.Equal(12.5D, CDec(.PrevClose))
         End With
-        Dim indicators As DataTable = app.hs28h11.du11d239.Tables(1)
+        Dim indicators As DataTable = app.Quotes.dsQuotes.Tables(1)
         Assert.Equal(Closes.Length, indicators.Rows.Count)
         Assert.Equal("88,00", CStr(indicators.Rows(7)("strSTOK")))
         ' Only rising closes in the RSI window: no losses give 100.
         Assert.Equal(100D, CDec(Calculated({10D, 11D, 12D, 13D, 14D}, Sub(u)
-                                                                         End Sub).cc8c8.Rsi))
+                                                                         End Sub).Indicators.Rsi))
     End Sub
 
     <Fact>
@@ -63,12 +63,12 @@ Public Class IndicatorTests
                                                u.WeightLastPrice = "100" : u.CurrentLevel = "50"
                                            End Sub)
         ' The last bar rose (100) and the one before fell (0): the 2-bar mean is 50.
-        Assert.Equal(50, CInt(app.cc8c8.GreenSignal))
-        Assert.Equal(50, CInt(app.cc8c8.RedSignal))
-        Dim last As DataRow = app.hs28h11.du11d239.Tables(1).Rows(7)
+        Assert.Equal(50, CInt(app.Indicators.GreenSignal))
+        Assert.Equal(50, CInt(app.Indicators.RedSignal))
+        Dim last As DataRow = app.Quotes.dsQuotes.Tables(1).Rows(7)
         Assert.Equal(New String() {"50", "50", "50"}, New String() {CStr(last("strGreen")), CStr(last("strRed")), CStr(last("strYellow"))})
         ' Bars 3 to 7 are scored: RSI and MACD are 0 while they warm up.
-        Assert.Equal(5, app.cc8c8.SignalLog.Count)
+        Assert.Equal(5, app.Indicators.SignalLog.Count)
     End Sub
 
     <Fact>
@@ -76,12 +76,12 @@ Public Class IndicatorTests
         Dim events As New List(Of String)
         Dim app As de12d1 = Calculated(Closes, Sub(u)
                                                End Sub)
-        AddHandler app.cc8c8.CalculationDone, Sub() events.Add("done")
-        app.hs28h11.tt74t257(3, 3)
-        app.cc8c8.Calculate("2")
+        AddHandler app.Indicators.CalculationDone, Sub() events.Add("done")
+        app.Quotes.CutRange(3, 3)
+        app.Indicators.Calculate("2")
         Assert.Equal(New String() {"done"}, events)
-        Assert.Equal(0D, CDec(app.cc8c8.Rsi))
-        Assert.Equal(0D, CDec(app.cc8c8.LastClose))
+        Assert.Equal(0D, CDec(app.Indicators.Rsi))
+        Assert.Equal(0D, CDec(app.Indicators.LastClose))
     End Sub
 
     <Fact>
@@ -139,26 +139,26 @@ Public Class IndicatorTests
         Ui.Run(Sub() app = Setup.Start())
         File.WriteAllLines("Dados/T.txt", {"02-01-2026;1.5;2.5;1;1.8;200", "01-01-2026;1;2.2;0.4;1.5;150", "31-12-2025;1;2;0.5;1.2;100"})
         File.WriteAllLines("Dados/C.csv", {"Date,Open,High,Low,Close,Volume,Adj Close", "2026-01-02,1.5,2,1,1.8,200,1.8", "2026-01-01,1,2,0.5,1.2,100,1.2"})
-        Dim quotes As uw74u229 = app.hs28h11
+        Dim quotes As QuoteData = app.Quotes
         Ui.Run(Sub()
-                   quotes.lg44l238 = "Dados/T.txt"
+                   quotes.FileName = "Dados/T.txt"
                    Assert.True(quotes.fillDataSetFromTXT())
-                   Dim rows As DataRowCollection = quotes.du11d239.Tables(0).Rows
+                   Dim rows As DataRowCollection = quotes.dsQuotes.Tables(0).Rows
                    Assert.Equal(New Object() {0, New Date(2025, 12, 31), "1,2"}, New Object() {rows(0)(0), rows(0)(1), rows(0)(5)})
-                   Assert.Equal(New Object() {2, "1,8", 2, 1}, New Object() {rows(2)(0), rows(2)(5), quotes.tg73t240, quotes.rx65r241})
-                   quotes.lg44l238 = "Dados/C.csv"
+                   Assert.Equal(New Object() {2, "1,8", 2, 1}, New Object() {rows(2)(0), rows(2)(5), quotes.HighIndex, quotes.LowIndex})
+                   quotes.FileName = "Dados/C.csv"
                    Assert.True(quotes.fillDataSetFromCSV())
-                   Assert.Equal(New Object() {New Date(2026, 1, 1), "1,2", "1,8"}, New Object() {quotes.du11d239.Tables(0).Rows(0)(1), quotes.ei16e251(0).Replace(".", ","), quotes.ei16e251(1).Replace(".", ",")})
+                   Assert.Equal(New Object() {New Date(2026, 1, 1), "1,2", "1,8"}, New Object() {quotes.dsQuotes.Tables(0).Rows(0)(1), quotes.GetClose(0).Replace(".", ","), quotes.GetClose(1).Replace(".", ",")})
                End Sub)
         Ui.Run(Sub()
                    File.WriteAllLines("Dados/T.txt", {"02-01-2026;1.5;2;1;1.8;200", ";1;2;0.5;1.5;150", "31-12-2025;1;2;0.5;1.2;100"})
-                   quotes.lg44l238 = "Dados/T.txt"
+                   quotes.FileName = "Dados/T.txt"
                    Assert.False(quotes.fillDataSetFromTXT())
-                   Assert.Equal(0, quotes.du11d239.Tables(0).Rows.Count)
+                   Assert.Equal(0, quotes.dsQuotes.Tables(0).Rows.Count)
                    File.WriteAllLines("Dados/T.txt", {"02-01-2026;1.5"})
                    read = quotes.fillDataSetFromTXT()
                    File.AppendAllLines("Dados/C.csv", {"x,y"})
-                   quotes.lg44l238 = "Dados/C.csv"
+                   quotes.FileName = "Dados/C.csv"
                    quotes.fillDataSetFromCSV()
                End Sub)
         Assert.False(read)

@@ -51,7 +51,7 @@ Public Module Setup
         Dim folder As String = NewFolder()
         WriteConfig(If(config, Registered))
         Dim app As de12d1 = MainWindow.yw92y19
-        app.mw45m6 = folder & "\"
+        app.AppPath = folder & "\"
         app.w84w12()
         Return app
     End Function

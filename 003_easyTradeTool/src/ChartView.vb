@@ -26,11 +26,11 @@ Public Class ChartView
             appData = v8.yw92y19
             ' Handlers are attached before wx85w331, because selecting the first data file there
             ' loads and calculates data and raises these events.
-            AddHandler appData.cc8c8.CalculationDone, AddressOf ShowLastValues
-            AddHandler appData.cc8c8.SignalsCalculated, AddressOf ShowSignalLight
-            AddHandler appData.cc8c8.ExtensionsCalculated, AddressOf ShowProjections
-            AddHandler appData.cc8c8.RetracementsCalculated, AddressOf ShowRetracements
-            AddHandler appData.cc8c8.DataCleared, AddressOf ShowRange
+            AddHandler appData.Indicators.CalculationDone, AddressOf ShowLastValues
+            AddHandler appData.Indicators.SignalsCalculated, AddressOf ShowSignalLight
+            AddHandler appData.Indicators.ExtensionsCalculated, AddressOf ShowProjections
+            AddHandler appData.Indicators.RetracementsCalculated, AddressOf ShowRetracements
+            AddHandler appData.Indicators.DataCleared, AddressOf ShowRange
             gc23g318 = False
             cboFibo.SelectedIndex = 0
             chkMMS1.Enabled = False
@@ -45,16 +45,16 @@ Public Class ChartView
             ElseIf appData.kv39k9.ReadFromTXT = True Then
                 RadioButton_GetCurrentQuotes.Enabled = True
             End If
-            If appData.hs28h11.du11d239.tables.count > 0 Then
+            If appData.Quotes.dsQuotes.tables.count > 0 Then
                 ' Data is treated as missing when the table has no rows or when neither WeightRSI
                 ' nor WeightMACD is set.
-                If Not appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Or (appData.kv39k9.WeightRSI Is Nothing And appData.kv39k9.WeightMACD Is Nothing) Then
+                If Not appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Or (appData.kv39k9.WeightRSI Is Nothing And appData.kv39k9.WeightMACD Is Nothing) Then
                     If appData.kv39k9.ReadFromCSV = "True" Then
-                        If Not System.IO.File.Exists(appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".csv") Then
+                        If Not System.IO.File.Exists(appData.AppPath & "Dados\" & cboDataFile.SelectedItem & ".csv") Then
                             MsgBox("Data file missing (.CSV)", MsgBoxStyle.Information)
                         End If
                     ElseIf appData.kv39k9.ReadFromTXT = "True" Then
-                        If Not System.IO.File.Exists(appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".txt") Then
+                        If Not System.IO.File.Exists(appData.AppPath & "Dados\" & cboDataFile.SelectedItem & ".txt") Then
                             MsgBox("Data file missing (.TXT) - You must get Data from the server", MsgBoxStyle.Information)
                         End If
                     End If
@@ -76,37 +76,37 @@ Public Class ChartView
         GroupBox6.Visible = False
         GroupBox7.Visible = False
         PictureBox1.Image = My.Resources.SemaforoApagado
-        appData.cc8c8.ResetValues()
+        appData.Indicators.ResetValues()
     End Sub
 
     Private Sub cboDataFile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDataFile.SelectedIndexChanged
         ew16e344(True, True, True)
         If appData.kv39k9.ReadFromCSV = "True" Then
-            appData.hs28h11.lg44l238 = appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".csv"
-            appData.hs28h11.fillDataSetFromCSV()
+            appData.Quotes.FileName = appData.AppPath & "Dados\" & cboDataFile.SelectedItem & ".csv"
+            appData.Quotes.fillDataSetFromCSV()
         Else
-            appData.hs28h11.lg44l238 = appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".txt"
-            appData.hs28h11.fillDataSetFromTXT()
+            appData.Quotes.FileName = appData.AppPath & "Dados\" & cboDataFile.SelectedItem & ".txt"
+            appData.Quotes.fillDataSetFromTXT()
         End If
 
         If RadioButton_GetCurrentQuotes.Checked Then
-            If Not appData.hs28h11.uu76u258(cboDataFile.SelectedItem) Then
+            If Not appData.Quotes.GetCurrentQuotes(cboDataFile.SelectedItem) Then
                 MsgBox("Current quotes not updated")
             End If
         End If
-        appData.bm5b10.LoadLastQuote()
+        appData.LastQuote.LoadLastQuote()
         If RadioButton_CustomDayForecast.Checked Then
-            appData.hs28h11.gf23g260(appData.bm5b10.Open, appData.bm5b10.High, appData.bm5b10.Low, appData.bm5b10.Close, appData.bm5b10.Volume)
+            appData.Quotes.AddCustomDay(appData.LastQuote.Open, appData.LastQuote.High, appData.LastQuote.Low, appData.LastQuote.Close, appData.LastQuote.Volume)
         End If
 
         If IsNumeric(appData.kv39k9.WeightRSI) And IsNumeric(appData.kv39k9.WeightMACD) And IsNumeric(appData.kv39k9.WeightFastSTO) And IsNumeric(appData.kv39k9.WeightLastPrice) Then
             wb83w343()
-            appData.cc8c8.CalculateRetracements(txtTrackBarStart.Text, txtTrackBarStop.Text)
+            appData.Indicators.CalculateRetracements(txtTrackBarStart.Text, txtTrackBarStop.Text)
             SaveIndicatorParameters()
             ShowChart()
 
             Dim lastQuoteDate As Date
-            lastQuoteDate = appData.hs28h11.eh14e247(appData.hs28h11.du11d239.tables(0).rows.count - 1)
+            lastQuoteDate = appData.Quotes.GetDate(appData.Quotes.dsQuotes.tables(0).rows.count - 1)
             ' The warning shows when the last quote is older than yesterday: a last quote on
             ' Monday warns on Wednesday but not on Tuesday. "1-1-1900" is excluded from the
             ' warning.
@@ -123,13 +123,13 @@ Public Class ChartView
         If System.IO.File.Exists("Chart1.xml") And System.IO.File.Exists("Chart2.xml") Then
             ' Row limits only warn: above 300 rows rendering may be slow, and below 30 rows some
             ' indicators may not be calculated. The chart is drawn in both cases.
-            If appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count > 300 Then
+            If appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count > 300 Then
                 MsgBox("File too large. It may take a few of time to open depending to performance of the machine.", MsgBoxStyle.Information)
-            ElseIf appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count < 30 Then
+            ElseIf appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count < 30 Then
                 MsgBox("Insuficient rows. Some indicators may not be calculated.", MsgBoxStyle.Information, "Calculation of Indicators")
             End If
             ' An empty signal box is passed as "0".
-            appData.cc8c8.Calculate(IIf(cu8c119.Text = "", "0", cu8c119.Text))
+            appData.Indicators.Calculate(IIf(cu8c119.Text = "", "0", cu8c119.Text))
             kf40k361()
             oa51o358()
         Else
@@ -138,7 +138,7 @@ Public Class ChartView
     End Sub
 
     Private Sub RadioButton_Line_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_Line.CheckedChanged
-        If appData.hs28h11.du11d239.Tables.Count > 0 Then
+        If appData.Quotes.dsQuotes.Tables.Count > 0 Then
             If RadioButton_Line.Checked Then
                 ' Chart1.xml draws the line chart. The moving average options are enabled and
                 ' checked only for this chart.
@@ -157,7 +157,7 @@ Public Class ChartView
         ' The designer checks this button inside InitializeComponent, so this handler first runs
         ' before Form_Load has set appData.
         If Not appData Is Nothing Then 'primeiro load e qdo estiver a instanciar data file
-            If appData.hs28h11.du11d239.Tables.Count > 0 Then
+            If appData.Quotes.dsQuotes.Tables.Count > 0 Then
                 If RadioButton_Candlestick.Checked Then
                     ' Chart2.xml draws candlesticks. Here projections are cleared and the moving
                     ' averages are turned off.
@@ -178,10 +178,10 @@ Public Class ChartView
     End Sub
 
     Private Sub TrackBar_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar_Start.ValueChanged, TrackBar_Stop.ValueChanged
-        Label17.Text = "Day Min: " & FormatDateTime(appData.hs28h11.eh14e247(TrackBar_Start.Value), DateFormat.ShortDate).ToString()
-        Label18.Text = "Day Max: " & FormatDateTime(appData.hs28h11.eh14e247(TrackBar_Stop.Value), DateFormat.ShortDate).ToString()
-        txtTrackBarStart.Text = appData.hs28h11.kc39k250(TrackBar_Start.Value).ToString().Replace(".", ",")
-        txtTrackBarStop.Text = appData.hs28h11.yf90y249(TrackBar_Stop.Value).ToString().Replace(".", ",")
+        Label17.Text = "Day Min: " & FormatDateTime(appData.Quotes.GetDate(TrackBar_Start.Value), DateFormat.ShortDate).ToString()
+        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.GetDate(TrackBar_Stop.Value), DateFormat.ShortDate).ToString()
+        txtTrackBarStart.Text = appData.Quotes.GetLow(TrackBar_Start.Value).ToString().Replace(".", ",")
+        txtTrackBarStop.Text = appData.Quotes.GetHigh(TrackBar_Stop.Value).ToString().Replace(".", ",")
         ' The range counts index steps: Start 10 and Stop 40 give 30.
         lblTrackRange.Text = (TrackBar_Stop.Value - TrackBar_Start.Value).ToString().Replace(".", ",")
     End Sub
@@ -191,7 +191,7 @@ Public Class ChartView
         ' Same guard as the candlestick handler: RadioButton_Signal is checked in the designer,
         ' before appData exists.
         If appData IsNot Nothing Then
-            If appData.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268) IsNot Nothing Then
+            If appData.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268) IsNot Nothing Then
                 oa51o358()
                 wv84w359.RefreshReport()
             End If
@@ -325,12 +325,12 @@ Public Class ChartView
     '-----------------------------------------------------------------------------------------------------------------------
 
     Private Sub ShowLastValues()
-        txtPrice.Text = appData.cc8c8.LastClose.ToString().Replace(".", ",")
+        txtPrice.Text = appData.Indicators.LastClose.ToString().Replace(".", ",")
         Dim _percentagemValor As Decimal = 0
-        If appData.cc8c8.LastClose > 0 Then
+        If appData.Indicators.LastClose > 0 Then
             ' Percent change against PrevClose, rounded to 2 places: 10.5 against 10 gives 5. When
             ' LastClose is 0 or less, 0% is shown.
-            _percentagemValor = Math.Round(((si69s303(CStr(appData.cc8c8.LastClose)) - si69s303(appData.cc8c8.PrevClose)) / si69s303(appData.cc8c8.PrevClose)) * 100, 2)
+            _percentagemValor = Math.Round(((si69s303(CStr(appData.Indicators.LastClose)) - si69s303(appData.Indicators.PrevClose)) / si69s303(appData.Indicators.PrevClose)) * 100, 2)
         End If
         txtPercPrice.Text = _percentagemValor.ToString() & "%"
         If _percentagemValor > 0 Then
@@ -344,47 +344,47 @@ Public Class ChartView
             txtPrice.ForeColor = Color.Black
         End If
 
-        If appData.cc8c8.LastClose > appData.cc8c8.PrevClose Then
+        If appData.Indicators.LastClose > appData.Indicators.PrevClose Then
             ca10c333(PictureBox_SetaPrice, "Green")
-        ElseIf appData.cc8c8.LastClose < appData.cc8c8.PrevClose Then
+        ElseIf appData.Indicators.LastClose < appData.Indicators.PrevClose Then
             ca10c333(PictureBox_SetaPrice, "Red")
         Else
             ca10c333(PictureBox_SetaPrice, "Black")
         End If
 
-        txtValueRSI.Text = appData.cc8c8.Rsi.ToString().Replace(".", ",")
+        txtValueRSI.Text = appData.Indicators.Rsi.ToString().Replace(".", ",")
         ' 70 and above is red and 30 and below is green; the colour is read back from the
         ' formatted text.
         txtValueRSI.ForeColor = sr68s332(si69s303(txtValueRSI.Text), 70, 30, 1)
-        If appData.cc8c8.Rsi > appData.cc8c8.PrevRsi Then
+        If appData.Indicators.Rsi > appData.Indicators.PrevRsi Then
             ca10c333(PictureBox_SetaRSI, "Green")
-        ElseIf appData.cc8c8.Rsi < appData.cc8c8.PrevRsi Then
+        ElseIf appData.Indicators.Rsi < appData.Indicators.PrevRsi Then
             ca10c333(PictureBox_SetaRSI, "Red")
         Else
             ca10c333(PictureBox_SetaRSI, "Black")
         End If
 
-        txtValueMACD.Text = appData.cc8c8.Macd.ToString().Replace(".", ",")
+        txtValueMACD.Text = appData.Indicators.Macd.ToString().Replace(".", ",")
         txtValueMACD.ForeColor = sr68s332(si69s303(txtValueMACD.Text), 0, 0, 2)
-        If appData.cc8c8.Macd > appData.cc8c8.PrevMacd Then
+        If appData.Indicators.Macd > appData.Indicators.PrevMacd Then
             ca10c333(PictureBox_SetaMACD, "Green")
-        ElseIf appData.cc8c8.Macd < appData.cc8c8.PrevMacd Then
+        ElseIf appData.Indicators.Macd < appData.Indicators.PrevMacd Then
             ca10c333(PictureBox_SetaMACD, "Red")
         Else
             ca10c333(PictureBox_SetaMACD, "Black")
         End If
 
         ' A zero Volume shows 0 instead of dividing by it.
-        If appData.cc8c8.Volume = 0 Then
+        If appData.Indicators.Volume = 0 Then
             txtValueVolumeAD.Text = 0
         Else
             ' Shows the ratio VolumeAD / Volume rounded to 2 places: 150 over 100 gives 1,5.
-            txtValueVolumeAD.Text = Math.Round(si69s303(appData.cc8c8.VolumeAD) / si69s303(appData.cc8c8.Volume), 2).ToString().Replace(".", ",")
+            txtValueVolumeAD.Text = Math.Round(si69s303(appData.Indicators.VolumeAD) / si69s303(appData.Indicators.Volume), 2).ToString().Replace(".", ",")
         End If
         txtValueVolumeAD.ForeColor = sr68s332(si69s303(txtValueVolumeAD.Text), 0, 0, 2)
-        If appData.cc8c8.VolumeAD > appData.cc8c8.PrevVolumeAD Then
+        If appData.Indicators.VolumeAD > appData.Indicators.PrevVolumeAD Then
             ca10c333(PictureBox_SetaVolAD, "Green")
-        ElseIf appData.cc8c8.VolumeAD < appData.cc8c8.PrevVolumeAD Then
+        ElseIf appData.Indicators.VolumeAD < appData.Indicators.PrevVolumeAD Then
             ca10c333(PictureBox_SetaVolAD, "Red")
         Else
             ca10c333(PictureBox_SetaVolAD, "Black")
@@ -392,11 +392,11 @@ Public Class ChartView
 
         ' Shows the average of the two values: 60 and 70 give 65. The arrow below compares this
         ' average with the average of PrevStochD and PrevStochK.
-        txtValueFastSTO.Text = Math.Round((si69s303(appData.cc8c8.StochD) + si69s303(appData.cc8c8.StochK)) / 2, 2).ToString().Replace(".", ",")
+        txtValueFastSTO.Text = Math.Round((si69s303(appData.Indicators.StochD) + si69s303(appData.Indicators.StochK)) / 2, 2).ToString().Replace(".", ",")
         txtValueFastSTO.ForeColor = sr68s332(si69s303(txtValueFastSTO.Text), 20, 80, 3)
-        If ((si69s303(appData.cc8c8.StochD) + si69s303(appData.cc8c8.StochK)) / 2) > ((si69s303(appData.cc8c8.PrevStochD) + si69s303(appData.cc8c8.PrevStochK)) / 2) Then
+        If ((si69s303(appData.Indicators.StochD) + si69s303(appData.Indicators.StochK)) / 2) > ((si69s303(appData.Indicators.PrevStochD) + si69s303(appData.Indicators.PrevStochK)) / 2) Then
             ca10c333(PictureBox_SetaSTO, "Green")
-        ElseIf ((si69s303(appData.cc8c8.StochD) + si69s303(appData.cc8c8.StochK)) / 2) < ((si69s303(appData.cc8c8.PrevStochD) + si69s303(appData.cc8c8.PrevStochK)) / 2) Then
+        ElseIf ((si69s303(appData.Indicators.StochD) + si69s303(appData.Indicators.StochK)) / 2) < ((si69s303(appData.Indicators.PrevStochD) + si69s303(appData.Indicators.PrevStochK)) / 2) Then
             ca10c333(PictureBox_SetaSTO, "Red")
         Else
             ca10c333(PictureBox_SetaSTO, "Black")
@@ -406,31 +406,31 @@ Public Class ChartView
     Private Sub ShowSignalLight()
         ' Above UpperYellowLimit is green. From LowerYellowLimit to UpperYellowLimit, both ends included, is yellow. Below
         ' LowerYellowLimit is red.
-        If appData.cc8c8.GreenSignal > appData.kv39k9.UpperYellowLimit Then
+        If appData.Indicators.GreenSignal > appData.kv39k9.UpperYellowLimit Then
             PictureBox1.Image = My.Resources.SemaforoVerde
-        ElseIf appData.cc8c8.GreenSignal <= appData.kv39k9.UpperYellowLimit And appData.cc8c8.GreenSignal >= appData.kv39k9.LowerYellowLimit Then
+        ElseIf appData.Indicators.GreenSignal <= appData.kv39k9.UpperYellowLimit And appData.Indicators.GreenSignal >= appData.kv39k9.LowerYellowLimit Then
             PictureBox1.Image = My.Resources.SemaforoAmarelo
-        ElseIf appData.cc8c8.GreenSignal < appData.kv39k9.LowerYellowLimit Then
+        ElseIf appData.Indicators.GreenSignal < appData.kv39k9.LowerYellowLimit Then
             PictureBox1.Image = My.Resources.SemaforoVermelho
         End If
     End Sub
 
     Private Sub ShowProjections()
-        txtProj382.Text = si69s303(appData.cc8c8.Extension1618.ToString()).ToString().Replace(".", ",")
-        txtProj50.Text = si69s303(appData.cc8c8.Extension100.ToString()).ToString().Replace(".", ",")
-        txtProj618.Text = si69s303(appData.cc8c8.Extension618.ToString()).ToString().Replace(".", ",")
+        txtProj382.Text = si69s303(appData.Indicators.Extension1618.ToString()).ToString().Replace(".", ",")
+        txtProj50.Text = si69s303(appData.Indicators.Extension100.ToString()).ToString().Replace(".", ",")
+        txtProj618.Text = si69s303(appData.Indicators.Extension618.ToString()).ToString().Replace(".", ",")
     End Sub
 
     Private Sub ShowRetracements()
         ' gc23g318 is set only by the Fibonacci retracement command. It is cleared on load and on
         ' chart refresh, so otherwise the boxes are emptied.
         If gc23g318 Then
-            txt382.Text = si69s303(appData.cc8c8.Retracement382.ToString()).ToString().Replace(".", ",")
-            txt50.Text = si69s303(appData.cc8c8.Retracement50.ToString()).ToString().Replace(".", ",")
-            txt618.Text = si69s303(appData.cc8c8.Retracement618.ToString()).ToString().Replace(".", ",")
-            txtStop.Text = si69s303(appData.cc8c8.FiboStop.ToString()).ToString().Replace(".", ",")
-            txtStart.Text = si69s303(appData.cc8c8.FiboStart.ToString()).ToString().Replace(".", ",")
-            txtRange.Text = si69s303(appData.cc8c8.FiboRange.ToString()).ToString().Replace(".", ",")
+            txt382.Text = si69s303(appData.Indicators.Retracement382.ToString()).ToString().Replace(".", ",")
+            txt50.Text = si69s303(appData.Indicators.Retracement50.ToString()).ToString().Replace(".", ",")
+            txt618.Text = si69s303(appData.Indicators.Retracement618.ToString()).ToString().Replace(".", ",")
+            txtStop.Text = si69s303(appData.Indicators.FiboStop.ToString()).ToString().Replace(".", ",")
+            txtStart.Text = si69s303(appData.Indicators.FiboStart.ToString()).ToString().Replace(".", ",")
+            txtRange.Text = si69s303(appData.Indicators.FiboRange.ToString()).ToString().Replace(".", ",")
         Else
             txt382.Text = ""
             txt50.Text = ""
@@ -442,30 +442,30 @@ Public Class ChartView
     End Sub
 
     Private Sub ShowRange()
-        Label17.Text = "Day Min: " & FormatDateTime(appData.hs28h11.eh14e247(appData.hs28h11.rx65r241), DateFormat.ShortDate).ToString()
-        txtTrackBarStart.Text = appData.hs28h11.kc39k250(appData.hs28h11.rx65r241).ToString()
-        ' Day Max is read directly from column 1 of row tg73t240, not through eh14e247.
-        Label18.Text = "Day Max: " & FormatDateTime(appData.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(CInt(appData.hs28h11.tg73t240))(1), DateFormat.ShortDate).ToString()
+        Label17.Text = "Day Min: " & FormatDateTime(appData.Quotes.GetDate(appData.Quotes.LowIndex), DateFormat.ShortDate).ToString()
+        txtTrackBarStart.Text = appData.Quotes.GetLow(appData.Quotes.LowIndex).ToString()
+        ' Day Max is read directly from column 1 of row HighIndex, not through GetDate.
+        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(CInt(appData.Quotes.HighIndex))(1), DateFormat.ShortDate).ToString()
 
-        txtTrackBarStop.Text = appData.hs28h11.yf90y249(appData.hs28h11.tg73t240).ToString()
-        txtStart.Text = si69s303(appData.cc8c8.ExtraLevel1.ToString()).ToString().Replace(".", ",")
-        txtStop.Text = si69s303(appData.cc8c8.ExtraLevel2.ToString()).ToString().Replace(".", ",")
-        txtRange.Text = si69s303(appData.cc8c8.FiboRange.ToString()).ToString().Replace(".", ",")
+        txtTrackBarStop.Text = appData.Quotes.GetHigh(appData.Quotes.HighIndex).ToString()
+        txtStart.Text = si69s303(appData.Indicators.ExtraLevel1.ToString()).ToString().Replace(".", ",")
+        txtStop.Text = si69s303(appData.Indicators.ExtraLevel2.ToString()).ToString().Replace(".", ",")
+        txtRange.Text = si69s303(appData.Indicators.FiboRange.ToString()).ToString().Replace(".", ",")
     End Sub
 
     Public Sub wb83w343()
         Try
-            If appData.hs28h11.du11d239.Tables.Count > 0 Then
-                If appData.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.Count > 0 Then
+            If appData.Quotes.dsQuotes.Tables.Count > 0 Then
+                If appData.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count > 0 Then
                     ' Minimum and Maximum are set before Value, because a Value outside the range
                     ' throws and ends up in the catch. Setting Value raises TrackBar_ValueChanged,
                     ' which refreshes the date labels.
                     TrackBar_Stop.Minimum = 0
-                    TrackBar_Stop.Maximum = appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count - 1
+                    TrackBar_Stop.Maximum = appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count - 1
                     TrackBar_Start.Minimum = 0
-                    TrackBar_Start.Maximum = appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count - 1
-                    TrackBar_Stop.Value = appData.hs28h11.tg73t240
-                    TrackBar_Start.Value = appData.hs28h11.rx65r241
+                    TrackBar_Start.Maximum = appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count - 1
+                    TrackBar_Stop.Value = appData.Quotes.HighIndex
+                    TrackBar_Start.Value = appData.Quotes.LowIndex
                 End If
             End If
         Catch ex As Exception
@@ -506,7 +506,7 @@ Public Class ChartView
         appData.kv39k9.MacdPeriod = txtMACD.Text
         appData.kv39k9.StochKPeriod = txtSTO1.Text
         appData.kv39k9.StochDPeriod = txtSTO2.Text
-        appData.kv39k9.CurrentLevel = appData.cc8c8.GreenSignal
+        appData.kv39k9.CurrentLevel = appData.Indicators.GreenSignal
     End Sub
     Public Sub kf40k361()
         Try
@@ -514,7 +514,7 @@ Public Class ChartView
             Dim xmlDOC As New XmlDocument 'leitura ficheiro
             ' With no resolver, loading the report file does not fetch external DTDs or entities.
             xmlDOC.XmlResolver = Nothing
-            xmlDOC.Load(appData.mw45m6 & yf92y320)
+            xmlDOC.Load(appData.AppPath & yf92y320)
             Dim _connection As String = xmlDOC.GetElementsByTagName("ConnectString")(0).InnerText
             Dim _command As String = xmlDOC.GetElementsByTagName("CommandText")(0).InnerText
             Dim _dataTable1 As String = xmlDOC.GetElementsByTagName("rd:TableName")(0).InnerText
@@ -553,8 +553,8 @@ Public Class ChartView
             If Not usarCSVDataSource Then
                 ' Data source names must match the DataSetName entries in the report file. The
                 ' first name is bound to table tc71t268 and the second to ym91y269.
-                Dim dt1 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName1, appData.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268))
-                Dim dt2 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName2, appData.hs28h11.du11d239.tables(tq72t297.oh54o267.ym91y269))
+                Dim dt1 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName1, appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268))
+                Dim dt2 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName2, appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.ym91y269))
                 wv84w359.LocalReport.DataSources.Add(dt1)
                 wv84w359.LocalReport.DataSources.Add(dt2)
                 wv84w359.LocalReport.ReportPath = yf92y320
@@ -608,25 +608,25 @@ Public Class ChartView
         ew16e344(True, True, True)
         SaveIndicatorParameters()
         If appData.kv39k9.ReadFromCSV = "True" Then
-            appData.hs28h11.lg44l238 = appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".csv"
-            If Not appData.hs28h11.fillDataSetFromCSV() Then
+            appData.Quotes.FileName = appData.AppPath & "Dados\" & cboDataFile.SelectedItem & ".csv"
+            If Not appData.Quotes.fillDataSetFromCSV() Then
             End If
         Else
-            appData.hs28h11.lg44l238 = appData.mw45m6 & "Dados\" & cboDataFile.SelectedItem & ".txt"
-            If Not appData.hs28h11.fillDataSetFromTXT() Then
+            appData.Quotes.FileName = appData.AppPath & "Dados\" & cboDataFile.SelectedItem & ".txt"
+            If Not appData.Quotes.fillDataSetFromTXT() Then
             End If
         End If
         gc23g318 = False
-        If appData.hs28h11.du11d239.tables(0).rows.count > 0 Then
+        If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
             If RadioButton_GetCurrentQuotes.Checked Then
                 Me.Cursor = Cursors.WaitCursor
-                If Not appData.hs28h11.uu76u258(cboDataFile.SelectedItem) Then
+                If Not appData.Quotes.GetCurrentQuotes(cboDataFile.SelectedItem) Then
                     MsgBox("Current quotes not updated")
                 End If
                 Me.Cursor = Cursors.Default
             End If
             If RadioButton_CustomDayForecast.Checked Then
-                appData.hs28h11.gf23g260(appData.bm5b10.Open, appData.bm5b10.High, appData.bm5b10.Low, appData.bm5b10.Close, appData.bm5b10.Volume)
+                appData.Quotes.AddCustomDay(appData.LastQuote.Open, appData.LastQuote.High, appData.LastQuote.Low, appData.LastQuote.Close, appData.LastQuote.Volume)
             End If
         End If
         wb83w343()
@@ -636,14 +636,14 @@ Public Class ChartView
     Private Sub UsrCmdEditarChart1_ChartCut() Handles UsrCmdEditarChart1.ChartCut
         ' The cut needs a start strictly before the stop, so equal positions are rejected.
         If TrackBar_Start.Value < TrackBar_Stop.Value Then
-            If appData.hs28h11.du11d239.tables(0).rows.count > 0 Then
+            If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
                 ' After the cut the row count changes, so the track bars are cleared and then set
                 ' again from the new table.
-                appData.hs28h11.tt74t257(TrackBar_Start.Value, TrackBar_Stop.Value)
+                appData.Quotes.CutRange(TrackBar_Start.Value, TrackBar_Stop.Value)
                 ew16e344(True, True, True)
 
                 wb83w343()
-                appData.cc8c8.CalculateRetracements(si69s303(txtTrackBarStart.Text).ToString(), si69s303(txtTrackBarStop.Text).ToString())
+                appData.Indicators.CalculateRetracements(si69s303(txtTrackBarStart.Text).ToString(), si69s303(txtTrackBarStop.Text).ToString())
                 ShowChart()
             End If
         Else
@@ -652,21 +652,21 @@ Public Class ChartView
     End Sub
 
     Private Sub UsrCmdEditarChart1_FiboRetracements() Handles UsrCmdEditarChart1.FiboRetracements
-        If appData.hs28h11.du11d239.tables(0).rows.count > 0 Then
+        If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
             ew16e344(True, True, True)
             gc23g318 = True
             wb83w343()
-            appData.cc8c8.CalculateRetracements(txtTrackBarStart.Text, txtTrackBarStop.Text)
+            appData.Indicators.CalculateRetracements(txtTrackBarStart.Text, txtTrackBarStop.Text)
             ShowChart()
         End If
     End Sub
 
     Private Sub UsrCmdEditarChart1_FiboProjections() Handles UsrCmdEditarChart1.FiboProjections
-        If appData.hs28h11.du11d239.tables(0).rows.count > 0 Then
+        If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
             ' Retracements are kept and only projections and track bars are cleared. The combo
             ' index 0, 1 or 2 selects 38,2%, 50% or 61,8%.
             ew16e344(False, True, True)
-            appData.cc8c8.CalculateExtensions(cboFibo.SelectedIndex)
+            appData.Indicators.CalculateExtensions(cboFibo.SelectedIndex)
             wb83w343()
         End If
     End Sub
@@ -677,9 +677,9 @@ Public Class ChartView
     ''' </summary>
     Function vv78v565(ByVal extensao As String) As List(Of String)
         Dim item As String = String.Empty
-        Dim dataFolder = New DirectoryInfo(appData.mw45m6 & "\Dados")
+        Dim dataFolder = New DirectoryInfo(appData.AppPath & "\Dados")
         Dim lstFiles As New List(Of String)
-        Dim info As DirectoryInfo = New DirectoryInfo(appData.mw45m6 & "\Dados")
+        Dim info As DirectoryInfo = New DirectoryInfo(appData.AppPath & "\Dados")
         Dim files As FileInfo() = info.GetFiles("*." & extensao)
         For I As Integer = 0 To files.Length - 1
             item = Path.GetFileNameWithoutExtension(dataFolder.GetFiles("*." & extensao)(I).Name)

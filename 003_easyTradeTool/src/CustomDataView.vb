@@ -4,11 +4,11 @@ Public Class CustomDataView
 #Region "Form One time Behavior"
     Private Sub CustomDataView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '    load Basic Data
-        Me.TextBox_Open.Text = v8.yw92y19.bm5b10.Open
-        Me.TextBox_High.Text = v8.yw92y19.bm5b10.High
-        Me.TextBox_Low.Text = v8.yw92y19.bm5b10.Low
-        Me.TextBox_Close.Text = v8.yw92y19.bm5b10.Close
-        Me.TextBox_Volume.Text = v8.yw92y19.bm5b10.Volume
+        Me.TextBox_Open.Text = v8.yw92y19.LastQuote.Open
+        Me.TextBox_High.Text = v8.yw92y19.LastQuote.High
+        Me.TextBox_Low.Text = v8.yw92y19.LastQuote.Low
+        Me.TextBox_Close.Text = v8.yw92y19.LastQuote.Close
+        Me.TextBox_Volume.Text = v8.yw92y19.LastQuote.Volume
 
         '   disable buttons
         Me.UserCmdEditarSoGrava1.MostraBotaoAdd = False
@@ -44,11 +44,11 @@ Public Class CustomDataView
     ''' Also called from the close prompt before the form closes.
     ''' </summary>
     Private Sub Save() Handles UserCmdEditarSoGrava1.Save
-        v8.yw92y19.bm5b10.Open = Me.TextBox_Open.Text
-        v8.yw92y19.bm5b10.High = Me.TextBox_High.Text
-        v8.yw92y19.bm5b10.Low = Me.TextBox_Low.Text
-        v8.yw92y19.bm5b10.Close = Me.TextBox_Close.Text
-        v8.yw92y19.bm5b10.Volume = Me.TextBox_Volume.Text
+        v8.yw92y19.LastQuote.Open = Me.TextBox_Open.Text
+        v8.yw92y19.LastQuote.High = Me.TextBox_High.Text
+        v8.yw92y19.LastQuote.Low = Me.TextBox_Low.Text
+        v8.yw92y19.LastQuote.Close = Me.TextBox_Close.Text
+        v8.yw92y19.LastQuote.Volume = Me.TextBox_Volume.Text
 
         '   disable buttons
         Me.UserCmdEditarSoGrava1.GravarEnabled = False
@@ -64,7 +64,7 @@ Public Class CustomDataView
             Me.Label_dif.Text = ""
             Exit Sub
         End If
-        Me.Label_dif.Text = Format((((TextBox_Close.Text - v8.yw92y19.bm5b10.pLastClose) * 100) / v8.yw92y19.bm5b10.pLastClose), "#,##0.00").ToString
+        Me.Label_dif.Text = Format((((TextBox_Close.Text - v8.yw92y19.LastQuote.pLastClose) * 100) / v8.yw92y19.LastQuote.pLastClose), "#,##0.00").ToString
         If Me.Label_dif.Text > 0 Then
             Me.Label_dif.ForeColor = Color.Green
         End If

@@ -40,7 +40,7 @@ Public Class Downloads
 
         ElseIf v8.yw92y19.kv39k9.ReadFromTXT = True Then
 
-            v8.yw92y19.hs28h11.bj3b217()
+            v8.yw92y19.Quotes.GetWeightsAndSymbols()
             ' Takes every second field, starting with the first; empty fields, such as one after a
             ' trailing semicolon, are skipped.
             For i As Integer = 0 To v8.yw92y19.kv39k9.SampleCodes.Split(";").Length - 1 Step 2
@@ -53,7 +53,7 @@ Public Class Downloads
 
         End If
 
-        AddHandler v8.yw92y19.hs28h11.qj61q261, AddressOf DownloadProgress
+        AddHandler v8.yw92y19.Quotes.ProgressChanged, AddressOf DownloadProgress
         Me.Cursor = Cursors.Default
 
         ProgressBar1.Minimum = 0
@@ -108,13 +108,13 @@ Public Class Downloads
                 End If
             Next
 
-            v8.yw92y19.hs28h11.getDataCSV(a, Me.dtpDataDe.Value, Me.dtpDataAte.Value)
+            v8.yw92y19.Quotes.getDataCSV(a, Me.dtpDataDe.Value, Me.dtpDataAte.Value)
         ElseIf v8.yw92y19.kv39k9.ReadFromTXT = True Then
             For i As Integer = 0 To CheckedListBox1.CheckedItems.Count - 1
                 a(i) = CheckedListBox1.CheckedItems.Item(i)
             Next
 
-            v8.yw92y19.hs28h11.getDataTXT(a, Me.dtpDataDe.Value, Me.dtpDataAte.Value)
+            v8.yw92y19.Quotes.getDataTXT(a, Me.dtpDataDe.Value, Me.dtpDataAte.Value)
         End If
 
         Me.Cursor = Cursors.Default

@@ -33,26 +33,26 @@ Public Class SignalHistoryView
 
         ' Without exactly two tables, both holding rows, the grid is bound to an empty table that
         ' still has its columns.
-        If mainData.hs28h11.du11d239.Tables.count = 2 Then
+        If mainData.Quotes.dsQuotes.Tables.count = 2 Then
             Dim myrow As DataRow
 
-            If mainData.hs28h11.du11d239.Tables(0).Rows.Count > 0 And mainData.hs28h11.du11d239.Tables(1).Rows.Count > 0 Then
+            If mainData.Quotes.dsQuotes.Tables(0).Rows.Count > 0 And mainData.Quotes.dsQuotes.Tables(1).Rows.Count > 0 Then
                 ' Rows of the two tables are paired by position, so Tables(1) must have at least
                 ' as many rows as Tables(0).
-                For y As Integer = 0 To mainData.hs28h11.du11d239.Tables(0).Rows.Count() - 1
+                For y As Integer = 0 To mainData.Quotes.dsQuotes.Tables(0).Rows.Count() - 1
 
                     myrow = ds.Tables(0).NewRow()
                     ' ID is the zero-based row position, not a key from the source.
                     myrow(0) = y
-                    myrow(1) = mainData.hs28h11.du11d239.Tables(0).rows(y)(tq72t297.us74u270.wk82w272)
-                    myrow(2) = mainData.hs28h11.du11d239.Tables(0).rows(y)(tq72t297.us74u270.ny50n273)
-                    myrow(3) = mainData.hs28h11.du11d239.Tables(0).rows(y)(tq72t297.us74u270.uw74u274)
-                    myrow(4) = mainData.hs28h11.du11d239.Tables(0).rows(y)(tq72t297.us74u270.as2a275)
-                    myrow(5) = mainData.hs28h11.du11d239.Tables(0).rows(y)(tq72t297.us74u270.en16e276)
-                    myrow(6) = mainData.hs28h11.du11d239.Tables(1).rows(y)(tq72t297.tp73t285.ct8c289)
-                    myrow(7) = mainData.hs28h11.du11d239.Tables(1).rows(y)(tq72t297.tp73t285.is31i288)
-                    myrow(8) = mainData.hs28h11.du11d239.Tables(1).rows(y)(tq72t297.tp73t285.hr28h286)
-                    myrow(9) = mainData.hs28h11.du11d239.Tables(1).rows(y)(tq72t297.tp73t285.tg71t293)
+                    myrow(1) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.wk82w272)
+                    myrow(2) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.ny50n273)
+                    myrow(3) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.uw74u274)
+                    myrow(4) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.as2a275)
+                    myrow(5) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.en16e276)
+                    myrow(6) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(tq72t297.tp73t285.ct8c289)
+                    myrow(7) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(tq72t297.tp73t285.is31i288)
+                    myrow(8) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(tq72t297.tp73t285.hr28h286)
+                    myrow(9) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(tq72t297.tp73t285.tg71t293)
 
                     ds.Tables(0).Rows.Add(myrow)
 

@@ -70,16 +70,16 @@ Public Class StockInfo
     End Property
 
     Public Sub LoadLastQuote()
-        If mApplication.hs28h11.du11d239.tables.count > 0 Then
-            Dim lastRow = mApplication.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1
+        If mApplication.Quotes.dsQuotes.tables.count > 0 Then
+            Dim lastRow = mApplication.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1
             If lastRow > 0 Then
-                Open = mApplication.hs28h11.qp62q248(lastRow)
-                High = mApplication.hs28h11.yf90y249(lastRow)
-                Low = mApplication.hs28h11.kc39k250(lastRow)
-                Close = mApplication.hs28h11.ei16e251(lastRow)
-                Volume = mApplication.hs28h11.tl72t252(lastRow)
+                Open = mApplication.Quotes.GetOpen(lastRow)
+                High = mApplication.Quotes.GetHigh(lastRow)
+                Low = mApplication.Quotes.GetLow(lastRow)
+                Close = mApplication.Quotes.GetClose(lastRow)
+                Volume = mApplication.Quotes.GetVolume(lastRow)
 
-                pLastClose = mApplication.hs28h11.ei16e251(lastRow)
+                pLastClose = mApplication.Quotes.GetClose(lastRow)
 
             End If
         End If

@@ -7,14 +7,14 @@ Public Class de12d1
     Private _component1 As indicator
     Private _component2 As Users
     Private _component3 As StockInfo
-    Private _component4 As uw74u229
+    Private _component4 As QuoteData
 
     ''' <summary>
     ''' Trailing backslash lets file names be appended directly.
     ''' </summary>
-    Public mw45m6 As String = Application.StartupPath & "\"
+    Public AppPath As String = Application.StartupPath & "\"
 
-    Public Property cc8c8() As indicator
+    Public Property Indicators() As indicator
         Get
             Return _component1
         End Get
@@ -32,7 +32,7 @@ Public Class de12d1
         End Set
     End Property
 
-    Public Property bm5b10() As StockInfo
+    Public Property LastQuote() As StockInfo
         Get
             Return _component3
         End Get
@@ -41,11 +41,11 @@ Public Class de12d1
         End Set
     End Property
 
-    Public Property hs28h11() As uw74u229
+    Public Property Quotes() As QuoteData
         Get
             Return _component4
         End Get
-        Set(ByVal value As uw74u229)
+        Set(ByVal value As QuoteData)
             _component4 = value
         End Set
     End Property
@@ -56,14 +56,14 @@ Public Class de12d1
     ''' </summary>
     Public Sub w84w12()
         'Construtor inicializador
-        cc8c8 = New indicator
-        cc8c8.initialize(Me)
+        Indicators = New indicator
+        Indicators.initialize(Me)
         kv39k9 = New Users
         kv39k9.initialize(Me)
-        bm5b10 = New StockInfo
-        bm5b10.initialize(Me)
-        hs28h11 = New uw74u229
-        hs28h11.initialize(Me)
+        LastQuote = New StockInfo
+        LastQuote.initialize(Me)
+        Quotes = New QuoteData
+        Quotes.initialize(Me)
     End Sub
 End Class
 End Namespace

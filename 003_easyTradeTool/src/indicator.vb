@@ -453,18 +453,18 @@ Public Class indicator
         SignalLog.Clear()
 
         ' The indicator table is rebuilt from scratch, so row i always matches quote index i.
-        app.hs28h11.du11d239.tables(tq72t297.oh54o267.ym91y269).CLear()
+        app.Quotes.dsQuotes.tables(tq72t297.oh54o267.ym91y269).CLear()
 
         Try
-            Dim lastIndex As Object = app.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1
+            Dim lastIndex As Object = app.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1
             ' At least two quote rows are required. With fewer, values are reset and the events
             ' still fire with an empty indicator table.
             If lastIndex > 0 Then
                 For i As Integer = 0 To lastIndex
-                    open = Utils.ToDecimalValue(app.hs28h11.qp62q248(i).ToString)
-                    high = Utils.ToDecimalValue(app.hs28h11.yf90y249(i).ToString)
-                    low = Utils.ToDecimalValue(app.hs28h11.kc39k250(i).ToString)
-                    close = Utils.ToDecimalValue(app.hs28h11.ei16e251(i).ToString)
+                    open = Utils.ToDecimalValue(app.Quotes.GetOpen(i).ToString)
+                    high = Utils.ToDecimalValue(app.Quotes.GetHigh(i).ToString)
+                    low = Utils.ToDecimalValue(app.Quotes.GetLow(i).ToString)
+                    close = Utils.ToDecimalValue(app.Quotes.GetClose(i).ToString)
 
                     ' Each Prev value is captured before the current bar overwrites its source, so
                     ' ComputeSignals compares this bar with the previous one. On the first bar
@@ -477,8 +477,8 @@ Public Class indicator
                     PrevStochK = Utils.ToDecimalValue(StochK.ToString)
                     PrevStochD = Utils.ToDecimalValue(StochD.ToString)
 
-                    LastClose = Utils.ToDecimalValue(app.hs28h11.ei16e251(i).ToString)
-                    Volume = Utils.ToDecimalValue(app.hs28h11.tl72t252(i).ToString)
+                    LastClose = Utils.ToDecimalValue(app.Quotes.GetClose(i).ToString)
+                    Volume = Utils.ToDecimalValue(app.Quotes.GetVolume(i).ToString)
 
                     Me.VolumeAD = Utils.ToDecimalValue(CalculateVolumeAD(open, high, low, close, app.kv39k9.VolumeADPeriod, Volume).ToString)
                     Me.Rsi = Utils.ToDecimalValue(CalculateRsi(close, app.kv39k9.RsiPeriod).ToString)
@@ -497,7 +497,7 @@ Public Class indicator
                     StochK = Utils.ToDecimalValue(CStr(CalculateStochastic(close, high, low, app.kv39k9.StochKPeriod)))
                     StochD = Utils.ToDecimalValue(CStr(StochSma(StochK, app.kv39k9.StochDPeriod)))
 
-                    row = app.hs28h11.du11d239.tables(tq72t297.oh54o267.ym91y269).NewRow
+                    row = app.Quotes.dsQuotes.tables(tq72t297.oh54o267.ym91y269).NewRow
                     row(0) = i
                     ' Values are stored as text with a comma decimal separator, whatever the
                     ' current culture.
@@ -506,7 +506,7 @@ Public Class indicator
                     row(3) = Rsi.ToString.Replace(".", ",")
                     row(7) = StochK.ToString.Replace(".", ",")
                     row(8) = StochD.ToString.Replace(".", ",")
-                    app.hs28h11.du11d239.Tables(tq72t297.oh54o267.ym91y269).Rows.Add(row)
+                    app.Quotes.dsQuotes.Tables(tq72t297.oh54o267.ym91y269).Rows.Add(row)
 
                     ' A zero Rsi or Macd marks a warm-up bar, and no signal is scored for it. A
                     ' real reading of exactly 0 is treated the same way.
@@ -514,7 +514,7 @@ Public Class indicator
                         GreenSignal = 0
                         RedSignal = 0
                     Else
-                        ComputeSignals(i, app.hs28h11.eh14e247(i), CStr(open), CStr(high), CStr(low), CStr(close), signalPeriod)
+                        ComputeSignals(i, app.Quotes.GetDate(i), CStr(open), CStr(high), CStr(low), CStr(close), signalPeriod)
                     End If
 
                     If GreenSignal > 0 Or RedSignal > 0 Then

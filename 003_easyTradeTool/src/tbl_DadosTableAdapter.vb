@@ -1,7 +1,7 @@
 Namespace easyTradeTool.bd1DataSetTableAdapters
 ''' <summary>
 ''' Table adapter the chart window's designer places for tbl_Dados. The quotes are read from the
-''' data files by uw74u229, so the adapter holds only its fill setting.
+''' data files by QuoteData, so the adapter holds only its fill setting.
 ''' </summary>
 Public Class tbl_DadosTableAdapter
     Inherits System.ComponentModel.Component

@@ -1,6 +1,6 @@
 Namespace easyTradeTool
 ''' <summary>
-''' Keys of the quotes DataSet that uw74u229 builds: the position of each table, and the position of
+''' Keys of the quotes DataSet that QuoteData builds: the position of each table, and the position of
 ''' each column in the quotes table (CreateQuotesTable) and in the indicators table
 ''' (CreateIndicatorsTable).
 ''' </summary>

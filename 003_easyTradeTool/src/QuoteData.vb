@@ -5,7 +5,7 @@ Namespace easyTradeTool
 ''' indicators table, plus the high and low found in it and the weight and symbol strings last
 ''' received from the service.
 ''' </summary>
-Public Class uw74u229 'Dados
+Public Class QuoteData 'Dados
     Private mFileName As String
     Private mDataSet As New DataSet
     Private mHighIndex As Integer = 0
@@ -26,7 +26,7 @@ Public Class uw74u229 'Dados
     ''' The properties below are declared without a type, so they pass values as Object and callers
     ''' get late-bound access.
     ''' </summary>
-    Public Property lg44l238()
+    Public Property FileName()
         Get
             Return mFileName
         End Get
@@ -34,7 +34,7 @@ Public Class uw74u229 'Dados
             mFileName = Value
         End Set
     End Property
-    Public Property du11d239()
+    Public Property dsQuotes()
         Get
             Return mDataSet
         End Get
@@ -46,7 +46,7 @@ Public Class uw74u229 'Dados
     ''' Row position of the highest high, set by FindHighLow; it refers to the table as it stood on
     ''' the last scan.
     ''' </summary>
-    Public Property tg73t240()
+    Public Property HighIndex()
         Get
             Return mHighIndex
         End Get
@@ -54,7 +54,7 @@ Public Class uw74u229 'Dados
             mHighIndex = Value
         End Set
     End Property
-    Public Property rx65r241()
+    Public Property LowIndex()
         Get
             Return mLowIndex
         End Get
@@ -62,7 +62,7 @@ Public Class uw74u229 'Dados
             mLowIndex = Value
         End Set
     End Property
-    Public Property yx90y242()
+    Public Property HighValue()
         Get
             Return mHighValue
         End Get
@@ -70,7 +70,7 @@ Public Class uw74u229 'Dados
             mHighValue = Value
         End Set
     End Property
-    Public Property vm80v243()
+    Public Property LowValue()
         Get
             Return mLowValue
         End Get
@@ -78,7 +78,7 @@ Public Class uw74u229 'Dados
             mLowValue = Value
         End Set
     End Property
-    Public Property yu90y244()
+    Public Property ServiceWeights()
         Get
             Return mWeights
         End Get
@@ -86,7 +86,7 @@ Public Class uw74u229 'Dados
             mWeights = Value
         End Set
     End Property
-    Public Property bb6b245()
+    Public Property ServiceSymbols()
         Get
             Return mSymbols
         End Get
@@ -99,14 +99,14 @@ Public Class uw74u229 'Dados
     ''' The row count as text; it is also used as the ID of the next appended row, so IDs stay 0 to
     ''' n-1 while rows are only added at the end.
     ''' </summary>
-    Public Function xz87x246() As String
-        Return du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count.ToString
+    Public Function RowCount() As String
+        Return dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count.ToString
     End Function
 
-    Public Function eh14e247(ByVal index As Integer) As String
+    Public Function GetDate(ByVal index As Integer) As String
         ' An index outside the table throws; only the empty case is guarded.
-        If du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
-            Return CDate(du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(1).ToString).ToString() '10-25-2007 00:00:00
+        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
+            Return CDate(dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(1).ToString).ToString() '10-25-2007 00:00:00
         Else
             ' An empty table yields 1-1-1900, which callers can compare against as a date earlier
             ' than any real quote.
@@ -114,40 +114,40 @@ Public Class uw74u229 'Dados
         End If
     End Function
 
-    Public Function qp62q248(ByVal index As Integer) As String
-        If du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
+    Public Function GetOpen(ByVal index As Integer) As String
+        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
             ' Prices are stored with comma decimals and returned with a dot, e.g. "12,5" becomes
             ' "12.5".
-            Return du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(2).ToString.Replace(",", ".")
+            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(2).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
-    Public Function yf90y249(ByVal index As Integer) As String
-        If du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
-            Return du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(3).ToString.Replace(",", ".")
+    Public Function GetHigh(ByVal index As Integer) As String
+        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
+            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(3).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
-    Public Function kc39k250(ByVal index As Integer) As String
-        If du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
-            Return du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(4).ToString.Replace(",", ".")
+    Public Function GetLow(ByVal index As Integer) As String
+        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
+            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(4).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
-    Public Function ei16e251(ByVal index As Integer) As String
-        If du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
-            Return du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(5).ToString.Replace(",", ".")
+    Public Function GetClose(ByVal index As Integer) As String
+        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
+            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(5).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
-    Public Function tl72t252(ByVal index As Integer) As String
-        If du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
+    Public Function GetVolume(ByVal index As Integer) As String
+        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
             ' Volume is returned as stored, with no separator change.
-            Return du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(6).ToString
+            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(6).ToString
         Else
             Return ""
         End If
@@ -157,7 +157,7 @@ Public Class uw74u229 'Dados
     ''' The quotes table must be added first, because the rest of the class reads it as Tables(0)
     ''' and by column position 1 to 6.
     ''' </summary>
-    Public Sub cf8c253(ByVal ds As DataSet)
+    Public Sub CreateTables(ByVal ds As DataSet)
         CreateQuotesTable(ds)
         CreateIndicatorsTable(ds)
     End Sub
@@ -285,9 +285,9 @@ Public Class uw74u229 'Dados
         highID = 0
         lowID = 9999
 
-        For a = 0 To (du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1)
-            Dim highValue As Decimal = CDec(yf90y249(a))
-            Dim lowValue As Decimal = CDec(kc39k250(a))
+        For a = 0 To (dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1)
+            Dim highValue As Decimal = CDec(GetHigh(a))
+            Dim lowValue As Decimal = CDec(GetLow(a))
 
             If (highValue > high) Then
                 high = highValue
@@ -300,17 +300,17 @@ Public Class uw74u229 'Dados
             End If
         Next
 
-        tg73t240 = highID
-        rx65r241 = lowID
-        yx90y242 = high
-        vm80v243 = low
+        HighIndex = highID
+        LowIndex = lowID
+        HighValue = high
+        LowValue = low
     End Sub
 
     ''' <summary>
     ''' Keeps rows firstIndex to lastIndex inclusive and renumbers their IDs from 0. The loop is
-    ''' bounded by this object's row count, but values are read from mApp.hs28h11's table.
+    ''' bounded by this object's row count, but values are read from mApp.Quotes's table.
     ''' </summary>
-    Public Sub tt74t257(ByVal firstIndex As Integer, ByVal lastIndex As Integer)
+    Public Sub CutRange(ByVal firstIndex As Integer, ByVal lastIndex As Integer)
         Dim i As Integer
         Dim nr As Integer
         Dim newDS As New DataSet
@@ -319,19 +319,19 @@ Public Class uw74u229 'Dados
         Dim dt As DataTable
         nr = 0
 
-        cf8c253(newDS)
-        dt = CType(mApp.hs28h11.du11d239.tables(tq72t297.oh54o267.tc71t268), DataTable)
+        CreateTables(newDS)
+        dt = CType(mApp.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268), DataTable)
 
-        For i = 0 To (du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1)
+        For i = 0 To (dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1)
             If ((i >= firstIndex) And (i <= lastIndex)) Then
                 newRow = newDS.Tables(0).NewRow
                 values(0) = CType(dt.Rows(i)(0), String)
-                values(1) = CType(mApp.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.wk82w272), String)
-                values(2) = CType(mApp.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.ny50n273), String)
-                values(3) = CType(mApp.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.uw74u274), String)
-                values(4) = CType(mApp.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.as2a275), String)
-                values(5) = CType(mApp.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.en16e276), String)
-                values(6) = CType(mApp.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.tl72t277), String)
+                values(1) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.wk82w272), String)
+                values(2) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.ny50n273), String)
+                values(3) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.uw74u274), String)
+                values(4) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.as2a275), String)
+                values(5) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.en16e276), String)
+                values(6) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.tl72t277), String)
                 newRow.Item(0) = nr
                 newRow.Item(1) = values(1)
                 newRow.Item(2) = values(2)
@@ -345,8 +345,8 @@ Public Class uw74u229 'Dados
         Next
         ' The dataset is replaced rather than edited, so the high and low must be found again to
         ' index the trimmed rows.
-        du11d239.reset()
-        du11d239 = newDS.Copy()
+        dsQuotes.reset()
+        dsQuotes = newDS.Copy()
         FindHighLow()
     End Sub
 
@@ -354,13 +354,13 @@ Public Class uw74u229 'Dados
     ''' A quote is applied only when its date, compared by its first 10 characters, is today. On an
     ''' exception the message is shown and the function ends with the default False.
     ''' </summary>
-    Public Function uu76u258(ByVal Codigo As String) As Boolean
+    Public Function GetCurrentQuotes(ByVal Codigo As String) As Boolean
         Dim ws As New easyTradeTool.net.sytes.pribenix.Service(), s As String
         Try
             s = ws.getCurrenteQuotes(mApp.kv39k9.SerialNumber, myBLL.RegHelper.Decrypt(myBLL.RegHelper.Encrypt(My.User.Name)), Codigo)
             If s <> "" Then
                 If CDate(myBLL.BLL_Funcoes.ConverteData(s.Split(";")(1))).ToString.Substring(0, 10) = Today Then
-                    Return mApp.hs28h11.qi61q259TXT(s)
+                    Return mApp.Quotes.AddCurrentQuoteTXT(s)
                 End If
             End If
             Return False
@@ -373,16 +373,16 @@ Public Class uw74u229 'Dados
     ''' The quote is ";"-separated: field 1 is the date and fields 2 to 5 are open, high, low and
     ''' close. It needs at least one existing row and a quote date later than the last row's.
     ''' </summary>
-    Public Function qi61q259TXT(ByVal quote As String) As Boolean 'Devolve TRUE ou FALSE
+    Public Function AddCurrentQuoteTXT(ByVal quote As String) As Boolean 'Devolve TRUE ou FALSE
         Dim row As DataRow
         Dim split As String()
 
-        If du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Then
+        If dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Then
             split = quote.Split(";")
             Try
-                If CDate(myBLL.BLL_Funcoes.ConverteData(split(1))) > CDate(mApp.hs28h11.eh14e247(du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count - 1)) Then
-                    row = du11d239.Tables(tq72t297.oh54o267.tc71t268).NewRow()
-                    row.item(0) = xz87x246()
+                If CDate(myBLL.BLL_Funcoes.ConverteData(split(1))) > CDate(mApp.Quotes.GetDate(dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count - 1)) Then
+                    row = dsQuotes.Tables(tq72t297.oh54o267.tc71t268).NewRow()
+                    row.item(0) = RowCount()
                     ' The row is stamped with today's date, not the quote's date. Volume is
                     ' carried over from the previous last row.
                     row.item(1) = Today
@@ -390,11 +390,11 @@ Public Class uw74u229 'Dados
                     row.item(3) = split(3)
                     row.item(4) = split(4)
                     row.item(5) = split(5)
-                    row.item(6) = tl72t252(du11d239.tables(tq72t297.oh54o267.tc71t268).rows.count - 1)
+                    row.item(6) = GetVolume(dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count - 1)
                     ' If the last row is already dated today, nothing is added, but True is still
                     ' returned.
-                    If Not du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(CDbl(xz87x246()) - 1)(tq72t297.us74u270.wk82w272) = Today Then
-                        du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.Add(row)
+                    If Not dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(CDbl(RowCount()) - 1)(tq72t297.us74u270.wk82w272) = Today Then
+                        dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Add(row)
                     End If
                     Return True
                 Else
@@ -409,47 +409,47 @@ Public Class uw74u229 'Dados
     End Function
     ''' <summary>
     ''' Appends a row dated tomorrow. Prices are converted to comma decimals to match stored rows.
-    ''' The row count comes from this object, while the row is added to mApp.hs28h11's table.
+    ''' The row count comes from this object, while the row is added to mApp.Quotes's table.
     ''' </summary>
-    Public Sub gf23g260(ByVal open As String, ByVal high As String, ByVal low As String, ByVal close As String, ByVal volume As String)
+    Public Sub AddCustomDay(ByVal open As String, ByVal high As String, ByVal low As String, ByVal close As String, ByVal volume As String)
         Dim row As DataRow
-        row = mApp.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).NewRow()
-        row.item(0) = xz87x246()
+        row = mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).NewRow()
+        row.item(0) = RowCount()
         row.item(1) = DateAdd(DateInterval.Day, 1, Today)
         row.item(2) = open.Replace(".", ",")
         row.item(3) = high.Replace(".", ",")
         row.item(4) = low.Replace(".", ",")
         row.item(5) = close.Replace(".", ",")
         row.item(6) = volume
-        If Not du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows(CDbl(xz87x246()) - 1)(tq72t297.us74u270.wk82w272) = Today Then
-            mApp.hs28h11.du11d239.Tables(tq72t297.oh54o267.tc71t268).Rows.Add(row)
+        If Not dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(CDbl(RowCount()) - 1)(tq72t297.us74u270.wk82w272) = Today Then
+            mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Add(row)
         End If
     End Sub
     '
     '==========================================================================================================================
     '
-    Public Function bj3b217() As Boolean
+    Public Function GetWeightsAndSymbols() As Boolean
         Dim values(3) As String
-        bj3b217 = False
+        GetWeightsAndSymbols = False
         Dim ws As New easyTradeTool.net.sytes.pribenix.Service()
         Try
             ' values(0) is a comma-separated weight list and values(1) is a ";"-separated symbol
             ' list. Both empty shows a message, but processing continues.
             values = ws.getData_v122(mApp.kv39k9.SerialNumber, myBLL.RegHelper.Decrypt(myBLL.RegHelper.Encrypt(My.User.Name)))
-            yu90y244 = values(0)
-            bb6b245 = values(1)
+            ServiceWeights = values(0)
+            ServiceSymbols = values(1)
             If values(0) = "" And values(1) = "" Then
                 MsgBox("Could not establish communication with the server")
             End If
 
             Dim symbols As New List(Of String)
-            For i As Integer = 0 To (bb6b245.split(";").Length - 1) Step 2 'only devolve array de cdigos
-                symbols.Add(bb6b245.split(";")(i))
+            For i As Integer = 0 To (ServiceSymbols.split(";").Length - 1) Step 2 'only devolve array de cdigos
+                symbols.Add(ServiceSymbols.split(";")(i))
             Next
-            If Not yu90y244 = "" Then
-                actualizaPesos(yu90y244)
+            If Not ServiceWeights = "" Then
+                actualizaPesos(ServiceWeights)
             End If
-            mApp.kv39k9.SampleCodes = CStr(bb6b245)
+            mApp.kv39k9.SampleCodes = CStr(ServiceSymbols)
             mApp.kv39k9.SaveConfig()
             Return True
         Catch ex As Exception
@@ -526,11 +526,11 @@ Public Class uw74u229 'Dados
             percent = (100 / (lista.Length) - 1)
 
             'trigger progress change
-            RaiseEvent qj61q261(percent, 0)
+            RaiseEvent ProgressChanged(percent, 0)
             For b = 0 To (lista.Length - 1)
                 If Not lista(b) Is Nothing Then
                     'trigger progress change
-                    RaiseEvent qj61q261(0, 1)
+                    RaiseEvent ProgressChanged(0, 1)
 
                     symbol = lista(b)
                     Dim ws As New easyTradeTool.net.sytes.pribenix.Service()
@@ -553,7 +553,7 @@ Public Class uw74u229 'Dados
             Next
 
             'trigger progress changed
-            RaiseEvent qj61q261(0, 100)
+            RaiseEvent ProgressChanged(0, 100)
 
             ' The start date is saved as the download date and persisted by SaveConfig.
             mApp.kv39k9.DownloadDate = Format(DataDe, "dd-MM-yyyy HH:mm:ss").ToString()
@@ -587,13 +587,13 @@ Public Class uw74u229 'Dados
             percent = (100 / (lista.Length) - 1)
 
             'trigger progress change
-            RaiseEvent qj61q261(percent, 0)
+            RaiseEvent ProgressChanged(percent, 0)
             Dim strURL As String = My.Forms.v8.yw92y19.kv39k9.UrlDownloadQuotes
             Dim burl As String = String.Empty
             For b = 0 To (lista.Length - 1)
                 If Not lista(b) Is Nothing Then
                     'trigger progress change
-                    RaiseEvent qj61q261(0, 1)
+                    RaiseEvent ProgressChanged(0, 1)
 
                     sym = lista(b).Split(";")(0)
                     symbol = lista(b).Split(";")(1)
@@ -610,7 +610,7 @@ Public Class uw74u229 'Dados
             Next
 
             'trigger progress changed
-            RaiseEvent qj61q261(0, 100)
+            RaiseEvent ProgressChanged(0, 100)
 
             mApp.kv39k9.DownloadDate = Format(DataDe, "dd-MM-yyyy HH:mm:ss").ToString()
             mApp.kv39k9.SaveConfig()
@@ -628,10 +628,10 @@ Public Class uw74u229 'Dados
         CreateIndicatorsTable(ds)
 
         Try
-            If System.IO.File.Exists(lg44l238) Then
+            If System.IO.File.Exists(FileName) Then
                 ID = FreeFile()
                 nr = 0
-                FileOpen(ID, lg44l238, OpenMode.Input)
+                FileOpen(ID, FileName, OpenMode.Input)
                 Do While Not EOF(ID)
                     Dim value As String = LineInput(ID)
                     ' The first line is a header. Data lines give date, open, high, low, close and
@@ -656,11 +656,11 @@ Public Class uw74u229 'Dados
             End If
 
             'inverte os dados no dataset
-            du11d239.Reset()
-            CreateQuotesTable(du11d239)
-            CreateIndicatorsTable(du11d239)
+            dsQuotes.Reset()
+            CreateQuotesTable(dsQuotes)
+            CreateIndicatorsTable(dsQuotes)
 
-            du11d239 = invertDataset(ds).Copy()
+            dsQuotes = invertDataset(ds).Copy()
             FindHighLow()
             Return True
         Catch ex As Exception
@@ -682,11 +682,11 @@ Public Class uw74u229 'Dados
         Dim myList As New List(Of String)
 
         Try
-            If System.IO.File.Exists(lg44l238) Then
+            If System.IO.File.Exists(FileName) Then
                 ID = FreeFile()
                 ' Lines are ";"-separated with the date in field 0. An empty or unparsable date
                 ' leaves the date column null.
-                myList = tv73t298.ps58p301(mApp.hs28h11.lg44l238, boolPode)
+                myList = tv73t298.ps58p301(mApp.Quotes.FileName, boolPode)
 
                 For i As Integer = 0 To myList.Count - 1
                     results = myList(i).Split(";")
@@ -707,11 +707,11 @@ Public Class uw74u229 'Dados
             End If
 
             'inverte os dados no dataset
-            du11d239.Reset()
-            CreateQuotesTable(du11d239)
-            CreateIndicatorsTable(du11d239)
+            dsQuotes.Reset()
+            CreateQuotesTable(dsQuotes)
+            CreateIndicatorsTable(dsQuotes)
 
-            du11d239 = invertDataset(ds).Copy()
+            dsQuotes = invertDataset(ds).Copy()
             FindHighLow()
             ' True only when the file existed and was read without error.
             Return boolPode
@@ -729,7 +729,7 @@ Public Class uw74u229 'Dados
     Private Function invertDataset(ByVal ds As DataSet) As DataSet
         Dim r As DataRow
         Dim invertedDS As New DataSet, total As Integer = ds.Tables(0).Rows.Count - 1
-        cf8c253(invertedDS)
+        CreateTables(invertedDS)
 
         Try
             For i As Integer = total To 0 Step -1
@@ -750,7 +750,7 @@ Public Class uw74u229 'Dados
         Return invertedDS
     End Function
 
-    Public Event qj61q261(ByVal percent As Integer, ByVal increment As Integer)
+    Public Event ProgressChanged(ByVal percent As Integer, ByVal increment As Integer)
 
 End Class
 End Namespace
