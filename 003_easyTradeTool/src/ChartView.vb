@@ -48,7 +48,7 @@ Public Class ChartView
             If appData.Quotes.dsQuotes.tables.count > 0 Then
                 ' Data is treated as missing when the table has no rows or when neither WeightRSI
                 ' nor WeightMACD is set.
-                If Not appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Or (appData.kv39k9.WeightRSI Is Nothing And appData.kv39k9.WeightMACD Is Nothing) Then
+                If Not appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count > 0 Or (appData.kv39k9.WeightRSI Is Nothing And appData.kv39k9.WeightMACD Is Nothing) Then
                     If appData.kv39k9.ReadFromCSV = "True" Then
                         If Not System.IO.File.Exists(appData.AppPath & "Dados\" & cboDataFile.SelectedItem & ".csv") Then
                             MsgBox("Data file missing (.CSV)", MsgBoxStyle.Information)
@@ -123,9 +123,9 @@ Public Class ChartView
         If System.IO.File.Exists("Chart1.xml") And System.IO.File.Exists("Chart2.xml") Then
             ' Row limits only warn: above 300 rows rendering may be slow, and below 30 rows some
             ' indicators may not be calculated. The chart is drawn in both cases.
-            If appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count > 300 Then
+            If appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count > 300 Then
                 MsgBox("File too large. It may take a few of time to open depending to performance of the machine.", MsgBoxStyle.Information)
-            ElseIf appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count < 30 Then
+            ElseIf appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count < 30 Then
                 MsgBox("Insuficient rows. Some indicators may not be calculated.", MsgBoxStyle.Information, "Calculation of Indicators")
             End If
             ' An empty signal box is passed as "0".
@@ -191,7 +191,7 @@ Public Class ChartView
         ' Same guard as the candlestick handler: RadioButton_Signal is checked in the designer,
         ' before appData exists.
         If appData IsNot Nothing Then
-            If appData.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268) IsNot Nothing Then
+            If appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes) IsNot Nothing Then
                 oa51o358()
                 wv84w359.RefreshReport()
             End If
@@ -445,7 +445,7 @@ Public Class ChartView
         Label17.Text = "Day Min: " & FormatDateTime(appData.Quotes.GetDate(appData.Quotes.LowIndex), DateFormat.ShortDate).ToString()
         txtTrackBarStart.Text = appData.Quotes.GetLow(appData.Quotes.LowIndex).ToString()
         ' Day Max is read directly from column 1 of row HighIndex, not through GetDate.
-        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(CInt(appData.Quotes.HighIndex))(1), DateFormat.ShortDate).ToString()
+        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(CInt(appData.Quotes.HighIndex))(1), DateFormat.ShortDate).ToString()
 
         txtTrackBarStop.Text = appData.Quotes.GetHigh(appData.Quotes.HighIndex).ToString()
         txtStart.Text = si69s303(appData.Indicators.ExtraLevel1.ToString()).ToString().Replace(".", ",")
@@ -456,14 +456,14 @@ Public Class ChartView
     Public Sub wb83w343()
         Try
             If appData.Quotes.dsQuotes.Tables.Count > 0 Then
-                If appData.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count > 0 Then
+                If appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count > 0 Then
                     ' Minimum and Maximum are set before Value, because a Value outside the range
                     ' throws and ends up in the catch. Setting Value raises TrackBar_ValueChanged,
                     ' which refreshes the date labels.
                     TrackBar_Stop.Minimum = 0
-                    TrackBar_Stop.Maximum = appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count - 1
+                    TrackBar_Stop.Maximum = appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count - 1
                     TrackBar_Start.Minimum = 0
-                    TrackBar_Start.Maximum = appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count - 1
+                    TrackBar_Start.Maximum = appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count - 1
                     TrackBar_Stop.Value = appData.Quotes.HighIndex
                     TrackBar_Start.Value = appData.Quotes.LowIndex
                 End If
@@ -552,9 +552,9 @@ Public Class ChartView
 
             If Not usarCSVDataSource Then
                 ' Data source names must match the DataSetName entries in the report file. The
-                ' first name is bound to table tc71t268 and the second to ym91y269.
-                Dim dt1 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName1, appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268))
-                Dim dt2 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName2, appData.Quotes.dsQuotes.tables(tq72t297.oh54o267.ym91y269))
+                ' first name is bound to table Quotes and the second to Indicators.
+                Dim dt1 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName1, appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes))
+                Dim dt2 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName2, appData.Quotes.dsQuotes.tables(AppConstants.Tables.Indicators))
                 wv84w359.LocalReport.DataSources.Add(dt1)
                 wv84w359.LocalReport.DataSources.Add(dt2)
                 wv84w359.LocalReport.ReportPath = yf92y320

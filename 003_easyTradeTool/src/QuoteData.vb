@@ -100,13 +100,13 @@ Public Class QuoteData 'Dados
     ''' n-1 while rows are only added at the end.
     ''' </summary>
     Public Function RowCount() As String
-        Return dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count.ToString
+        Return dsQuotes.tables(AppConstants.Tables.Quotes).rows.count.ToString
     End Function
 
     Public Function GetDate(ByVal index As Integer) As String
         ' An index outside the table throws; only the empty case is guarded.
-        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
-            Return CDate(dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(1).ToString).ToString() '10-25-2007 00:00:00
+        If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
+            Return CDate(dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(1).ToString).ToString() '10-25-2007 00:00:00
         Else
             ' An empty table yields 1-1-1900, which callers can compare against as a date earlier
             ' than any real quote.
@@ -115,39 +115,39 @@ Public Class QuoteData 'Dados
     End Function
 
     Public Function GetOpen(ByVal index As Integer) As String
-        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
+        If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
             ' Prices are stored with comma decimals and returned with a dot, e.g. "12,5" becomes
             ' "12.5".
-            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(2).ToString.Replace(",", ".")
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(2).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
     Public Function GetHigh(ByVal index As Integer) As String
-        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
-            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(3).ToString.Replace(",", ".")
+        If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(3).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
     Public Function GetLow(ByVal index As Integer) As String
-        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
-            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(4).ToString.Replace(",", ".")
+        If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(4).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
     Public Function GetClose(ByVal index As Integer) As String
-        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
-            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(5).ToString.Replace(",", ".")
+        If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(5).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
     Public Function GetVolume(ByVal index As Integer) As String
-        If dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.count > 0 Then
+        If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
             ' Volume is returned as stored, with no separator change.
-            Return dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(index).Item(6).ToString
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(6).ToString
         Else
             Return ""
         End If
@@ -285,7 +285,7 @@ Public Class QuoteData 'Dados
         highID = 0
         lowID = 9999
 
-        For a = 0 To (dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1)
+        For a = 0 To (dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count - 1)
             Dim highValue As Decimal = CDec(GetHigh(a))
             Dim lowValue As Decimal = CDec(GetLow(a))
 
@@ -320,18 +320,18 @@ Public Class QuoteData 'Dados
         nr = 0
 
         CreateTables(newDS)
-        dt = CType(mApp.Quotes.dsQuotes.tables(tq72t297.oh54o267.tc71t268), DataTable)
+        dt = CType(mApp.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes), DataTable)
 
-        For i = 0 To (dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1)
+        For i = 0 To (dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count - 1)
             If ((i >= firstIndex) And (i <= lastIndex)) Then
                 newRow = newDS.Tables(0).NewRow
                 values(0) = CType(dt.Rows(i)(0), String)
-                values(1) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.wk82w272), String)
-                values(2) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.ny50n273), String)
-                values(3) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.uw74u274), String)
-                values(4) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.as2a275), String)
-                values(5) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.en16e276), String)
-                values(6) = CType(mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(i)(tq72t297.us74u270.tl72t277), String)
+                values(1) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.QuoteDate), String)
+                values(2) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.Open), String)
+                values(3) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.High), String)
+                values(4) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.Low), String)
+                values(5) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.Close), String)
+                values(6) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.Volume), String)
                 newRow.Item(0) = nr
                 newRow.Item(1) = values(1)
                 newRow.Item(2) = values(2)
@@ -377,11 +377,11 @@ Public Class QuoteData 'Dados
         Dim row As DataRow
         Dim split As String()
 
-        If dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count > 0 Then
+        If dsQuotes.tables(AppConstants.Tables.Quotes).rows.count > 0 Then
             split = quote.Split(";")
             Try
-                If CDate(myBLL.BLL_Funcoes.ConverteData(split(1))) > CDate(mApp.Quotes.GetDate(dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count - 1)) Then
-                    row = dsQuotes.Tables(tq72t297.oh54o267.tc71t268).NewRow()
+                If CDate(myBLL.BLL_Funcoes.ConverteData(split(1))) > CDate(mApp.Quotes.GetDate(dsQuotes.tables(AppConstants.Tables.Quotes).rows.count - 1)) Then
+                    row = dsQuotes.Tables(AppConstants.Tables.Quotes).NewRow()
                     row.item(0) = RowCount()
                     ' The row is stamped with today's date, not the quote's date. Volume is
                     ' carried over from the previous last row.
@@ -390,11 +390,11 @@ Public Class QuoteData 'Dados
                     row.item(3) = split(3)
                     row.item(4) = split(4)
                     row.item(5) = split(5)
-                    row.item(6) = GetVolume(dsQuotes.tables(tq72t297.oh54o267.tc71t268).rows.count - 1)
+                    row.item(6) = GetVolume(dsQuotes.tables(AppConstants.Tables.Quotes).rows.count - 1)
                     ' If the last row is already dated today, nothing is added, but True is still
                     ' returned.
-                    If Not dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(CDbl(RowCount()) - 1)(tq72t297.us74u270.wk82w272) = Today Then
-                        dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Add(row)
+                    If Not dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(CDbl(RowCount()) - 1)(AppConstants.QuoteColumns.QuoteDate) = Today Then
+                        dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Add(row)
                     End If
                     Return True
                 Else
@@ -413,7 +413,7 @@ Public Class QuoteData 'Dados
     ''' </summary>
     Public Sub AddCustomDay(ByVal open As String, ByVal high As String, ByVal low As String, ByVal close As String, ByVal volume As String)
         Dim row As DataRow
-        row = mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).NewRow()
+        row = mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).NewRow()
         row.item(0) = RowCount()
         row.item(1) = DateAdd(DateInterval.Day, 1, Today)
         row.item(2) = open.Replace(".", ",")
@@ -421,8 +421,8 @@ Public Class QuoteData 'Dados
         row.item(4) = low.Replace(".", ",")
         row.item(5) = close.Replace(".", ",")
         row.item(6) = volume
-        If Not dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows(CDbl(RowCount()) - 1)(tq72t297.us74u270.wk82w272) = Today Then
-            mApp.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Add(row)
+        If Not dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(CDbl(RowCount()) - 1)(AppConstants.QuoteColumns.QuoteDate) = Today Then
+            mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Add(row)
         End If
     End Sub
     '

@@ -44,15 +44,15 @@ Public Class SignalHistoryView
                     myrow = ds.Tables(0).NewRow()
                     ' ID is the zero-based row position, not a key from the source.
                     myrow(0) = y
-                    myrow(1) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.wk82w272)
-                    myrow(2) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.ny50n273)
-                    myrow(3) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.uw74u274)
-                    myrow(4) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.as2a275)
-                    myrow(5) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(tq72t297.us74u270.en16e276)
-                    myrow(6) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(tq72t297.tp73t285.ct8c289)
-                    myrow(7) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(tq72t297.tp73t285.is31i288)
-                    myrow(8) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(tq72t297.tp73t285.hr28h286)
-                    myrow(9) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(tq72t297.tp73t285.tg71t293)
+                    myrow(1) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.QuoteDate)
+                    myrow(2) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.Open)
+                    myrow(3) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.High)
+                    myrow(4) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.Low)
+                    myrow(5) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.Close)
+                    myrow(6) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(AppConstants.IndicatorColumns.Green)
+                    myrow(7) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(AppConstants.IndicatorColumns.Rsi)
+                    myrow(8) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(AppConstants.IndicatorColumns.Macd)
+                    myrow(9) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(AppConstants.IndicatorColumns.StochD)
 
                     ds.Tables(0).Rows.Add(myrow)
 

@@ -71,7 +71,7 @@ Public Class StockInfo
 
     Public Sub LoadLastQuote()
         If mApplication.Quotes.dsQuotes.tables.count > 0 Then
-            Dim lastRow = mApplication.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1
+            Dim lastRow = mApplication.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count - 1
             If lastRow > 0 Then
                 Open = mApplication.Quotes.GetOpen(lastRow)
                 High = mApplication.Quotes.GetHigh(lastRow)

@@ -453,10 +453,10 @@ Public Class indicator
         SignalLog.Clear()
 
         ' The indicator table is rebuilt from scratch, so row i always matches quote index i.
-        app.Quotes.dsQuotes.tables(tq72t297.oh54o267.ym91y269).CLear()
+        app.Quotes.dsQuotes.tables(AppConstants.Tables.Indicators).CLear()
 
         Try
-            Dim lastIndex As Object = app.Quotes.dsQuotes.Tables(tq72t297.oh54o267.tc71t268).Rows.Count - 1
+            Dim lastIndex As Object = app.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count - 1
             ' At least two quote rows are required. With fewer, values are reset and the events
             ' still fire with an empty indicator table.
             If lastIndex > 0 Then
@@ -497,7 +497,7 @@ Public Class indicator
                     StochK = Utils.ToDecimalValue(CStr(CalculateStochastic(close, high, low, app.kv39k9.StochKPeriod)))
                     StochD = Utils.ToDecimalValue(CStr(StochSma(StochK, app.kv39k9.StochDPeriod)))
 
-                    row = app.Quotes.dsQuotes.tables(tq72t297.oh54o267.ym91y269).NewRow
+                    row = app.Quotes.dsQuotes.tables(AppConstants.Tables.Indicators).NewRow
                     row(0) = i
                     ' Values are stored as text with a comma decimal separator, whatever the
                     ' current culture.
@@ -506,7 +506,7 @@ Public Class indicator
                     row(3) = Rsi.ToString.Replace(".", ",")
                     row(7) = StochK.ToString.Replace(".", ",")
                     row(8) = StochD.ToString.Replace(".", ",")
-                    app.Quotes.dsQuotes.Tables(tq72t297.oh54o267.ym91y269).Rows.Add(row)
+                    app.Quotes.dsQuotes.Tables(AppConstants.Tables.Indicators).Rows.Add(row)
 
                     ' A zero Rsi or Macd marks a warm-up bar, and no signal is scored for it. A
                     ' real reading of exactly 0 is treated the same way.
