@@ -113,7 +113,7 @@ Public Class IndicatorTests
         Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
         Try
-            Assert.Equal(0.5D, tv73t298.si69s303("0.5"))
+            Assert.Equal(0.5D, Helpers.ToRoundedDecimal("0.5"))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try

@@ -330,7 +330,7 @@ Public Class ChartView
         If appData.Indicators.LastClose > 0 Then
             ' Percent change against PrevClose, rounded to 2 places: 10.5 against 10 gives 5. When
             ' LastClose is 0 or less, 0% is shown.
-            _percentagemValor = Math.Round(((si69s303(CStr(appData.Indicators.LastClose)) - si69s303(appData.Indicators.PrevClose)) / si69s303(appData.Indicators.PrevClose)) * 100, 2)
+            _percentagemValor = Math.Round(((ToRoundedDecimal(CStr(appData.Indicators.LastClose)) - ToRoundedDecimal(appData.Indicators.PrevClose)) / ToRoundedDecimal(appData.Indicators.PrevClose)) * 100, 2)
         End If
         txtPercPrice.Text = _percentagemValor.ToString() & "%"
         If _percentagemValor > 0 Then
@@ -355,7 +355,7 @@ Public Class ChartView
         txtValueRSI.Text = appData.Indicators.Rsi.ToString().Replace(".", ",")
         ' 70 and above is red and 30 and below is green; the colour is read back from the
         ' formatted text.
-        txtValueRSI.ForeColor = sr68s332(si69s303(txtValueRSI.Text), 70, 30, 1)
+        txtValueRSI.ForeColor = sr68s332(ToRoundedDecimal(txtValueRSI.Text), 70, 30, 1)
         If appData.Indicators.Rsi > appData.Indicators.PrevRsi Then
             ca10c333(PictureBox_SetaRSI, "Green")
         ElseIf appData.Indicators.Rsi < appData.Indicators.PrevRsi Then
@@ -365,7 +365,7 @@ Public Class ChartView
         End If
 
         txtValueMACD.Text = appData.Indicators.Macd.ToString().Replace(".", ",")
-        txtValueMACD.ForeColor = sr68s332(si69s303(txtValueMACD.Text), 0, 0, 2)
+        txtValueMACD.ForeColor = sr68s332(ToRoundedDecimal(txtValueMACD.Text), 0, 0, 2)
         If appData.Indicators.Macd > appData.Indicators.PrevMacd Then
             ca10c333(PictureBox_SetaMACD, "Green")
         ElseIf appData.Indicators.Macd < appData.Indicators.PrevMacd Then
@@ -379,9 +379,9 @@ Public Class ChartView
             txtValueVolumeAD.Text = 0
         Else
             ' Shows the ratio VolumeAD / Volume rounded to 2 places: 150 over 100 gives 1,5.
-            txtValueVolumeAD.Text = Math.Round(si69s303(appData.Indicators.VolumeAD) / si69s303(appData.Indicators.Volume), 2).ToString().Replace(".", ",")
+            txtValueVolumeAD.Text = Math.Round(ToRoundedDecimal(appData.Indicators.VolumeAD) / ToRoundedDecimal(appData.Indicators.Volume), 2).ToString().Replace(".", ",")
         End If
-        txtValueVolumeAD.ForeColor = sr68s332(si69s303(txtValueVolumeAD.Text), 0, 0, 2)
+        txtValueVolumeAD.ForeColor = sr68s332(ToRoundedDecimal(txtValueVolumeAD.Text), 0, 0, 2)
         If appData.Indicators.VolumeAD > appData.Indicators.PrevVolumeAD Then
             ca10c333(PictureBox_SetaVolAD, "Green")
         ElseIf appData.Indicators.VolumeAD < appData.Indicators.PrevVolumeAD Then
@@ -392,11 +392,11 @@ Public Class ChartView
 
         ' Shows the average of the two values: 60 and 70 give 65. The arrow below compares this
         ' average with the average of PrevStochD and PrevStochK.
-        txtValueFastSTO.Text = Math.Round((si69s303(appData.Indicators.StochD) + si69s303(appData.Indicators.StochK)) / 2, 2).ToString().Replace(".", ",")
-        txtValueFastSTO.ForeColor = sr68s332(si69s303(txtValueFastSTO.Text), 20, 80, 3)
-        If ((si69s303(appData.Indicators.StochD) + si69s303(appData.Indicators.StochK)) / 2) > ((si69s303(appData.Indicators.PrevStochD) + si69s303(appData.Indicators.PrevStochK)) / 2) Then
+        txtValueFastSTO.Text = Math.Round((ToRoundedDecimal(appData.Indicators.StochD) + ToRoundedDecimal(appData.Indicators.StochK)) / 2, 2).ToString().Replace(".", ",")
+        txtValueFastSTO.ForeColor = sr68s332(ToRoundedDecimal(txtValueFastSTO.Text), 20, 80, 3)
+        If ((ToRoundedDecimal(appData.Indicators.StochD) + ToRoundedDecimal(appData.Indicators.StochK)) / 2) > ((ToRoundedDecimal(appData.Indicators.PrevStochD) + ToRoundedDecimal(appData.Indicators.PrevStochK)) / 2) Then
             ca10c333(PictureBox_SetaSTO, "Green")
-        ElseIf ((si69s303(appData.Indicators.StochD) + si69s303(appData.Indicators.StochK)) / 2) < ((si69s303(appData.Indicators.PrevStochD) + si69s303(appData.Indicators.PrevStochK)) / 2) Then
+        ElseIf ((ToRoundedDecimal(appData.Indicators.StochD) + ToRoundedDecimal(appData.Indicators.StochK)) / 2) < ((ToRoundedDecimal(appData.Indicators.PrevStochD) + ToRoundedDecimal(appData.Indicators.PrevStochK)) / 2) Then
             ca10c333(PictureBox_SetaSTO, "Red")
         Else
             ca10c333(PictureBox_SetaSTO, "Black")
@@ -416,21 +416,21 @@ Public Class ChartView
     End Sub
 
     Private Sub ShowProjections()
-        txtProj382.Text = si69s303(appData.Indicators.Extension1618.ToString()).ToString().Replace(".", ",")
-        txtProj50.Text = si69s303(appData.Indicators.Extension100.ToString()).ToString().Replace(".", ",")
-        txtProj618.Text = si69s303(appData.Indicators.Extension618.ToString()).ToString().Replace(".", ",")
+        txtProj382.Text = ToRoundedDecimal(appData.Indicators.Extension1618.ToString()).ToString().Replace(".", ",")
+        txtProj50.Text = ToRoundedDecimal(appData.Indicators.Extension100.ToString()).ToString().Replace(".", ",")
+        txtProj618.Text = ToRoundedDecimal(appData.Indicators.Extension618.ToString()).ToString().Replace(".", ",")
     End Sub
 
     Private Sub ShowRetracements()
         ' gc23g318 is set only by the Fibonacci retracement command. It is cleared on load and on
         ' chart refresh, so otherwise the boxes are emptied.
         If gc23g318 Then
-            txt382.Text = si69s303(appData.Indicators.Retracement382.ToString()).ToString().Replace(".", ",")
-            txt50.Text = si69s303(appData.Indicators.Retracement50.ToString()).ToString().Replace(".", ",")
-            txt618.Text = si69s303(appData.Indicators.Retracement618.ToString()).ToString().Replace(".", ",")
-            txtStop.Text = si69s303(appData.Indicators.FiboStop.ToString()).ToString().Replace(".", ",")
-            txtStart.Text = si69s303(appData.Indicators.FiboStart.ToString()).ToString().Replace(".", ",")
-            txtRange.Text = si69s303(appData.Indicators.FiboRange.ToString()).ToString().Replace(".", ",")
+            txt382.Text = ToRoundedDecimal(appData.Indicators.Retracement382.ToString()).ToString().Replace(".", ",")
+            txt50.Text = ToRoundedDecimal(appData.Indicators.Retracement50.ToString()).ToString().Replace(".", ",")
+            txt618.Text = ToRoundedDecimal(appData.Indicators.Retracement618.ToString()).ToString().Replace(".", ",")
+            txtStop.Text = ToRoundedDecimal(appData.Indicators.FiboStop.ToString()).ToString().Replace(".", ",")
+            txtStart.Text = ToRoundedDecimal(appData.Indicators.FiboStart.ToString()).ToString().Replace(".", ",")
+            txtRange.Text = ToRoundedDecimal(appData.Indicators.FiboRange.ToString()).ToString().Replace(".", ",")
         Else
             txt382.Text = ""
             txt50.Text = ""
@@ -448,9 +448,9 @@ Public Class ChartView
         Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(CInt(appData.Quotes.HighIndex))(1), DateFormat.ShortDate).ToString()
 
         txtTrackBarStop.Text = appData.Quotes.GetHigh(appData.Quotes.HighIndex).ToString()
-        txtStart.Text = si69s303(appData.Indicators.ExtraLevel1.ToString()).ToString().Replace(".", ",")
-        txtStop.Text = si69s303(appData.Indicators.ExtraLevel2.ToString()).ToString().Replace(".", ",")
-        txtRange.Text = si69s303(appData.Indicators.FiboRange.ToString()).ToString().Replace(".", ",")
+        txtStart.Text = ToRoundedDecimal(appData.Indicators.ExtraLevel1.ToString()).ToString().Replace(".", ",")
+        txtStop.Text = ToRoundedDecimal(appData.Indicators.ExtraLevel2.ToString()).ToString().Replace(".", ",")
+        txtRange.Text = ToRoundedDecimal(appData.Indicators.FiboRange.ToString()).ToString().Replace(".", ",")
     End Sub
 
     Public Sub wb83w343()
@@ -643,7 +643,7 @@ Public Class ChartView
                 ew16e344(True, True, True)
 
                 wb83w343()
-                appData.Indicators.CalculateRetracements(si69s303(txtTrackBarStart.Text).ToString(), si69s303(txtTrackBarStop.Text).ToString())
+                appData.Indicators.CalculateRetracements(ToRoundedDecimal(txtTrackBarStart.Text).ToString(), ToRoundedDecimal(txtTrackBarStop.Text).ToString())
                 ShowChart()
             End If
         Else

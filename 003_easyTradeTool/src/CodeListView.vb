@@ -4,7 +4,7 @@ Public Class CodeListView
     Private Sub CodeListView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim fullsearch As Boolean
         Dim info As New List(Of String)
-        info = tv73t298.ps58p301(v8.yw92y19.kv39k9.CodeListFile, fullsearch)
+        info = Helpers.LoadTextFile(v8.yw92y19.kv39k9.CodeListFile, fullsearch)
 
         For count = 0 To info.Count - 1
             TextBox1.AppendText(info(count) & vbCrLf)
@@ -51,7 +51,7 @@ Public Class CodeListView
         For count = 0 To lines.Length - 1
             If Not lines(count) = "" Then listaCodigos.Add(lines(count))
         Next
-        tv73t298.gu22g300(v8.yw92y19.kv39k9.CodeListFile, listaCodigos)
+        Helpers.SaveTextFile(v8.yw92y19.kv39k9.CodeListFile, listaCodigos)
         UserCmdEditarSoGrava1.GravarEnabled = False
     End Sub
 

@@ -30,7 +30,7 @@ Public Class Downloads
             End If
 
             Dim b1 As Boolean
-            l = tv73t298.ps58p301(v8.yw92y19.kv39k9.CodeListFile, b1)
+            l = Helpers.LoadTextFile(v8.yw92y19.kv39k9.CodeListFile, b1)
 
             For i As Integer = 0 To l.Count - 1
                 ' Only the text before the first semicolon is shown; Save later looks up the full
@@ -94,7 +94,7 @@ Public Class Downloads
         If v8.yw92y19.kv39k9.ReadFromCSV = True Then
             Dim l As New List(Of String)
             Dim x As Integer = 0
-            l = tv73t298.ps58p301(v8.yw92y19.kv39k9.CodeListFile, False)
+            l = Helpers.LoadTextFile(v8.yw92y19.kv39k9.CodeListFile, False)
             For i As Integer = 0 To l.Count - 1
                 ' Matching walks the file lines once and relies on checked items keeping the file
                 ' order, which Load gave the list. It ends once every checked item is matched, at

@@ -546,7 +546,7 @@ Public Class QuoteData 'Dados
 
                     ' When the service returns Nothing, an empty list is still written, so the
                     ' file exists but holds no lines.
-                    If Not tv73t298.gu22g300("Dados\" & symbol & ".txt", s1) Then MsgBox("Falha na gravao do ficheiro " & symbol + ".txt")
+                    If Not Helpers.SaveTextFile("Dados\" & symbol & ".txt", s1) Then MsgBox("Falha na gravao do ficheiro " & symbol + ".txt")
                 Else
                     Exit For
                 End If
@@ -686,7 +686,7 @@ Public Class QuoteData 'Dados
                 ID = FreeFile()
                 ' Lines are ";"-separated with the date in field 0. An empty or unparsable date
                 ' leaves the date column null.
-                myList = tv73t298.ps58p301(mApp.Quotes.FileName, boolPode)
+                myList = Helpers.LoadTextFile(mApp.Quotes.FileName, boolPode)
 
                 For i As Integer = 0 To myList.Count - 1
                     results = myList(i).Split(";")

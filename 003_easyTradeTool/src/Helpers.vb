@@ -1,8 +1,8 @@
 Imports System.IO
 Namespace easyTradeTool
-Public Module tv73t298
+Public Module Helpers
 
-    Public Function js35j299(strTitulo As String) As String
+    Public Function GetSymbol(strTitulo As String) As String
 
         For i As Integer = 0 To My.Forms.v8.yw92y19.kv39k9.CodeList.Count - 1
 
@@ -20,13 +20,13 @@ Public Module tv73t298
 
     End Function
 
-    Public Function gu22g300(strPathFicheiro As String, lstLinhasFicheiro As List(Of String)) As Boolean
+    Public Function SaveTextFile(strPathFicheiro As String, lstLinhasFicheiro As List(Of String)) As Boolean
 
         Dim blnOK As Object = False
 
         If File.Exists(strPathFicheiro) Then File.Delete(strPathFicheiro)
 
-        ' Same 1252 encoding that ps58p301 reads with.
+        ' Same 1252 encoding that LoadTextFile reads with.
         Dim sw As StreamWriter = New StreamWriter(strPathFicheiro, False, System.Text.Encoding.GetEncoding(1252))
         For Each linha As String In lstLinhasFicheiro
             sw.WriteLine(linha)
@@ -39,7 +39,7 @@ Public Module tv73t298
 
     End Function
 
-    Public Function ps58p301(strPathFicheiro As String, ByRef blnLeu As Boolean) As List(Of String)
+    Public Function LoadTextFile(strPathFicheiro As String, ByRef blnLeu As Boolean) As List(Of String)
 
         ' Stays False if reading throws before the end.
         blnLeu = False
@@ -70,7 +70,7 @@ Public Module tv73t298
 
     End Function
 
-    Public Function si69s303(strValor As String) As Decimal
+    Public Function ToRoundedDecimal(strValor As String) As Decimal
 
         Dim strValorPonto As String = strValor.Replace(",", ".")
         Dim strSeparador As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
