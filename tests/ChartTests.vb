@@ -34,16 +34,16 @@ Public Class ChartTests
                    Assert.Equal(closes(59), Number(chart.txtPrice.Text))
                    Assert.Equal(Math.Round((closes(59) - closes(58)) / closes(58) * 100, 2).ToString() & "%", chart.txtPercPrice.Text)
                    Assert.Equal(CDec(app.Indicators.Rsi), Number(chart.txtValueRSI.Text))
-                   Assert.Equal(chart.sr68s332(Number(chart.txtValueRSI.Text), 70, 30, 1), chart.txtValueRSI.ForeColor)
+                   Assert.Equal(chart.IndicatorColor(Number(chart.txtValueRSI.Text), 70, 30, 1), chart.txtValueRSI.ForeColor)
                    Assert.Equal(60, app.Quotes.dsQuotes.Tables(1).Rows.Count)
                    Assert.InRange(CInt(app.Indicators.GreenSignal), 1, 100)
                    Assert.Equal(New String() {"Day Min: " & FormatDateTime(Today.AddDays(-60 + closes.IndexOf(closes.Min())), DateFormat.ShortDate),
                                               "Day Max: " & FormatDateTime(Today.AddDays(-60 + closes.IndexOf(closes.Max())), DateFormat.ShortDate)},
                                 New String() {chart.Label17.Text, chart.Label18.Text})
-                   Assert.Equal("Chart2.xml", chart.wv84w359.LocalReport.ReportPath)
+                   Assert.Equal("Chart2.xml", chart.ReportViewer1.LocalReport.ReportPath)
                    Assert.Equal(New Object() {app.Quotes.dsQuotes.Tables(0), app.Quotes.dsQuotes.Tables(1)},
-                                chart.wv84w359.LocalReport.DataSources.Select(Function(d) d.Value).ToArray())
-                   Assert.Contains(chart.wv84w359.LocalReport.Parameters, Function(p) p.Name = "paramAmareloSup" AndAlso p.Value = "60")
+                                chart.ReportViewer1.LocalReport.DataSources.Select(Function(d) d.Value).ToArray())
+                   Assert.Contains(chart.ReportViewer1.LocalReport.Parameters, Function(p) p.Name = "paramAmareloSup" AndAlso p.Value = "60")
                    Assert.False(chart.ProgressBar1.Visible)
                    Assert.Empty(Ui.Messages)
                End Sub)
@@ -81,16 +81,16 @@ Public Class ChartTests
         Ui.Run(Sub()
                    Dim chart As ChartView = OpenChart(Nothing)
                    chart.RadioButton_Line.Checked = True
-                   Assert.Equal("Chart1.xml", chart.wv84w359.LocalReport.ReportPath)
+                   Assert.Equal("Chart1.xml", chart.ReportViewer1.LocalReport.ReportPath)
                    Assert.True(chart.chkMMS1.Enabled AndAlso chart.chkMMS1.Checked)
                    chart.RadioButton_Candlestick.Checked = True
-                   Assert.Equal("Chart2.xml", chart.wv84w359.LocalReport.ReportPath)
+                   Assert.Equal("Chart2.xml", chart.ReportViewer1.LocalReport.ReportPath)
                    Assert.False(chart.chkMMS1.Enabled)
                    chart.RadioButton_RSI.Checked = True
-                   Assert.Contains(chart.wv84w359.LocalReport.Parameters, Function(p) p.Name = "paramRSI" AndAlso p.Value = "True")
-                   chart.cu8c119.Text = "14"
+                   Assert.Contains(chart.ReportViewer1.LocalReport.Parameters, Function(p) p.Name = "paramRSI" AndAlso p.Value = "True")
+                   chart.txtSignal.Text = "14"
                    Assert.Equal((1.4).ToString(), chart.lblSignal.Text)
-                   chart.cu8c119.Text = "6"
+                   chart.txtSignal.Text = "6"
                    Assert.Equal((0.6).ToString(), chart.lblSignal.Text)
                End Sub)
     End Sub

@@ -125,7 +125,7 @@ Public Class IndicatorTests
         Ui.Run(Sub()
                    Dim chart As New ChartView
                    For Each c In {(75D, 70D, 30D, 1), (25D, 70D, 30D, 1), (50D, 70D, 30D, 1), (0D, 0D, 0D, 2), (1D, 0D, 0D, 2), (50D, 20D, 80D, 3), (10D, 20D, 80D, 3), (90D, 20D, 80D, 3), (20D, 20D, 80D, 3)}
-                       colours.Add(chart.sr68s332(c.Item1, c.Item2, c.Item3, c.Item4))
+                       colours.Add(chart.IndicatorColor(c.Item1, c.Item2, c.Item3, c.Item4))
                    Next
                    chart.Dispose()
                End Sub)

@@ -62,7 +62,7 @@ Partial Class ChartView
         Me.TrackBar_Start = New System.Windows.Forms.TrackBar
         Me.txtTrackBarStart = New System.Windows.Forms.Label
         Me.txtTrackBarStop = New System.Windows.Forms.Label
-        Me.wv84w359 = New Microsoft.Reporting.WinForms.ReportViewer
+        Me.ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
         Me.RadioButton_CustomDayForecast = New System.Windows.Forms.RadioButton
         Me.RadioButton_GetCurrentQuotes = New System.Windows.Forms.RadioButton
@@ -82,7 +82,7 @@ Partial Class ChartView
         Me.RadioButton_Volume = New System.Windows.Forms.RadioButton
         Me.GroupBox6 = New System.Windows.Forms.GroupBox
         Me.lblSignal = New System.Windows.Forms.Label
-        Me.cu8c119 = New System.Windows.Forms.TextBox
+        Me.txtSignal = New System.Windows.Forms.TextBox
         Me.TrackBarSinal = New System.Windows.Forms.TrackBar
         Me.txtSTO2 = New System.Windows.Forms.TextBox
         Me.RadioButton_Signal = New System.Windows.Forms.RadioButton
@@ -436,7 +436,7 @@ Partial Class ChartView
         Me.GroupBox3.Controls.Add(Me.TrackBar_Start)
         Me.GroupBox3.Controls.Add(Me.txtTrackBarStart)
         Me.GroupBox3.Controls.Add(Me.txtTrackBarStop)
-        Me.GroupBox3.Controls.Add(Me.wv84w359)
+        Me.GroupBox3.Controls.Add(Me.ReportViewer1)
         Me.GroupBox3.Location = New System.Drawing.Point(6, 117)
         Me.GroupBox3.Name = "GroupBox3"
         Me.GroupBox3.Size = New System.Drawing.Size(688, 435)
@@ -540,31 +540,31 @@ Partial Class ChartView
         Me.txtTrackBarStop.Text = "0"
         Me.txtTrackBarStop.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'wv84w359
+        'ReportViewer1
         '
-        Me.wv84w359.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.wv84w359.Cursor = System.Windows.Forms.Cursors.Cross
-        Me.wv84w359.ForeColor = System.Drawing.Color.Gainsboro
-        Me.wv84w359.IsDocumentMapWidthFixed = True
+        Me.ReportViewer1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ReportViewer1.Cursor = System.Windows.Forms.Cursors.Cross
+        Me.ReportViewer1.ForeColor = System.Drawing.Color.Gainsboro
+        Me.ReportViewer1.IsDocumentMapWidthFixed = True
         ReportDataSource1.Value = Nothing
-        Me.wv84w359.LocalReport.DataSources.Add(ReportDataSource1)
-        Me.wv84w359.LocalReport.ReportEmbeddedResource = ""
-        Me.wv84w359.Location = New System.Drawing.Point(6, 11)
-        Me.wv84w359.Name = "wv84w359"
-        Me.wv84w359.ShowBackButton = False
-        Me.wv84w359.ShowContextMenu = False
-        Me.wv84w359.ShowCredentialPrompts = False
-        Me.wv84w359.ShowDocumentMapButton = False
-        Me.wv84w359.ShowFindControls = False
-        Me.wv84w359.ShowPageNavigationControls = False
-        Me.wv84w359.ShowParameterPrompts = False
-        Me.wv84w359.ShowProgress = False
-        Me.wv84w359.ShowPromptAreaButton = False
-        Me.wv84w359.ShowRefreshButton = False
-        Me.wv84w359.ShowStopButton = False
-        Me.wv84w359.ShowToolBar = False
-        Me.wv84w359.Size = New System.Drawing.Size(670, 344)
-        Me.wv84w359.TabIndex = 0
+        Me.ReportViewer1.LocalReport.DataSources.Add(ReportDataSource1)
+        Me.ReportViewer1.LocalReport.ReportEmbeddedResource = ""
+        Me.ReportViewer1.Location = New System.Drawing.Point(6, 11)
+        Me.ReportViewer1.Name = "ReportViewer1"
+        Me.ReportViewer1.ShowBackButton = False
+        Me.ReportViewer1.ShowContextMenu = False
+        Me.ReportViewer1.ShowCredentialPrompts = False
+        Me.ReportViewer1.ShowDocumentMapButton = False
+        Me.ReportViewer1.ShowFindControls = False
+        Me.ReportViewer1.ShowPageNavigationControls = False
+        Me.ReportViewer1.ShowParameterPrompts = False
+        Me.ReportViewer1.ShowProgress = False
+        Me.ReportViewer1.ShowPromptAreaButton = False
+        Me.ReportViewer1.ShowRefreshButton = False
+        Me.ReportViewer1.ShowStopButton = False
+        Me.ReportViewer1.ShowToolBar = False
+        Me.ReportViewer1.Size = New System.Drawing.Size(670, 344)
+        Me.ReportViewer1.TabIndex = 0
         '
         'GroupBox4
         '
@@ -738,7 +738,7 @@ Partial Class ChartView
         'GroupBox6
         '
         Me.GroupBox6.Controls.Add(Me.lblSignal)
-        Me.GroupBox6.Controls.Add(Me.cu8c119)
+        Me.GroupBox6.Controls.Add(Me.txtSignal)
         Me.GroupBox6.Controls.Add(Me.TrackBarSinal)
         Me.GroupBox6.Controls.Add(Me.txtSTO2)
         Me.GroupBox6.Controls.Add(Me.RadioButton_Signal)
@@ -772,15 +772,15 @@ Partial Class ChartView
         Me.lblSignal.Text = "1"
         Me.lblSignal.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'cu8c119
+        'txtSignal
         '
-        Me.cu8c119.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.cu8c119.Location = New System.Drawing.Point(136, 169)
-        Me.cu8c119.Name = "cu8c119"
-        Me.cu8c119.Size = New System.Drawing.Size(30, 20)
-        Me.cu8c119.TabIndex = 40
-        Me.cu8c119.Text = "10"
-        Me.cu8c119.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtSignal.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtSignal.Location = New System.Drawing.Point(136, 169)
+        Me.txtSignal.Name = "txtSignal"
+        Me.txtSignal.Size = New System.Drawing.Size(30, 20)
+        Me.txtSignal.TabIndex = 40
+        Me.txtSignal.Text = "10"
+        Me.txtSignal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TrackBarSinal
         '
@@ -1144,7 +1144,7 @@ Partial Class ChartView
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
-    Friend WithEvents wv84w359 As Microsoft.Reporting.WinForms.ReportViewer
+    Friend WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
     Friend WithEvents cboDataFile As System.Windows.Forms.ComboBox
     Friend WithEvents TblDadosBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents lblDataFile As System.Windows.Forms.Label
@@ -1206,7 +1206,7 @@ Partial Class ChartView
     Friend WithEvents RadioButton_CustomDayForecast As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton_GetCurrentQuotes As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton_FileData As System.Windows.Forms.RadioButton
-    Friend WithEvents cu8c119 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSignal As System.Windows.Forms.TextBox
     Friend WithEvents txtPercPrice As System.Windows.Forms.TextBox
     Friend WithEvents PictureBox_SetaPrice As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox_SetaSTO As System.Windows.Forms.PictureBox

@@ -8,9 +8,9 @@ Imports System.Xml
 Namespace easyTradeTool
 Public Class ChartView
     Dim appData As de12d1
-    Public gc23g318 As Boolean
+    Public RetracementsActive As Boolean
     Dim chartFileName As String = "Chart2.xml"
-    Property yf92y320()
+    Property ChartFile()
         Get
             Return chartFileName
         End Get
@@ -24,22 +24,22 @@ Public Class ChartView
             ' appData must be set before anything below, since the combo selection handler reads
             ' it at once.
             appData = v8.yw92y19
-            ' Handlers are attached before wx85w331, because selecting the first data file there
+            ' Handlers are attached before LoadDataFiles, because selecting the first data file there
             ' loads and calculates data and raises these events.
             AddHandler appData.Indicators.CalculationDone, AddressOf ShowLastValues
             AddHandler appData.Indicators.SignalsCalculated, AddressOf ShowSignalLight
             AddHandler appData.Indicators.ExtensionsCalculated, AddressOf ShowProjections
             AddHandler appData.Indicators.RetracementsCalculated, AddressOf ShowRetracements
             AddHandler appData.Indicators.DataCleared, AddressOf ShowRange
-            gc23g318 = False
+            RetracementsActive = False
             cboFibo.SelectedIndex = 0
             chkMMS1.Enabled = False
             chkMMS2.Enabled = False
-            cu8c119.Visible = False
+            txtSignal.Visible = False
             ' The designer text is "10", inside the 6 to 14 range of TrackBarSinal; a value
             ' outside that range would make the assignment throw and end the load in the catch.
-            TrackBarSinal.Value = cu8c119.Text
-            wx85w331()
+            TrackBarSinal.Value = txtSignal.Text
+            LoadDataFiles()
             If appData.kv39k9.ReadFromCSV = True Then
                 RadioButton_GetCurrentQuotes.Enabled = False
             ElseIf appData.kv39k9.ReadFromTXT = True Then
@@ -58,11 +58,11 @@ Public Class ChartView
                             MsgBox("Data file missing (.TXT) - You must get Data from the server", MsgBoxStyle.Information)
                         End If
                     End If
-                    jv34j125()
+                    ResetView()
                 End If
                 Me.Cursor = Cursors.Default
             Else
-                jv34j125()
+                ResetView()
                 Me.Cursor = Cursors.Default
                 MsgBox("You must get Data from the server", MsgBoxStyle.Information)
             End If
@@ -70,7 +70,7 @@ Public Class ChartView
             MsgBox("Form_Load", MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
-    Public Sub jv34j125()
+    Public Sub ResetView()
         GroupBox2.Visible = False
         GroupBox5.Visible = False
         GroupBox6.Visible = False
@@ -80,7 +80,7 @@ Public Class ChartView
     End Sub
 
     Private Sub cboDataFile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDataFile.SelectedIndexChanged
-        ew16e344(True, True, True)
+        ClearValues(True, True, True)
         If appData.kv39k9.ReadFromCSV = "True" Then
             appData.Quotes.FileName = appData.AppPath & "Dados\" & cboDataFile.SelectedItem & ".csv"
             appData.Quotes.fillDataSetFromCSV()
@@ -100,7 +100,7 @@ Public Class ChartView
         End If
 
         If IsNumeric(appData.kv39k9.WeightRSI) And IsNumeric(appData.kv39k9.WeightMACD) And IsNumeric(appData.kv39k9.WeightFastSTO) And IsNumeric(appData.kv39k9.WeightLastPrice) Then
-            wb83w343()
+            CalcRange()
             appData.Indicators.CalculateRetracements(txtTrackBarStart.Text, txtTrackBarStop.Text)
             SaveIndicatorParameters()
             ShowChart()
@@ -114,7 +114,7 @@ Public Class ChartView
                 MsgBox("The last quote of this title is " & lastQuoteDate, MsgBoxStyle.Information, "Download Data Required")
             End If
         Else
-            jv34j125()
+            ResetView()
             MsgBox("You must get Data from the server.", MsgBoxStyle.Information)
         End If
     End Sub
@@ -129,9 +129,9 @@ Public Class ChartView
                 MsgBox("Insuficient rows. Some indicators may not be calculated.", MsgBoxStyle.Information, "Calculation of Indicators")
             End If
             ' An empty signal box is passed as "0".
-            appData.Indicators.Calculate(IIf(cu8c119.Text = "", "0", cu8c119.Text))
-            kf40k361()
-            oa51o358()
+            appData.Indicators.Calculate(IIf(txtSignal.Text = "", "0", txtSignal.Text))
+            CreateReport()
+            SetReportParameters()
         Else
             MsgBox("Chart file missing!", MsgBoxStyle.Critical)
         End If
@@ -142,7 +142,7 @@ Public Class ChartView
             If RadioButton_Line.Checked Then
                 ' Chart1.xml draws the line chart. The moving average options are enabled and
                 ' checked only for this chart.
-                yf92y320 = "Chart1.xml"
+                ChartFile = "Chart1.xml"
                 chkMMS1.Enabled = True
                 chkMMS2.Enabled = True
                 chkMMS1.Checked = True
@@ -161,7 +161,7 @@ Public Class ChartView
                 If RadioButton_Candlestick.Checked Then
                     ' Chart2.xml draws candlesticks. Here projections are cleared and the moving
                     ' averages are turned off.
-                    yf92y320 = "Chart2.xml"
+                    ChartFile = "Chart2.xml"
                     txtProj382.Text = ""
                     txtProj50.Text = ""
                     txtProj618.Text = ""
@@ -192,20 +192,20 @@ Public Class ChartView
         ' before appData exists.
         If appData IsNot Nothing Then
             If appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes) IsNot Nothing Then
-                oa51o358()
-                wv84w359.RefreshReport()
+                SetReportParameters()
+                ReportViewer1.RefreshReport()
             End If
         End If
     End Sub
 
-    Private Sub wv84w359_RenderingComplete(ByVal sender As System.Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles wv84w359.RenderingComplete
+    Private Sub ReportViewer1_RenderingComplete(ByVal sender As System.Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         ' The progress bar only shows activity and does not measure it. It starts at 20 when
         ' rendering begins and hides when rendering completes.
         ProgressBar1.Value = 0
         ProgressBar1.Visible = False
         Timer1.Enabled = False
     End Sub
-    Private Sub wv84w359_RenderingBegin(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles wv84w359.RenderingBegin
+    Private Sub ReportViewer1_RenderingBegin(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ReportViewer1.RenderingBegin
         ProgressBar1.Value = 20
         ProgressBar1.Visible = True
         Timer1.Enabled = True
@@ -221,12 +221,12 @@ Public Class ChartView
 
     '-----------------------------------------------------------------------------------------------------------------------
     Private Sub TrackBarSinal_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarSinal.Scroll
-        cu8c119.Text = TrackBarSinal.Value
+        txtSignal.Text = TrackBarSinal.Value
     End Sub
-    Private Sub cu8c119_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cu8c119.TextChanged
+    Private Sub txtSignal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSignal.TextChanged
         ' The hidden box holds the track bar value 6 to 14, and the label shows it divided by 10:
         ' 12 shows 1.2. Any other text leaves the label unchanged.
-        Select Case cu8c119.Text
+        Select Case txtSignal.Text
             Case 6
                 lblSignal.Text = 0.6
             Case 7
@@ -253,17 +253,17 @@ Public Class ChartView
     ''' cboDataFile_SelectedIndexChanged, which loads and charts the first file. Items are appended
     ''' to what the list already holds.
     ''' </summary>
-    Public Sub wx85w331(Optional ByVal fileName As String = "")
+    Public Sub LoadDataFiles(Optional ByVal fileName As String = "")
         Try
             Dim lstFiles As New List(Of String)
             If appData.kv39k9.ReadFromCSV = True Then
-                lstFiles = vv78v565("csv")
+                lstFiles = GetDataFiles("csv")
 
                 For i As Integer = 0 To lstFiles.Count - 1
                     cboDataFile.Items.Add(lstFiles(i))
                 Next
             Else
-                lstFiles = vv78v565("txt")
+                lstFiles = GetDataFiles("txt")
                 For i As Integer = 0 To lstFiles.Count - 1
                     cboDataFile.Items.Add(lstFiles(i))
                 Next
@@ -283,36 +283,36 @@ Public Class ChartView
     ''' limSup is green. With 0,0, a value of exactly 0 is red. Type 3 is black strictly between a
     ''' fixed 20 and 80, green below limInf and red above limSup.
     ''' </summary>
-    Public Function sr68s332(ByVal valor As Decimal, ByVal limInf As Decimal, ByVal limSup As Decimal, ByVal Tipo As Integer) As Color
+    Public Function IndicatorColor(ByVal valor As Decimal, ByVal limInf As Decimal, ByVal limSup As Decimal, ByVal Tipo As Integer) As Color
         ' When no branch matches, the result is Color.Empty. Examples are RSI 50 with limits
         ' 70,30, or a type 3 value of exactly 20 or 80.
         Select Case Tipo
             Case 1 'criterios dos osciladores
                 If valor >= limInf Then
-                    sr68s332 = Color.Red
+                    IndicatorColor = Color.Red
                 ElseIf valor <= limSup Then
-                    sr68s332 = Color.Green
+                    IndicatorColor = Color.Green
                 End If
             Case 2
                 If valor <= limInf Then
-                    sr68s332 = Color.Red
+                    IndicatorColor = Color.Red
                 ElseIf valor >= limSup Then
-                    sr68s332 = Color.Green
+                    IndicatorColor = Color.Green
                 End If
             Case 3 'criterios do Modulo STO
                 If valor > 20 And valor < 80 Then
-                    sr68s332 = Color.Black
+                    IndicatorColor = Color.Black
                 ElseIf valor < limInf Then
-                    sr68s332 = Color.Green
+                    IndicatorColor = Color.Green
                 ElseIf (valor > limSup) Then
-                    sr68s332 = Color.Red
+                    IndicatorColor = Color.Red
                 End If
         End Select
     End Function
     ''' <summary>
     ''' Any colour name other than Black, Green or Red leaves the current image in place.
     ''' </summary>
-    Public Sub ca10c333(ByVal objImage As PictureBox, ByVal colorName As String)
+    Public Sub SetArrow(ByVal objImage As PictureBox, ByVal colorName As String)
         Select Case colorName
             Case "Black"
                 objImage.Image = My.Resources.setaPreta
@@ -345,33 +345,33 @@ Public Class ChartView
         End If
 
         If appData.Indicators.LastClose > appData.Indicators.PrevClose Then
-            ca10c333(PictureBox_SetaPrice, "Green")
+            SetArrow(PictureBox_SetaPrice, "Green")
         ElseIf appData.Indicators.LastClose < appData.Indicators.PrevClose Then
-            ca10c333(PictureBox_SetaPrice, "Red")
+            SetArrow(PictureBox_SetaPrice, "Red")
         Else
-            ca10c333(PictureBox_SetaPrice, "Black")
+            SetArrow(PictureBox_SetaPrice, "Black")
         End If
 
         txtValueRSI.Text = appData.Indicators.Rsi.ToString().Replace(".", ",")
         ' 70 and above is red and 30 and below is green; the colour is read back from the
         ' formatted text.
-        txtValueRSI.ForeColor = sr68s332(ToRoundedDecimal(txtValueRSI.Text), 70, 30, 1)
+        txtValueRSI.ForeColor = IndicatorColor(ToRoundedDecimal(txtValueRSI.Text), 70, 30, 1)
         If appData.Indicators.Rsi > appData.Indicators.PrevRsi Then
-            ca10c333(PictureBox_SetaRSI, "Green")
+            SetArrow(PictureBox_SetaRSI, "Green")
         ElseIf appData.Indicators.Rsi < appData.Indicators.PrevRsi Then
-            ca10c333(PictureBox_SetaRSI, "Red")
+            SetArrow(PictureBox_SetaRSI, "Red")
         Else
-            ca10c333(PictureBox_SetaRSI, "Black")
+            SetArrow(PictureBox_SetaRSI, "Black")
         End If
 
         txtValueMACD.Text = appData.Indicators.Macd.ToString().Replace(".", ",")
-        txtValueMACD.ForeColor = sr68s332(ToRoundedDecimal(txtValueMACD.Text), 0, 0, 2)
+        txtValueMACD.ForeColor = IndicatorColor(ToRoundedDecimal(txtValueMACD.Text), 0, 0, 2)
         If appData.Indicators.Macd > appData.Indicators.PrevMacd Then
-            ca10c333(PictureBox_SetaMACD, "Green")
+            SetArrow(PictureBox_SetaMACD, "Green")
         ElseIf appData.Indicators.Macd < appData.Indicators.PrevMacd Then
-            ca10c333(PictureBox_SetaMACD, "Red")
+            SetArrow(PictureBox_SetaMACD, "Red")
         Else
-            ca10c333(PictureBox_SetaMACD, "Black")
+            SetArrow(PictureBox_SetaMACD, "Black")
         End If
 
         ' A zero Volume shows 0 instead of dividing by it.
@@ -381,25 +381,25 @@ Public Class ChartView
             ' Shows the ratio VolumeAD / Volume rounded to 2 places: 150 over 100 gives 1,5.
             txtValueVolumeAD.Text = Math.Round(ToRoundedDecimal(appData.Indicators.VolumeAD) / ToRoundedDecimal(appData.Indicators.Volume), 2).ToString().Replace(".", ",")
         End If
-        txtValueVolumeAD.ForeColor = sr68s332(ToRoundedDecimal(txtValueVolumeAD.Text), 0, 0, 2)
+        txtValueVolumeAD.ForeColor = IndicatorColor(ToRoundedDecimal(txtValueVolumeAD.Text), 0, 0, 2)
         If appData.Indicators.VolumeAD > appData.Indicators.PrevVolumeAD Then
-            ca10c333(PictureBox_SetaVolAD, "Green")
+            SetArrow(PictureBox_SetaVolAD, "Green")
         ElseIf appData.Indicators.VolumeAD < appData.Indicators.PrevVolumeAD Then
-            ca10c333(PictureBox_SetaVolAD, "Red")
+            SetArrow(PictureBox_SetaVolAD, "Red")
         Else
-            ca10c333(PictureBox_SetaVolAD, "Black")
+            SetArrow(PictureBox_SetaVolAD, "Black")
         End If
 
         ' Shows the average of the two values: 60 and 70 give 65. The arrow below compares this
         ' average with the average of PrevStochD and PrevStochK.
         txtValueFastSTO.Text = Math.Round((ToRoundedDecimal(appData.Indicators.StochD) + ToRoundedDecimal(appData.Indicators.StochK)) / 2, 2).ToString().Replace(".", ",")
-        txtValueFastSTO.ForeColor = sr68s332(ToRoundedDecimal(txtValueFastSTO.Text), 20, 80, 3)
+        txtValueFastSTO.ForeColor = IndicatorColor(ToRoundedDecimal(txtValueFastSTO.Text), 20, 80, 3)
         If ((ToRoundedDecimal(appData.Indicators.StochD) + ToRoundedDecimal(appData.Indicators.StochK)) / 2) > ((ToRoundedDecimal(appData.Indicators.PrevStochD) + ToRoundedDecimal(appData.Indicators.PrevStochK)) / 2) Then
-            ca10c333(PictureBox_SetaSTO, "Green")
+            SetArrow(PictureBox_SetaSTO, "Green")
         ElseIf ((ToRoundedDecimal(appData.Indicators.StochD) + ToRoundedDecimal(appData.Indicators.StochK)) / 2) < ((ToRoundedDecimal(appData.Indicators.PrevStochD) + ToRoundedDecimal(appData.Indicators.PrevStochK)) / 2) Then
-            ca10c333(PictureBox_SetaSTO, "Red")
+            SetArrow(PictureBox_SetaSTO, "Red")
         Else
-            ca10c333(PictureBox_SetaSTO, "Black")
+            SetArrow(PictureBox_SetaSTO, "Black")
         End If
     End Sub
 
@@ -422,9 +422,9 @@ Public Class ChartView
     End Sub
 
     Private Sub ShowRetracements()
-        ' gc23g318 is set only by the Fibonacci retracement command. It is cleared on load and on
+        ' RetracementsActive is set only by the Fibonacci retracement command. It is cleared on load and on
         ' chart refresh, so otherwise the boxes are emptied.
-        If gc23g318 Then
+        If RetracementsActive Then
             txt382.Text = ToRoundedDecimal(appData.Indicators.Retracement382.ToString()).ToString().Replace(".", ",")
             txt50.Text = ToRoundedDecimal(appData.Indicators.Retracement50.ToString()).ToString().Replace(".", ",")
             txt618.Text = ToRoundedDecimal(appData.Indicators.Retracement618.ToString()).ToString().Replace(".", ",")
@@ -453,7 +453,7 @@ Public Class ChartView
         txtRange.Text = ToRoundedDecimal(appData.Indicators.FiboRange.ToString()).ToString().Replace(".", ",")
     End Sub
 
-    Public Sub wb83w343()
+    Public Sub CalcRange()
         Try
             If appData.Quotes.dsQuotes.Tables.Count > 0 Then
                 If appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count > 0 Then
@@ -472,7 +472,7 @@ Public Class ChartView
             MsgBox("Invalid Date - CalcRange")
         End Try
     End Sub
-    Public Sub ew16e344(Optional ByVal clearRetracements As Boolean = False, Optional ByVal clearProjections As Boolean = False, Optional ByVal clearTrackBars As Boolean = False)
+    Public Sub ClearValues(Optional ByVal clearRetracements As Boolean = False, Optional ByVal clearProjections As Boolean = False, Optional ByVal clearTrackBars As Boolean = False)
         If clearRetracements Then
             txt382.Text = ""
             txt50.Text = ""
@@ -508,13 +508,13 @@ Public Class ChartView
         appData.kv39k9.StochDPeriod = txtSTO2.Text
         appData.kv39k9.CurrentLevel = appData.Indicators.GreenSignal
     End Sub
-    Public Sub kf40k361()
+    Public Sub CreateReport()
         Try
             Dim usarCSVDataSource As Boolean = False
             Dim xmlDOC As New XmlDocument 'leitura ficheiro
             ' With no resolver, loading the report file does not fetch external DTDs or entities.
             xmlDOC.XmlResolver = Nothing
-            xmlDOC.Load(appData.AppPath & yf92y320)
+            xmlDOC.Load(appData.AppPath & ChartFile)
             Dim _connection As String = xmlDOC.GetElementsByTagName("ConnectString")(0).InnerText
             Dim _command As String = xmlDOC.GetElementsByTagName("CommandText")(0).InnerText
             Dim _dataTable1 As String = xmlDOC.GetElementsByTagName("rd:TableName")(0).InnerText
@@ -547,27 +547,27 @@ Public Class ChartView
             xmlDOC = Nothing
             ' The viewer is reset before the data sources and the report path are added, so the
             ' new definition starts from an empty viewer.
-            wv84w359.LocalReport.DataSources.Clear()
-            wv84w359.Reset()
+            ReportViewer1.LocalReport.DataSources.Clear()
+            ReportViewer1.Reset()
 
             If Not usarCSVDataSource Then
                 ' Data source names must match the DataSetName entries in the report file. The
                 ' first name is bound to table Quotes and the second to Indicators.
                 Dim dt1 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName1, appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes))
                 Dim dt2 As New Microsoft.Reporting.WinForms.ReportDataSource(_dataSetName2, appData.Quotes.dsQuotes.tables(AppConstants.Tables.Indicators))
-                wv84w359.LocalReport.DataSources.Add(dt1)
-                wv84w359.LocalReport.DataSources.Add(dt2)
-                wv84w359.LocalReport.ReportPath = yf92y320
-                wv84w359.LocalReport.DisplayName = Path.GetFileNameWithoutExtension(yf92y320)
+                ReportViewer1.LocalReport.DataSources.Add(dt1)
+                ReportViewer1.LocalReport.DataSources.Add(dt2)
+                ReportViewer1.LocalReport.ReportPath = ChartFile
+                ReportViewer1.LocalReport.DisplayName = Path.GetFileNameWithoutExtension(ChartFile)
             End If
         Catch ex As Exception
             MsgBox("Report creation error", MsgBoxStyle.Critical)
         End Try
     End Sub
-    Public Sub oa51o358()
+    Public Sub SetReportParameters()
         Try
             Dim _params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)()
-            If gc23g318 Then
+            If RetracementsActive Then
                 ' Parameter names must match those declared in the report. Without active
                 ' retracements, "x" is sent in place of each level.
                 _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("param382", txt382.Text))
@@ -593,8 +593,8 @@ Public Class ChartView
             _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("paramAmareloInf", appData.kv39k9.LowerYellowLimit.ToString()))
             _params.Add(New Microsoft.Reporting.WinForms.ReportParameter("paramAmareloSup", appData.kv39k9.UpperYellowLimit.ToString()))
             ' Parameters are set before the refresh so the render uses them.
-            wv84w359.LocalReport.SetParameters(_params)
-            wv84w359.RefreshReport()
+            ReportViewer1.LocalReport.SetParameters(_params)
+            ReportViewer1.RefreshReport()
         Catch ex As Exception
             MsgBox("oa51o358", MsgBoxStyle.Critical, "Error")
         End Try
@@ -605,7 +605,7 @@ Public Class ChartView
     ''' retracement state.
     ''' </summary>
     Private Sub UsrCmdEditarChart1_ChartRefresh() Handles UsrCmdEditarChart1.ChartRefresh
-        ew16e344(True, True, True)
+        ClearValues(True, True, True)
         SaveIndicatorParameters()
         If appData.kv39k9.ReadFromCSV = "True" Then
             appData.Quotes.FileName = appData.AppPath & "Dados\" & cboDataFile.SelectedItem & ".csv"
@@ -616,7 +616,7 @@ Public Class ChartView
             If Not appData.Quotes.fillDataSetFromTXT() Then
             End If
         End If
-        gc23g318 = False
+        RetracementsActive = False
         If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
             If RadioButton_GetCurrentQuotes.Checked Then
                 Me.Cursor = Cursors.WaitCursor
@@ -629,7 +629,7 @@ Public Class ChartView
                 appData.Quotes.AddCustomDay(appData.LastQuote.Open, appData.LastQuote.High, appData.LastQuote.Low, appData.LastQuote.Close, appData.LastQuote.Volume)
             End If
         End If
-        wb83w343()
+        CalcRange()
         ShowChart()
     End Sub
 
@@ -640,9 +640,9 @@ Public Class ChartView
                 ' After the cut the row count changes, so the track bars are cleared and then set
                 ' again from the new table.
                 appData.Quotes.CutRange(TrackBar_Start.Value, TrackBar_Stop.Value)
-                ew16e344(True, True, True)
+                ClearValues(True, True, True)
 
-                wb83w343()
+                CalcRange()
                 appData.Indicators.CalculateRetracements(ToRoundedDecimal(txtTrackBarStart.Text).ToString(), ToRoundedDecimal(txtTrackBarStop.Text).ToString())
                 ShowChart()
             End If
@@ -653,9 +653,9 @@ Public Class ChartView
 
     Private Sub UsrCmdEditarChart1_FiboRetracements() Handles UsrCmdEditarChart1.FiboRetracements
         If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
-            ew16e344(True, True, True)
-            gc23g318 = True
-            wb83w343()
+            ClearValues(True, True, True)
+            RetracementsActive = True
+            CalcRange()
             appData.Indicators.CalculateRetracements(txtTrackBarStart.Text, txtTrackBarStop.Text)
             ShowChart()
         End If
@@ -665,9 +665,9 @@ Public Class ChartView
         If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
             ' Retracements are kept and only projections and track bars are cleared. The combo
             ' index 0, 1 or 2 selects 38,2%, 50% or 61,8%.
-            ew16e344(False, True, True)
+            ClearValues(False, True, True)
             appData.Indicators.CalculateExtensions(cboFibo.SelectedIndex)
-            wb83w343()
+            CalcRange()
         End If
     End Sub
 
@@ -675,7 +675,7 @@ Public Class ChartView
     ''' Returns the names without extension of the files in the Dados folder that match the given
     ''' extension. An empty folder gives an empty list.
     ''' </summary>
-    Function vv78v565(ByVal extensao As String) As List(Of String)
+    Function GetDataFiles(ByVal extensao As String) As List(Of String)
         Dim item As String = String.Empty
         Dim dataFolder = New DirectoryInfo(appData.AppPath & "\Dados")
         Dim lstFiles As New List(Of String)
