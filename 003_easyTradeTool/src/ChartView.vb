@@ -106,7 +106,7 @@ Public Class ChartView
             ShowChart()
 
             Dim lastQuoteDate As Date
-            lastQuoteDate = appData.Quotes.GetDate(appData.Quotes.dsQuotes.tables(0).rows.count - 1)
+            lastQuoteDate = appData.Quotes.GetDate(appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count - 1)
             ' The warning shows when the last quote is older than yesterday: a last quote on
             ' Monday warns on Wednesday but not on Tuesday. "1-1-1900" is excluded from the
             ' warning.
@@ -444,8 +444,8 @@ Public Class ChartView
     Private Sub ShowRange()
         Label17.Text = "Day Min: " & FormatDateTime(appData.Quotes.GetDate(appData.Quotes.LowIndex), DateFormat.ShortDate).ToString()
         txtTrackBarStart.Text = appData.Quotes.GetLow(appData.Quotes.LowIndex).ToString()
-        ' Day Max is read directly from column 1 of row HighIndex, not through GetDate.
-        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(CInt(appData.Quotes.HighIndex))(1), DateFormat.ShortDate).ToString()
+        ' Day Max is read directly from the date column of row HighIndex, not through GetDate.
+        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(CInt(appData.Quotes.HighIndex))(AppConstants.QuoteColumns.QuoteDate), DateFormat.ShortDate).ToString()
 
         txtTrackBarStop.Text = appData.Quotes.GetHigh(appData.Quotes.HighIndex).ToString()
         txtStart.Text = ToRoundedDecimal(appData.Indicators.ExtraLevel1.ToString()).ToString().Replace(".", ",")
@@ -617,7 +617,7 @@ Public Class ChartView
             End If
         End If
         RetracementsActive = False
-        If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
+        If appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count > 0 Then
             If RadioButton_GetCurrentQuotes.Checked Then
                 Me.Cursor = Cursors.WaitCursor
                 If Not appData.Quotes.GetCurrentQuotes(cboDataFile.SelectedItem) Then
@@ -636,7 +636,7 @@ Public Class ChartView
     Private Sub UsrCmdEditarChart1_ChartCut() Handles UsrCmdEditarChart1.ChartCut
         ' The cut needs a start strictly before the stop, so equal positions are rejected.
         If TrackBar_Start.Value < TrackBar_Stop.Value Then
-            If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
+            If appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count > 0 Then
                 ' After the cut the row count changes, so the track bars are cleared and then set
                 ' again from the new table.
                 appData.Quotes.CutRange(TrackBar_Start.Value, TrackBar_Stop.Value)
@@ -652,7 +652,7 @@ Public Class ChartView
     End Sub
 
     Private Sub UsrCmdEditarChart1_FiboRetracements() Handles UsrCmdEditarChart1.FiboRetracements
-        If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
+        If appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count > 0 Then
             ClearValues(True, True, True)
             RetracementsActive = True
             CalcRange()
@@ -662,7 +662,7 @@ Public Class ChartView
     End Sub
 
     Private Sub UsrCmdEditarChart1_FiboProjections() Handles UsrCmdEditarChart1.FiboProjections
-        If appData.Quotes.dsQuotes.tables(0).rows.count > 0 Then
+        If appData.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes).rows.count > 0 Then
             ' Retracements are kept and only projections and track bars are cleared. The combo
             ' index 0, 1 or 2 selects 38,2%, 50% or 61,8%.
             ClearValues(False, True, True)

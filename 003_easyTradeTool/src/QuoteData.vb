@@ -106,7 +106,7 @@ Public Class QuoteData 'Dados
     Public Function GetDate(ByVal index As Integer) As String
         ' An index outside the table throws; only the empty case is guarded.
         If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
-            Return CDate(dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(1).ToString).ToString() '10-25-2007 00:00:00
+            Return CDate(dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(AppConstants.QuoteColumns.QuoteDate).ToString).ToString() '10-25-2007 00:00:00
         Else
             ' An empty table yields 1-1-1900, which callers can compare against as a date earlier
             ' than any real quote.
@@ -118,28 +118,28 @@ Public Class QuoteData 'Dados
         If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
             ' Prices are stored with comma decimals and returned with a dot, e.g. "12,5" becomes
             ' "12.5".
-            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(2).ToString.Replace(",", ".")
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(AppConstants.QuoteColumns.Open).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
     Public Function GetHigh(ByVal index As Integer) As String
         If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
-            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(3).ToString.Replace(",", ".")
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(AppConstants.QuoteColumns.High).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
     Public Function GetLow(ByVal index As Integer) As String
         If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
-            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(4).ToString.Replace(",", ".")
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(AppConstants.QuoteColumns.Low).ToString.Replace(",", ".")
         Else
             Return ""
         End If
     End Function
     Public Function GetClose(ByVal index As Integer) As String
         If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
-            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(5).ToString.Replace(",", ".")
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(AppConstants.QuoteColumns.Close).ToString.Replace(",", ".")
         Else
             Return ""
         End If
@@ -147,7 +147,7 @@ Public Class QuoteData 'Dados
     Public Function GetVolume(ByVal index As Integer) As String
         If dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.count > 0 Then
             ' Volume is returned as stored, with no separator change.
-            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(6).ToString
+            Return dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(index).Item(AppConstants.QuoteColumns.Volume).ToString
         Else
             Return ""
         End If
@@ -324,7 +324,7 @@ Public Class QuoteData 'Dados
 
         For i = 0 To (dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count - 1)
             If ((i >= firstIndex) And (i <= lastIndex)) Then
-                newRow = newDS.Tables(0).NewRow
+                newRow = newDS.Tables(AppConstants.Tables.Quotes).NewRow
                 values(0) = CType(dt.Rows(i)(0), String)
                 values(1) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.QuoteDate), String)
                 values(2) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.Open), String)
@@ -340,7 +340,7 @@ Public Class QuoteData 'Dados
                 newRow.Item(5) = values(5)
                 newRow.Item(6) = values(6)
                 nr = nr + 1
-                newDS.Tables(0).Rows.Add(newRow)
+                newDS.Tables(AppConstants.Tables.Quotes).Rows.Add(newRow)
             End If
         Next
         ' The dataset is replaced rather than edited, so the high and low must be found again to
@@ -638,7 +638,7 @@ Public Class QuoteData 'Dados
                     ' volume, and IDs start at 1 here before invertDataset renumbers them.
                     If nr > 0 Then ' toma nota que os dados no csv tm a header na primeira linha
                         results = Split(value, ",")
-                        newRow = ds.Tables(0).NewRow()
+                        newRow = ds.Tables(AppConstants.Tables.Quotes).NewRow()
                         newRow(0) = nr
 
                         newRow(1) = FormatDateTime(CDate(results(0)), DateFormat.ShortDate)
@@ -648,7 +648,7 @@ Public Class QuoteData 'Dados
                         newRow(4) = results(3)
                         newRow(5) = results(4)
                         newRow(6) = results(5)
-                        ds.Tables(0).Rows.Add(newRow)
+                        ds.Tables(AppConstants.Tables.Quotes).Rows.Add(newRow)
                     End If
                     nr = nr + 1
                 Loop
@@ -690,7 +690,7 @@ Public Class QuoteData 'Dados
 
                 For i As Integer = 0 To myList.Count - 1
                     results = myList(i).Split(";")
-                    newRow = ds.Tables(0).NewRow()
+                    newRow = ds.Tables(AppConstants.Tables.Quotes).NewRow()
                     newRow(0) = i
 
                     If IsDBNull(results(0)) Then myDate = "" Else myDate = IIf(results(0) = "", "", myBLL.BLL_Funcoes.ConverteData(results(0)))
@@ -701,7 +701,7 @@ Public Class QuoteData 'Dados
                     newRow(4) = results(3)
                     newRow(5) = results(4)
                     newRow(6) = results(5)
-                    ds.Tables(0).Rows.Add(newRow)
+                    ds.Tables(AppConstants.Tables.Quotes).Rows.Add(newRow)
                 Next
                 boolPode = True
             End If
@@ -728,20 +728,20 @@ Public Class QuoteData 'Dados
     ''' </summary>
     Private Function invertDataset(ByVal ds As DataSet) As DataSet
         Dim r As DataRow
-        Dim invertedDS As New DataSet, total As Integer = ds.Tables(0).Rows.Count - 1
+        Dim invertedDS As New DataSet, total As Integer = ds.Tables(AppConstants.Tables.Quotes).Rows.Count - 1
         CreateTables(invertedDS)
 
         Try
             For i As Integer = total To 0 Step -1
-                r = invertedDS.Tables(0).NewRow
+                r = invertedDS.Tables(AppConstants.Tables.Quotes).NewRow
                 r.Item(0) = total - i
-                r.Item(1) = ds.Tables(0).Rows(i).Item(1).ToString.Replace(".", ",")
-                r.Item(2) = ds.Tables(0).Rows(i).Item(2).ToString.Replace(".", ",")
-                r.Item(3) = ds.Tables(0).Rows(i).Item(3).ToString.Replace(".", ",")
-                r.Item(4) = ds.Tables(0).Rows(i).Item(4).ToString.Replace(".", ",")
-                r.Item(5) = ds.Tables(0).Rows(i).Item(5).ToString.Replace(".", ",")
-                r.Item(6) = ds.Tables(0).Rows(i).Item(6).ToString.Replace(".", ",")
-                invertedDS.Tables(0).Rows.Add(r)
+                r.Item(1) = ds.Tables(AppConstants.Tables.Quotes).Rows(i).Item(1).ToString.Replace(".", ",")
+                r.Item(2) = ds.Tables(AppConstants.Tables.Quotes).Rows(i).Item(2).ToString.Replace(".", ",")
+                r.Item(3) = ds.Tables(AppConstants.Tables.Quotes).Rows(i).Item(3).ToString.Replace(".", ",")
+                r.Item(4) = ds.Tables(AppConstants.Tables.Quotes).Rows(i).Item(4).ToString.Replace(".", ",")
+                r.Item(5) = ds.Tables(AppConstants.Tables.Quotes).Rows(i).Item(5).ToString.Replace(".", ",")
+                r.Item(6) = ds.Tables(AppConstants.Tables.Quotes).Rows(i).Item(6).ToString.Replace(".", ",")
+                invertedDS.Tables(AppConstants.Tables.Quotes).Rows.Add(r)
             Next
         Catch ex As Exception
             MsgBox("Error reading datafile")

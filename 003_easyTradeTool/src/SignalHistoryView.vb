@@ -36,23 +36,23 @@ Public Class SignalHistoryView
         If mainData.Quotes.dsQuotes.Tables.count = 2 Then
             Dim myrow As DataRow
 
-            If mainData.Quotes.dsQuotes.Tables(0).Rows.Count > 0 And mainData.Quotes.dsQuotes.Tables(1).Rows.Count > 0 Then
+            If mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count > 0 And mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Indicators).Rows.Count > 0 Then
                 ' Rows of the two tables are paired by position, so Tables(1) must have at least
                 ' as many rows as Tables(0).
-                For y As Integer = 0 To mainData.Quotes.dsQuotes.Tables(0).Rows.Count() - 1
+                For y As Integer = 0 To mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count() - 1
 
                     myrow = ds.Tables(0).NewRow()
                     ' ID is the zero-based row position, not a key from the source.
                     myrow(0) = y
-                    myrow(1) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.QuoteDate)
-                    myrow(2) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.Open)
-                    myrow(3) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.High)
-                    myrow(4) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.Low)
-                    myrow(5) = mainData.Quotes.dsQuotes.Tables(0).rows(y)(AppConstants.QuoteColumns.Close)
-                    myrow(6) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(AppConstants.IndicatorColumns.Green)
-                    myrow(7) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(AppConstants.IndicatorColumns.Rsi)
-                    myrow(8) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(AppConstants.IndicatorColumns.Macd)
-                    myrow(9) = mainData.Quotes.dsQuotes.Tables(1).rows(y)(AppConstants.IndicatorColumns.StochD)
+                    myrow(1) = mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).rows(y)(AppConstants.QuoteColumns.QuoteDate)
+                    myrow(2) = mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).rows(y)(AppConstants.QuoteColumns.Open)
+                    myrow(3) = mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).rows(y)(AppConstants.QuoteColumns.High)
+                    myrow(4) = mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).rows(y)(AppConstants.QuoteColumns.Low)
+                    myrow(5) = mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).rows(y)(AppConstants.QuoteColumns.Close)
+                    myrow(6) = mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Indicators).rows(y)(AppConstants.IndicatorColumns.Green)
+                    myrow(7) = mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Indicators).rows(y)(AppConstants.IndicatorColumns.Rsi)
+                    myrow(8) = mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Indicators).rows(y)(AppConstants.IndicatorColumns.Macd)
+                    myrow(9) = mainData.Quotes.dsQuotes.Tables(AppConstants.Tables.Indicators).rows(y)(AppConstants.IndicatorColumns.StochD)
 
                     ds.Tables(0).Rows.Add(myrow)
 
