@@ -178,10 +178,10 @@ Public Class ChartView
     End Sub
 
     Private Sub TrackBar_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar_Start.ValueChanged, TrackBar_Stop.ValueChanged
-        Label17.Text = "Day Min: " & FormatDateTime(appData.Quotes.GetDate(TrackBar_Start.Value), DateFormat.ShortDate).ToString()
-        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.GetDate(TrackBar_Stop.Value), DateFormat.ShortDate).ToString()
-        txtTrackBarStart.Text = appData.Quotes.GetLow(TrackBar_Start.Value).ToString().Replace(".", ",")
-        txtTrackBarStop.Text = appData.Quotes.GetHigh(TrackBar_Stop.Value).ToString().Replace(".", ",")
+        Label17.Text = "Day Min: " & FormatDateTime(appData.Quotes.GetDate(TrackBar_Start.Value), DateFormat.ShortDate)
+        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.GetDate(TrackBar_Stop.Value), DateFormat.ShortDate)
+        txtTrackBarStart.Text = appData.Quotes.GetLow(TrackBar_Start.Value).Replace(".", ",")
+        txtTrackBarStop.Text = appData.Quotes.GetHigh(TrackBar_Stop.Value).Replace(".", ",")
         ' The range counts index steps: Start 10 and Stop 40 give 30.
         lblTrackRange.Text = (TrackBar_Stop.Value - TrackBar_Start.Value).ToString().Replace(".", ",")
     End Sub
@@ -442,12 +442,12 @@ Public Class ChartView
     End Sub
 
     Private Sub ShowRange()
-        Label17.Text = "Day Min: " & FormatDateTime(appData.Quotes.GetDate(appData.Quotes.LowIndex), DateFormat.ShortDate).ToString()
-        txtTrackBarStart.Text = appData.Quotes.GetLow(appData.Quotes.LowIndex).ToString()
+        Label17.Text = "Day Min: " & FormatDateTime(appData.Quotes.GetDate(appData.Quotes.LowIndex), DateFormat.ShortDate)
+        txtTrackBarStart.Text = appData.Quotes.GetLow(appData.Quotes.LowIndex)
         ' Day Max is read directly from the date column of row HighIndex, not through GetDate.
-        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(CInt(appData.Quotes.HighIndex))(AppConstants.QuoteColumns.QuoteDate), DateFormat.ShortDate).ToString()
+        Label18.Text = "Day Max: " & FormatDateTime(appData.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(CInt(appData.Quotes.HighIndex))(AppConstants.QuoteColumns.QuoteDate), DateFormat.ShortDate)
 
-        txtTrackBarStop.Text = appData.Quotes.GetHigh(appData.Quotes.HighIndex).ToString()
+        txtTrackBarStop.Text = appData.Quotes.GetHigh(appData.Quotes.HighIndex)
         txtStart.Text = ToRoundedDecimal(appData.Indicators.ExtraLevel1.ToString()).ToString().Replace(".", ",")
         txtStop.Text = ToRoundedDecimal(appData.Indicators.ExtraLevel2.ToString()).ToString().Replace(".", ",")
         txtRange.Text = ToRoundedDecimal(appData.Indicators.FiboRange.ToString()).ToString().Replace(".", ",")

@@ -64,7 +64,7 @@ Public Class CustomDataView
             Me.Label_dif.Text = ""
             Exit Sub
         End If
-        Me.Label_dif.Text = Format((((TextBox_Close.Text - v8.yw92y19.LastQuote.pLastClose) * 100) / v8.yw92y19.LastQuote.pLastClose), "#,##0.00").ToString
+        Me.Label_dif.Text = Format((((TextBox_Close.Text - v8.yw92y19.LastQuote.pLastClose) * 100) / v8.yw92y19.LastQuote.pLastClose), "#,##0.00")
         If Me.Label_dif.Text > 0 Then
             Me.Label_dif.ForeColor = Color.Green
         End If

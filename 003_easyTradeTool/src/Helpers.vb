@@ -22,8 +22,6 @@ Public Module Helpers
 
     Public Function SaveTextFile(strPathFicheiro As String, lstLinhasFicheiro As List(Of String)) As Boolean
 
-        Dim blnOK As Object = False
-
         If File.Exists(strPathFicheiro) Then File.Delete(strPathFicheiro)
 
         ' Same 1252 encoding that LoadTextFile reads with.
@@ -33,9 +31,7 @@ Public Module Helpers
         Next
         sw.Close()
 
-        blnOK = True
-
-        Return blnOK
+        Return True
 
     End Function
 
@@ -52,8 +48,6 @@ Public Module Helpers
         strLinhaLida = String.Empty
 
         Do
-
-            strLinhaLida = String.Empty
 
             strLinhaLida = lido.ReadLine()
 

@@ -556,7 +556,7 @@ Public Class QuoteData 'Dados
             RaiseEvent ProgressChanged(0, 100)
 
             ' The start date is saved as the download date and persisted by SaveConfig.
-            mApp.kv39k9.DownloadDate = Format(DataDe, "dd-MM-yyyy HH:mm:ss").ToString()
+            mApp.kv39k9.DownloadDate = Format(DataDe, "dd-MM-yyyy HH:mm:ss")
             mApp.kv39k9.SaveConfig()
         Catch ex As Exception
             MsgBox("Download Failed for " & symbol & ". Probably the title is not available for download.", MsgBoxStyle.Critical)
@@ -612,7 +612,7 @@ Public Class QuoteData 'Dados
             'trigger progress changed
             RaiseEvent ProgressChanged(0, 100)
 
-            mApp.kv39k9.DownloadDate = Format(DataDe, "dd-MM-yyyy HH:mm:ss").ToString()
+            mApp.kv39k9.DownloadDate = Format(DataDe, "dd-MM-yyyy HH:mm:ss")
             mApp.kv39k9.SaveConfig()
         Catch ex As Exception
             MsgBox("Download Failed for " & sym & ". Probably the title is not available for download.", MsgBoxStyle.Critical)

@@ -461,10 +461,10 @@ Public Class indicator
             ' still fire with an empty indicator table.
             If lastIndex > 0 Then
                 For i As Integer = 0 To lastIndex
-                    open = Utils.ToDecimalValue(app.Quotes.GetOpen(i).ToString)
-                    high = Utils.ToDecimalValue(app.Quotes.GetHigh(i).ToString)
-                    low = Utils.ToDecimalValue(app.Quotes.GetLow(i).ToString)
-                    close = Utils.ToDecimalValue(app.Quotes.GetClose(i).ToString)
+                    open = Utils.ToDecimalValue(app.Quotes.GetOpen(i))
+                    high = Utils.ToDecimalValue(app.Quotes.GetHigh(i))
+                    low = Utils.ToDecimalValue(app.Quotes.GetLow(i))
+                    close = Utils.ToDecimalValue(app.Quotes.GetClose(i))
 
                     ' Each Prev value is captured before the current bar overwrites its source, so
                     ' ComputeSignals compares this bar with the previous one. On the first bar
@@ -477,8 +477,8 @@ Public Class indicator
                     PrevStochK = Utils.ToDecimalValue(StochK.ToString)
                     PrevStochD = Utils.ToDecimalValue(StochD.ToString)
 
-                    LastClose = Utils.ToDecimalValue(app.Quotes.GetClose(i).ToString)
-                    Volume = Utils.ToDecimalValue(app.Quotes.GetVolume(i).ToString)
+                    LastClose = Utils.ToDecimalValue(app.Quotes.GetClose(i))
+                    Volume = Utils.ToDecimalValue(app.Quotes.GetVolume(i))
 
                     Me.VolumeAD = Utils.ToDecimalValue(CalculateVolumeAD(open, high, low, close, app.kv39k9.VolumeADPeriod, Volume).ToString)
                     Me.Rsi = Utils.ToDecimalValue(CalculateRsi(close, app.kv39k9.RsiPeriod).ToString)
