@@ -1,4 +1,3 @@
-Imports easyTradeTool.myBLL
 Imports myBLL
 Imports Microsoft.Reporting.WinForms
 Imports System.IO

@@ -506,21 +506,8 @@ Public Class QuoteData 'Dados
     Public Sub getDataTXT(ByVal lista() As String, ByVal DataDe As Date, ByVal DataAte As Date)
         Dim symbol As String = String.Empty
         Dim percent As Integer = 0
-        Dim a As Integer = 0
-        Dim dayStart As String
-        Dim monthStart As String
-        Dim yearStart As String
-        Dim dayEnd As String
-        Dim monthEnd As String
-        Dim yearEnd As String
         Dim b As Integer
         Try
-            dayStart = DataDe.Day
-            monthStart = DataDe.Month - 1
-            yearStart = DataDe.Year
-            dayEnd = DataAte.Day
-            monthEnd = DataAte.Month - 1
-            yearEnd = DataAte.Year
             ' The division is done in floating point and then rounded to Integer: 4 symbols give
             ' 100/4-1 = 24, and 3 symbols give 32.33, which becomes 32.
             percent = (100 / (lista.Length) - 1)
@@ -567,7 +554,6 @@ Public Class QuoteData 'Dados
         Dim sym As String = String.Empty
         Dim symbol As String = String.Empty
         Dim percent As Integer = 0
-        Dim a As Integer = 0
         Dim dayStart As String
         Dim monthStart As String
         Dim yearStart As String
@@ -671,8 +657,7 @@ Public Class QuoteData 'Dados
         End Try
     End Function
     Public Function fillDataSetFromTXT() As Boolean
-        Dim ds As New DataSet, nr As Integer
-        Dim ID As Integer
+        Dim ds As New DataSet
         Dim myDate As String
         Dim results(6) As String
         Dim newRow As DataRow
@@ -683,7 +668,6 @@ Public Class QuoteData 'Dados
 
         Try
             If System.IO.File.Exists(FileName) Then
-                ID = FreeFile()
                 ' Lines are ";"-separated with the date in field 0. An empty or unparsable date
                 ' leaves the date column null.
                 myList = Helpers.LoadTextFile(mApp.Quotes.FileName, boolPode)
