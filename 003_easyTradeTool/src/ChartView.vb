@@ -676,12 +676,11 @@ Public Class ChartView
     ''' </summary>
     Function GetDataFiles(ByVal extensao As String) As List(Of String)
         Dim item As String = String.Empty
-        Dim dataFolder = New DirectoryInfo(appData.AppPath & "\Dados")
         Dim lstFiles As New List(Of String)
         Dim info As DirectoryInfo = New DirectoryInfo(appData.AppPath & "\Dados")
         Dim files As FileInfo() = info.GetFiles("*." & extensao)
         For I As Integer = 0 To files.Length - 1
-            item = Path.GetFileNameWithoutExtension(dataFolder.GetFiles("*." & extensao)(I).Name)
+            item = Path.GetFileNameWithoutExtension(files(I).Name)
             lstFiles.Add(item)
         Next
         Return lstFiles

@@ -316,16 +316,13 @@ Public Class QuoteData 'Dados
         Dim newDS As New DataSet
         Dim values(7) As String
         Dim newRow As DataRow
-        Dim dt As DataTable
         nr = 0
 
         CreateTables(newDS)
-        dt = CType(mApp.Quotes.dsQuotes.tables(AppConstants.Tables.Quotes), DataTable)
 
         For i = 0 To (dsQuotes.Tables(AppConstants.Tables.Quotes).Rows.Count - 1)
             If ((i >= firstIndex) And (i <= lastIndex)) Then
                 newRow = newDS.Tables(AppConstants.Tables.Quotes).NewRow
-                values(0) = CType(dt.Rows(i)(0), String)
                 values(1) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.QuoteDate), String)
                 values(2) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.Open), String)
                 values(3) = CType(mApp.Quotes.dsQuotes.Tables(AppConstants.Tables.Quotes).Rows(i)(AppConstants.QuoteColumns.High), String)
