@@ -66,22 +66,9 @@ Public Module Helpers
 
     Public Function ToRoundedDecimal(strValor As String) As Decimal
 
-        Dim strValorPonto As String = strValor.Replace(",", ".")
-        Dim strSeparador As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
-        Dim total As Decimal
-
-        ' CDec reads the current culture's decimal point, so under a comma culture the value is
-        ' read with a comma: "0.5" is read as "0,5" = 0.5.
-        If strSeparador = "," Then
-            total = CDec(strValor.Replace(".", ","))
-        Else
-            total = CDec(strValorPonto)
-        End If
-
-        ' Uses default banker's rounding, so 2.345 gives 2.34.
-        total = Math.Round(total, 2)
-
-        Return total
+        ' Read with "." or "," as the decimal point whatever the culture, then rounded with the
+        ' default banker's rounding, so 2.345 gives 2.34.
+        Return Math.Round(Utils.ToDecimalValue(strValor), 2)
 
     End Function
 End Module
